@@ -111,10 +111,10 @@ Public Class Fehlerbericht
             ' Keeps everything from the marker onward, including "Vermutliche Quelle:" itself. For
             ' example, with Len 100 and ix 41 it keeps the last 60 characters. The text is then
             ' cut just before "Meldung:".
-            st = Trim(Right(OutFn, Len(OutFn) - ix + 1))
+            st = Trim(Strings.Right(OutFn, Len(OutFn) - ix + 1))
             ix = InStr(st, "Meldung:")
             If ix > 0 Then
-                st = Left(st, ix - 1)
+                st = Strings.Left(st, ix - 1)
             End If
         End If
         st = Replace(LCase(st), vbCrLf, " ")
@@ -280,10 +280,10 @@ Public Class Fehlerbericht
 
         ix = InStr(OutFn, "Vermutliche Quelle:")
         If ix > 0 Then
-            st = Trim(Right(OutFn, Len(OutFn) - ix + 1))
+            st = Trim(Strings.Right(OutFn, Len(OutFn) - ix + 1))
             ix = InStr(st, "Meldung:")
             If ix > 0 Then
-                st = Left(st, ix - 1)
+                st = Strings.Left(st, ix - 1)
             End If
         End If
         Dim crashedmessage As String = Format(GBFunc.DateToSerial(Now.Date), "#00000") & "|" & st

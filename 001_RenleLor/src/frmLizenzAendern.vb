@@ -91,7 +91,7 @@ Public Class frmLizenzAendern
     ''' </summary>
     Private Sub TxtLizBox1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtLizBox1.LostFocus
         If Len(TxtLizBox1.Text) > 4 Then
-            TxtLizBox1.Text = Left(TxtLizBox1.Text, 5)
+            TxtLizBox1.Text = Strings.Left(TxtLizBox1.Text, 5)
         End If
     End Sub
 
@@ -239,7 +239,7 @@ Public Class frmLizenzAendern
                 ' Lengths 6 to 24 and 26 to 28 are cut to 5 characters. This fires the handler
                 ' again with length 5.
                 If Len(TxtLizBox1.Text) > 4 Then
-                    TxtLizBox1.Text = Left(TxtLizBox1.Text, 5)
+                    TxtLizBox1.Text = Strings.Left(TxtLizBox1.Text, 5)
                 End If
                 Label15.Visible = False
                 PictureBox1.Visible = False
@@ -272,7 +272,7 @@ Public Class frmLizenzAendern
                 TxtLizBox5.Text = Mid(CleanTxt, 21, 5)
             Case Else
                 If Len(TxtLizBox2.Text) > 4 Then
-                    TxtLizBox2.Text = Left(TxtLizBox2.Text, 5)
+                    TxtLizBox2.Text = Strings.Left(TxtLizBox2.Text, 5)
                 End If
                 Label15.Visible = False
                 PictureBox1.Visible = False
@@ -304,7 +304,7 @@ Public Class frmLizenzAendern
                 TxtLizBox5.Text = Mid(CleanTxt, 21, 5)
             Case Else
                 If Len(TxtLizBox3.Text) > 4 Then
-                    TxtLizBox3.Text = Left(TxtLizBox3.Text, 5)
+                    TxtLizBox3.Text = Strings.Left(TxtLizBox3.Text, 5)
                 End If
                 Label15.Visible = False
                 PictureBox1.Visible = False
@@ -336,7 +336,7 @@ Public Class frmLizenzAendern
                 TxtLizBox5.Text = Mid(CleanTxt, 21, 5)
             Case Else
                 If Len(TxtLizBox4.Text) > 4 Then
-                    TxtLizBox4.Text = Left(TxtLizBox4.Text, 5)
+                    TxtLizBox4.Text = Strings.Left(TxtLizBox4.Text, 5)
                 End If
                 Label15.Visible = False
                 PictureBox1.Visible = False
@@ -368,7 +368,7 @@ Public Class frmLizenzAendern
                 TxtLizBox5.Text = Mid(CleanTxt, 21, 5)
             Case Else
                 If Len(TxtLizBox5.Text) > 4 Then
-                    TxtLizBox5.Text = Left(TxtLizBox5.Text, 5)
+                    TxtLizBox5.Text = Strings.Left(TxtLizBox5.Text, 5)
                 End If
                 Label15.Visible = False
                 PictureBox1.Visible = False

@@ -89,12 +89,12 @@ Partial Public Class frmMain
                             ' gives OldGUIDString "{ab}" and NewNamefvi "\Data\Sub". Entries are
                             ' joined with "¦" as guid¦path¦display name.
                             If Len(NameFVI) > 7 Then
-                                If Left(NameFVI, 7) = "FOLDER_" Then
+                                If Strings.Left(NameFVI, 7) = "FOLDER_" Then
 
-                                    NameFVI = Right(NameFVI, Len(NameFVI) - 7)
+                                    NameFVI = Strings.Right(NameFVI, Len(NameFVI) - 7)
 
                                     Dim idxEndGuid As Integer = InStr(NameFVI, "}")
-                                    Dim OldGUIDString As String = Left(NameFVI, idxEndGuid)
+                                    Dim OldGUIDString As String = Strings.Left(NameFVI, idxEndGuid)
 
                                     Dim NewNamefvi As String = Replace(NameFVI, OldGUIDString, "\")
 
@@ -341,7 +341,7 @@ Partial Public Class frmMain
 
                 If iWP > 0 Then
 
-                    Dim stri As String = Trim(LCase(Left(Tree_Datentraeger.SelectedNodes.Item(x).Name, iWP)))
+                    Dim stri As String = Trim(LCase(Strings.Left(Tree_Datentraeger.SelectedNodes.Item(x).Name, iWP)))
                     If Not ArrDatentraegerLoeschen.Contains(stri) Then
 
                         ArrDatentraegerLoeschen.Add(stri)

@@ -182,7 +182,7 @@ Partial Public Class frmMain
             ' Each column was appended with ", ", so after Trim the list ends in a comma, which is
             ' cut off: "DiskBezeichnung, DiskNotiz," becomes "DiskBezeichnung, DiskNotiz". With no
             ' box checked the list is empty and the DiskList search is skipped.
-            If Right(tmpCols, 1) = "," Then tmpCols = Trim(Left(tmpCols, Len(tmpCols) - 1))
+            If Strings.Right(tmpCols, 1) = "," Then tmpCols = Trim(Strings.Left(tmpCols, Len(tmpCols) - 1))
 
             If tmpCols <> "" Then
                 SQLcmd = GBDB.ParseToSQLstring(txt_Benutzersuche.Text, _
@@ -380,7 +380,7 @@ Partial Public Class frmMain
             End If
 
             tmpCols = Trim(tmpCols)
-            If Right(tmpCols, 1) = "," Then tmpCols = Trim(Left(tmpCols, Len(tmpCols) - 1))
+            If Strings.Right(tmpCols, 1) = "," Then tmpCols = Trim(Strings.Left(tmpCols, Len(tmpCols) - 1))
 
             If tmpCols <> "" Then
                 SQLcmd_DiskFiles = GBDB.ParseToSQLstring(txt_Benutzersuche.Text, _
@@ -428,7 +428,7 @@ Partial Public Class frmMain
                                     ' "D123\Music\" (11 chars) keeps the right 11 - 4 - 1 = 6
                                     ' characters, "Music\". A field shorter than the ID plus one
                                     ' gives Right a negative length, and Right throws.
-                                    Dim tmpFolder As String = Right(sArray(0), Len(sArray(0)) - Len(tmpDisk) - 1)
+                                    Dim tmpFolder As String = Strings.Right(sArray(0), Len(sArray(0)) - Len(tmpDisk) - 1)
                                     Dim tmpNote As String = sArray(3)
 
                                     If Not oAL_DiskRootNodes.Contains(tmpDisk) Then
@@ -456,7 +456,7 @@ Partial Public Class frmMain
                                                 ' Folder paths end with a backslash, so the last
                                                 ' five characters identify an archive folder:
                                                 ' "Backup.ZIP\" gives ".zip\".
-                                                Select Case Right(LCase(Trim(tmpFolder)), 5)
+                                                Select Case Strings.Right(LCase(Trim(tmpFolder)), 5)
                                                     Case ".zip\"
                                                         .Image = My.Resources.Winzip1_16
                                                     Case ".rar\"
@@ -544,7 +544,7 @@ Partial Public Class frmMain
                                         With node
                                             .Name = tmpDiskId
                                             .Image = My.Resources.Closed_Folder_16
-                                            Select Case Right(LCase(Trim(DownupFolder)), 5)
+                                            Select Case Strings.Right(LCase(Trim(DownupFolder)), 5)
                                                 Case ".zip\"
                                                     .Image = My.Resources.Winzip1_16
                                                 Case ".rar\"

@@ -304,7 +304,7 @@ Partial Public Class frmMain
 
 	End Sub
 
-	Private Sub mnu_OrdnerLoeschen2_Click(sender As System.Object, e As System.EventArgs, Optional ByVal Sicherheitsfrage As Boolean = True)
+	Private Sub mnu_OrdnerLoeschen2_Click(sender As System.Object, e As System.EventArgs, Optional ByVal Sicherheitsfrage As Boolean = True) Handles mnu_OrdnerLoeschen2.Click
 
 		Dim Node_Datentraeger As DevComponents.AdvTree.Node = Nothing
 		Try

@@ -34,7 +34,6 @@ Partial Public Class frmMain
 
 #End Region
 
-    Private Property mConn As New OleDbConnection()
 
     Public Sub New()
         InitializeComponent()

@@ -258,7 +258,7 @@ Partial Public Class frmMain
             If StartPos > 0 Then
                 EndePos = InStr(StartPos, mText, ">")
                 If EndePos = 0 Then
-                    mText = Left(mText, StartPos - 1)
+                    mText = Strings.Left(mText, StartPos - 1)
                 End If
             End If
         End If
@@ -292,10 +292,10 @@ Partial Public Class frmMain
                     mNumStr = Mid(mText, mPos1, mPos2 - mPos1 + 1)
 
                     ' letztes ">" löschen
-                    mNumStr = Left(mNumStr, Len(mNumStr) - 1)
+                    mNumStr = Strings.Left(mNumStr, Len(mNumStr) - 1)
 
                     ' die ersten beiden Characters "<#" wegschneiden
-                    mNumStr = Right(mNumStr, Len(mNumStr) - 2)
+                    mNumStr = Strings.Right(mNumStr, Len(mNumStr) - 2)
 
                     ' Val returns 0 for non-numeric text, so "<#x>" becomes Chr(0).
                     iAsciiNum = CInt(Val(mNumStr))

@@ -4,7 +4,6 @@ Imports Microsoft.Win32
 Imports System.Security.Cryptography
 Imports System.Web.Services.Protocols
 Imports System.Xml.XPath
-Imports Leadtools.ImageProcessing
 Imports VB = Microsoft.VisualBasic
 Imports DevComponents.DotNetBar
 Imports C1.Win.C1FlexGrid

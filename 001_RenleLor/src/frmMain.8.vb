@@ -464,7 +464,7 @@ Partial Public Class frmMain
 
                                 If Len(liS(0)) >= 5 Then
                                     Try
-                                        Dim Retxt As String = Right(LCase(Trim(liS(0))), 5)
+                                        Dim Retxt As String = Strings.Right(LCase(Trim(liS(0))), 5)
                                         If Retxt = ".zip\" Then
                                             .Image = My.Resources.Winzip1_16
                                             GoTo SkipNodeImgSet

@@ -483,7 +483,7 @@ Partial Public Class frmMain
                                 ' A dummy file named after the extension is written so
                                 ' ExtractIcons has a real path to read.
                                 File.WriteAllText(SessionTemp & "x." & aktTyp, "...")
-                                ExtractIcons(SessionTemp & "x." & aktTyp, CacheOrdner & "Ext\" & aktTyp & "_16p.png", SessionTemp & aktTyp & "_32.png")
+                                GBgetIcon.ExtractIcons(SessionTemp & "x." & aktTyp, CacheOrdner & "Ext\" & aktTyp & "_16p.png", SessionTemp & aktTyp & "_32.png")
 
                                 Try
                                     File.Delete(SessionTemp & "x." & aktTyp)

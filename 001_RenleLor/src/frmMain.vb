@@ -190,7 +190,7 @@ Partial Public Class frmMain
     ''' connection is stored here. Assigning a different connection detaches those handlers from the
     ''' old object and attaches them to the new one.
     ''' </summary>
-    Private WithEvents mConn As OleDb.OleDbConnection
+    Private WithEvents mConn As New OleDb.OleDbConnection
     ''' <summary>
     ''' A data reader can only be read while its connection is open. Once mConn is closed, this
     ''' reader can no longer return rows.

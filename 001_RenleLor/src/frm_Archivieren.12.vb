@@ -4,7 +4,6 @@ Option Explicit On
 Imports System.Data.SqlClient
 Imports System.IO
 Imports C1.Win.C1FlexGrid
-Imports System.Enum
 Imports System.Drawing.Imaging
 Imports System
 
@@ -31,7 +30,7 @@ Partial Public Class frm_Archivieren
                 Dim parts As String() = Split(Liste_Dateien(ii), ".")
                 ' Needs at least one dot in the path. Files under PreviewFolder are skipped so
                 ' that generated previews are not scanned again.
-                If UBound(parts) > 0 AndAlso (LCase(Left(Liste_Dateien(ii), Len(PreviewFolder))) <> LCase(PreviewFolder)) Then
+                If UBound(parts) > 0 AndAlso (LCase(Strings.Left(Liste_Dateien(ii), Len(PreviewFolder))) <> LCase(PreviewFolder)) Then
                     Select Case Trim(LCase(parts(UBound(parts))))
 
 
@@ -210,7 +209,7 @@ Partial Public Class frm_Archivieren
 
         For ii As Integer = 0 To Liste_Dateien.Count - 1
             Dim parts As String() = Split(Liste_Dateien(ii), ".")
-            If UBound(parts) > 0 AndAlso (LCase(Left(Liste_Dateien(ii), Len(PreviewFolder))) <> LCase(PreviewFolder)) Then
+            If UBound(parts) > 0 AndAlso (LCase(Strings.Left(Liste_Dateien(ii), Len(PreviewFolder))) <> LCase(PreviewFolder)) Then
                 Select Case Trim(LCase(parts(UBound(parts))))
 
 
@@ -291,7 +290,7 @@ Partial Public Class frm_Archivieren
 
         For ii As Integer = 0 To Liste_Dateien.Count - 1
             Dim parts As String() = Split(Liste_Dateien(ii), ".")
-            If UBound(parts) > 0 AndAlso (LCase(Left(Liste_Dateien(ii), Len(PreviewFolder))) <> LCase(PreviewFolder)) Then
+            If UBound(parts) > 0 AndAlso (LCase(Strings.Left(Liste_Dateien(ii), Len(PreviewFolder))) <> LCase(PreviewFolder)) Then
                 Select Case Trim(LCase(parts(UBound(parts))))
 
                     Case "jpg", "png", "bmp", "gif"

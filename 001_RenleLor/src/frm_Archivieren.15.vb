@@ -48,14 +48,14 @@ Partial Public Class frm_Archivieren
                 ' Entries under the session temp folder of this disk are mapped back to their path
                 ' on the catalogued drive. For example, SessionTemp & currDiskID & "a\b.txt"
                 ' becomes currLW & "\a\b.txt".
-                If LCase(Left(Liste_Dateien(i), Len(GB_Helper.SessionTemp & currDiskID))) = LCase(GB_Helper.SessionTemp & currDiskID) Then
-                    Dim lst_tmp As String = Right(Liste_Dateien(i), Len(Liste_Dateien(i)) - Len(GB_Helper.SessionTemp & currDiskID))
-                    If Left(lst_tmp, 1) <> "\" Then
+                If LCase(Strings.Left(Liste_Dateien(i), Len(GB_Helper.SessionTemp & currDiskID))) = LCase(GB_Helper.SessionTemp & currDiskID) Then
+                    Dim lst_tmp As String = Strings.Right(Liste_Dateien(i), Len(Liste_Dateien(i)) - Len(GB_Helper.SessionTemp & currDiskID))
+                    If Strings.Left(lst_tmp, 1) <> "\" Then
                         lst_tmp = "\" & lst_tmp
                     End If
                     lst_tmp = currLW & lst_tmp
 
-                    If Right(lst_tmp, Len(".UnpackError")) = ".UnpackError" Then lst_tmp = Left(lst_tmp, Len(lst_tmp) - Len(".UnpackError"))
+                    If Strings.Right(lst_tmp, Len(".UnpackError")) = ".UnpackError" Then lst_tmp = Strings.Left(lst_tmp, Len(lst_tmp) - Len(".UnpackError"))
 
                     Liste_Dateien(i) = lst_tmp
                 End If
@@ -63,8 +63,8 @@ Partial Public Class frm_Archivieren
                 ' The ".UnpackError" suffix is stripped from every entry, not only temp ones. A
                 ' name that is exactly the suffix is left unchanged.
                 If Len(Liste_Dateien(i)) > Len(".UnpackError") Then
-                    If Right(Liste_Dateien(i), Len(".UnpackError")) = ".UnpackError" Then
-                        Liste_Dateien(i) = Left(Liste_Dateien(i), Len(Liste_Dateien(i)) - Len(".UnpackError"))
+                    If Strings.Right(Liste_Dateien(i), Len(".UnpackError")) = ".UnpackError" Then
+                        Liste_Dateien(i) = Strings.Left(Liste_Dateien(i), Len(Liste_Dateien(i)) - Len(".UnpackError"))
                     End If
                 End If
 
@@ -78,16 +78,16 @@ Partial Public Class frm_Archivieren
             Try
                 Dim lst_Tmp As String = ""
                 If IO.Directory.Exists(Liste_Ordner(i)) = True Then
-                    If LCase(Left(Liste_Ordner(i), Len(GB_Helper.SessionTemp & currDiskID))) = LCase(GB_Helper.SessionTemp & currDiskID) Then
-                        lst_Tmp = Right(Liste_Ordner(i), Len(Liste_Ordner(i)) - Len(GB_Helper.SessionTemp & currDiskID))
-                        If Left(lst_Tmp, 1) <> "\" Then
+                    If LCase(Strings.Left(Liste_Ordner(i), Len(GB_Helper.SessionTemp & currDiskID))) = LCase(GB_Helper.SessionTemp & currDiskID) Then
+                        lst_Tmp = Strings.Right(Liste_Ordner(i), Len(Liste_Ordner(i)) - Len(GB_Helper.SessionTemp & currDiskID))
+                        If Strings.Left(lst_Tmp, 1) <> "\" Then
                             lst_Tmp = "\" & lst_Tmp
                         End If
                         lst_Tmp = currLW & lst_Tmp
                     Else
                         lst_Tmp = Liste_Ordner(i)
                     End If
-                    If Right(lst_Tmp, 1) <> "\" Then
+                    If Strings.Right(lst_Tmp, 1) <> "\" Then
                         lst_Tmp &= "\"
                     End If
 
@@ -128,11 +128,11 @@ Partial Public Class frm_Archivieren
                 ' A currLW of up to two characters is a drive letter. Anything longer is handled
                 ' as a share path.
                 If Len(currLW) <= 2 Then
-                    .Text = Left(currLW, 1) & ":\"
+                    .Text = Strings.Left(currLW, 1) & ":\"
                     .Name = currDiskID & ":\"
                 Else
                     .Text = currLW
-                    .Name = currDiskID & Right(currLW, Len(currLW) - 1)
+                    .Name = currDiskID & Strings.Right(currLW, Len(currLW) - 1)
                 End If
             End With
 
@@ -162,7 +162,7 @@ Partial Public Class frm_Archivieren
                     ' Doubled backslashes are collapsed only after the first two characters, so a
                     ' leading UNC "\\" stays intact.
                     If Liste_Ordner(i).ToString.Contains("\\") = True Then
-                        Liste_Ordner(i) = Left(Liste_Ordner(i), 2) & Replace(Right(Liste_Ordner(i), Len(Liste_Ordner(i)) - 2), "\\", "\")
+                        Liste_Ordner(i) = Strings.Left(Liste_Ordner(i), 2) & Replace(Strings.Right(Liste_Ordner(i), Len(Liste_Ordner(i)) - 2), "\\", "\")
                     End If
                 Catch ex As Exception
 
@@ -172,7 +172,7 @@ Partial Public Class frm_Archivieren
                     ' The first character of the path is replaced by currDiskID, so node names
                     ' stay unique per disk. For example, "C:\Foo\" with DiskID "D12" becomes
                     ' "D12:\Foo\". The root node name at the top is built the same way.
-                    Liste_Ordner(i) = currDiskID & Right(Liste_Ordner(i), Len(Liste_Ordner(i)) - 1)
+                    Liste_Ordner(i) = currDiskID & Strings.Right(Liste_Ordner(i), Len(Liste_Ordner(i)) - 1)
                 End If
 
                 Dim Ordner_Name As String = ""
@@ -208,7 +208,7 @@ Partial Public Class frm_Archivieren
                             For j = 1 To UBound(FoldersArray) - 2
                                 gibt_es_diese_Mutter &= "\" & FoldersArray(j)
                             Next
-                            If Right(gibt_es_diese_Mutter, 1) <> "\" Then
+                            If Strings.Right(gibt_es_diese_Mutter, 1) <> "\" Then
                                 gibt_es_diese_Mutter &= "\"
                             End If
 
@@ -221,12 +221,12 @@ Partial Public Class frm_Archivieren
                                 Dim Neu_Node As DevComponents.AdvTree.Node = Nothing
                                 Dim Prev_Node As DevComponents.AdvTree.Node = Nothing
                                 If Len(currLW) <= 2 Then
-                                    Prev_Node = Tree_Directories.FindNodeByName(Left(currLW, 1) & ":\")
+                                    Prev_Node = Tree_Directories.FindNodeByName(Strings.Left(currLW, 1) & ":\")
                                 Else
                                     Prev_Node = Tree_Directories.FindNodeByName(currLW)
                                 End If
 
-                                For b = 1 To UBound(FoldersArray) - 2
+                                For b As Integer = 1 To UBound(FoldersArray) - 2
                                     Dim gibt_es_diese_Mutter_N As String = FoldersArray(0)
                                     For h = 1 To b
                                         gibt_es_diese_Mutter_N &= "\" & FoldersArray(h)
@@ -283,7 +283,7 @@ Partial Public Class frm_Archivieren
                 Catch ex As Exception
 
                 End Try
-                buchstabe = Left(currLW, 1) & ":"
+                buchstabe = Strings.Left(currLW, 1) & ":"
             Else
                 Dim strDrives As String() = GB_Helper.GBFF.GetDrivesList()
                 Dim arr As New ArrayList
@@ -305,8 +305,8 @@ Partial Public Class frm_Archivieren
                         Dim tmplw As String = currLW
                         ' The share path is handed to MapNetworkDrive without trailing
                         ' backslashes.
-                        Do While Right(tmplw, 1) = "\"
-                            tmplw = Left(tmplw, Len(tmplw) - 1)
+                        Do While Strings.Right(tmplw, 1) = "\"
+                            tmplw = Strings.Left(tmplw, Len(tmplw) - 1)
                         Loop
 
                         wshNetwork.MapNetworkDrive(Chr(searchChar) & ":", tmplw)
@@ -335,7 +335,7 @@ Partial Public Class frm_Archivieren
             If Len(currLW) <= 2 Then
                 ' The first line of Folder.lst is the root: DiskID & ":\", then the letter or
                 ' share and the label between "¦¦" markers.
-                Liste_OrdnerEndgueltig.Add(currDiskID & ":\" & "¦¦(" & Left(currLW, 1) & ":) " & Bez & "¦¦")
+                Liste_OrdnerEndgueltig.Add(currDiskID & ":\" & "¦¦(" & Strings.Left(currLW, 1) & ":) " & Bez & "¦¦")
             Else
                 Liste_OrdnerEndgueltig.Add(currDiskID & ":\" & "¦¦(" & currLW & ") " & Bez & "¦¦")
             End If
@@ -502,7 +502,7 @@ Partial Public Class frm_Archivieren
             ' names.
             Dim istwzlw As Boolean = False
             Dim Wechselplattenlaufwerk As String = ""
-            If Left(currLW, 1) = "\" Then
+            If Strings.Left(currLW, 1) = "\" Then
                 Wechselplattenlaufwerk = Mid(currLW, 3, Len(currLW) - 3)
                 istwzlw = True
             End If
@@ -514,7 +514,7 @@ Partial Public Class frm_Archivieren
                 Dim Dateiname As String = GB_Helper.GBFF.FilenameOnly(Liste_Dateien(i2), False)
                 ' The first two characters are dropped from the folder, so a stored folder no
                 ' longer carries the drive letter and colon.
-                If Len(Ordnername) > 2 Then Ordnername = Right(Ordnername, Len(Ordnername) - 2)
+                If Len(Ordnername) > 2 Then Ordnername = Strings.Right(Ordnername, Len(Ordnername) - 2)
                 If istwzlw = True Then
                     Ordnername = Replace(Ordnername, Wechselplattenlaufwerk, "")
                 End If
@@ -800,7 +800,7 @@ Partial Public Class frm_Archivieren
 
         If fold <> "" Then
             If Directory.Exists(fold) = True Then
-                If LCase(Left(fold, Len(GB_Helper.SessionTemp))) = LCase(GB_Helper.SessionTemp) And LCase(fold) <> LCase(GB_Helper.SessionTemp) Then
+                If LCase(Strings.Left(fold, Len(GB_Helper.SessionTemp))) = LCase(GB_Helper.SessionTemp) And LCase(fold) <> LCase(GB_Helper.SessionTemp) Then
 
                     WP.OrdnerLoeschen_imHintergrund(fold)
 
@@ -844,7 +844,7 @@ Partial Public Class frm_Archivieren
 
             For i As Integer = 0 To UBound(files)
 
-                If LCase(Right(files(i), 7)) = "_16.png" Or LCase(Right(files(i), 7)) = "_32.png" Or LCase(Right(files(i), 12)) = "progress.nfo" Or LCase(Right(files(i), 4)) = ".lst" Then Continue For
+                If LCase(Strings.Right(files(i), 7)) = "_16.png" Or LCase(Strings.Right(files(i), 7)) = "_32.png" Or LCase(Strings.Right(files(i), 12)) = "progress.nfo" Or LCase(Strings.Right(files(i), 4)) = ".lst" Then Continue For
 
                 Dim df As New Xceed.FileSystem.DiskFile(files(i))
 

@@ -5,7 +5,6 @@ Imports System.Data.OleDb
 Imports System.Runtime.InteropServices
 Imports System.Drawing.Imaging
 Imports System.Drawing.Bitmap
-Imports Interop
 Imports System.Management
 Imports System.Web.Services
 Imports System.Net.Sockets

@@ -32,7 +32,7 @@ Partial Public Class frm_Archivieren
         ' The 30000-character cap applies before encoding, so the result can be longer. A single
         ' tab, for example, grows from one character to four ("<#9>").
         If Len(RC) > 30000 Then
-            RC = Left(RC, 30000)
+            RC = Strings.Left(RC, 30000)
         End If
 
         Dim CI As Double
@@ -103,7 +103,7 @@ Partial Public Class frm_Archivieren
                 Dim zce As Integer = InStr(doch, RC, ">")
 
                 If zce = 0 Then
-                    RC = Left(RC, doch - 1)
+                    RC = Strings.Left(RC, doch - 1)
                 End If
             End If
         End If
@@ -117,7 +117,7 @@ Partial Public Class frm_Archivieren
     Private Function Remove_Sonderzeichen4(ByVal Text As String, Optional ByVal LeerzeichenErhalten As Boolean = True, Optional ByVal MaxTextLaenge As Integer = 0, Optional ByVal NurFehlerAbfangen As Boolean = False) As String
         Dim RC As String = Text
         If Len(RC) > 30000 Then
-            RC = Left(RC, 30000)
+            RC = Strings.Left(RC, 30000)
         End If
 
         Dim CI As Double
@@ -170,7 +170,7 @@ Partial Public Class frm_Archivieren
                 Dim zce As Integer = InStr(doch, RC, ">")
 
                 If zce = 0 Then
-                    RC = Left(RC, doch - 1)
+                    RC = Strings.Left(RC, doch - 1)
                 End If
             End If
         End If
@@ -184,7 +184,7 @@ Partial Public Class frm_Archivieren
     Private Function Remove_Sonderzeichen5(ByVal Text As String, Optional ByVal LeerzeichenErhalten As Boolean = True, Optional ByVal MaxTextLaenge As Integer = 0, Optional ByVal NurFehlerAbfangen As Boolean = False) As String
         Dim RC As String = Text
         If Len(RC) > 30000 Then
-            RC = Left(RC, 30000)
+            RC = Strings.Left(RC, 30000)
         End If
 
         Dim CI As Double
@@ -237,7 +237,7 @@ Partial Public Class frm_Archivieren
                 Dim zce As Integer = InStr(doch, RC, ">")
 
                 If zce = 0 Then
-                    RC = Left(RC, doch - 1)
+                    RC = Strings.Left(RC, doch - 1)
                 End If
             End If
         End If
@@ -250,7 +250,7 @@ Partial Public Class frm_Archivieren
     Private Function Remove_Sonderzeichen6(ByVal Text As String, Optional ByVal LeerzeichenErhalten As Boolean = True, Optional ByVal MaxTextLaenge As Integer = 0, Optional ByVal NurFehlerAbfangen As Boolean = False) As String
         Dim RC As String = Text
         If Len(RC) > 30000 Then
-            RC = Left(RC, 30000)
+            RC = Strings.Left(RC, 30000)
         End If
 
         Dim CI As Double
@@ -302,7 +302,7 @@ Partial Public Class frm_Archivieren
                 Dim zce As Integer = InStr(doch, RC, ">")
 
                 If zce = 0 Then
-                    RC = Left(RC, doch - 1)
+                    RC = Strings.Left(RC, doch - 1)
                 End If
             End If
         End If
@@ -315,7 +315,7 @@ Partial Public Class frm_Archivieren
     Private Function Remove_Sonderzeichen7(ByVal Text As String, Optional ByVal LeerzeichenErhalten As Boolean = True, Optional ByVal MaxTextLaenge As Integer = 0, Optional ByVal NurFehlerAbfangen As Boolean = False) As String
         Dim RC As String = Text
         If Len(RC) > 30000 Then
-            RC = Left(RC, 30000)
+            RC = Strings.Left(RC, 30000)
         End If
 
         Dim CI As Double
@@ -367,7 +367,7 @@ Partial Public Class frm_Archivieren
                 Dim zce As Integer = InStr(doch, RC, ">")
 
                 If zce = 0 Then
-                    RC = Left(RC, doch - 1)
+                    RC = Strings.Left(RC, doch - 1)
                 End If
             End If
         End If
@@ -397,8 +397,8 @@ Partial Public Class frm_Archivieren
                 If zce > 0 Then
                     dr = Mid(T, doch, zce - doch + 1)
                     ' These two steps strip ">" and "<#", so "<#13>" becomes "13".
-                    dr = Left(dr, Len(dr) - 1)
-                    dr = Right(dr, Len(dr) - 2)
+                    dr = Strings.Left(dr, Len(dr) - 1)
+                    dr = Strings.Right(dr, Len(dr) - 2)
                     ' Val returns 0 for text that is not numeric, so a token like "<#x>" becomes a
                     ' null character.
                     ASC = Val(dr)

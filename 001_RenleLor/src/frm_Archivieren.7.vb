@@ -263,7 +263,7 @@ Partial Public Class frm_Archivieren
                ZipOrdnerUmsetzen = True
                tmr_Info_ZippEntpacken.Enabled = True
 
-               Dim unzippen As New System.Threading.Thread(AddressOf ZippIn_W_Ordner_Umwandeln)
+               Dim unzippen As New System.Threading.Thread(AddressOf ZippDateien_integrieren)
                With unzippen
                   .IsBackground = True
                   .Priority = curr_Arch_Prio

@@ -245,7 +245,7 @@ nxti:
             If SuchPos > 0 Then
                 SuchPos2 = InStr(SuchPos, Remove_Sonderzeichen, ">")
                 If SuchPos2 = 0 Then
-                    Remove_Sonderzeichen = Left(Remove_Sonderzeichen, SuchPos - 1)
+                    Remove_Sonderzeichen = Strings.Left(Remove_Sonderzeichen, SuchPos - 1)
                 End If
             End If
         End If
@@ -276,8 +276,8 @@ nxti:
                 If Pos2 > 0 Then
                     'Zahlenausschnitt überprüfen
                     Integerasstring = Mid(NewText, Pos1, Pos2 - Pos1 + 1)
-                    Integerasstring = Left(Integerasstring, Len(Integerasstring) - 1)
-                    Integerasstring = Right(Integerasstring, Len(Integerasstring) - 2)
+                    Integerasstring = Strings.Left(Integerasstring, Len(Integerasstring) - 1)
+                    Integerasstring = Strings.Right(Integerasstring, Len(Integerasstring) - 2)
                     ' Val reads a non-numeric token as 0, so such a token turns into Chr(0).
                     Integerwert = Val(Integerasstring)
 

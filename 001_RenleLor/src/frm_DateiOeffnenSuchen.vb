@@ -33,7 +33,7 @@ Public Class frm_DateiOeffnenSuchen
         Dim d As System.IO.DriveInfo
         Dim L1 As String
         For Each d In My.Computer.FileSystem.Drives
-            L1 = UCase(Left(d.RootDirectory.FullName.ToString, 2))
+            L1 = UCase(Strings.Left(d.RootDirectory.FullName.ToString, 2))
             ' Drives A: and B: are skipped on the first pass only; a search started with btn_OK
             ' includes them.
             If (L1 = "A:" Or L1 = "B:") And Me.ErstSuche Then L1 = ""

@@ -256,7 +256,7 @@ Partial Public Class frm_DruckExport
 
                 ' Only the last characters, as many as the extension has, are compared, ignoring
                 ' case. For example, "Liste.XLSX" is kept and "Liste" becomes "Liste.xlsx".
-                If LCase(Right(FName, Len(.DefaultExt))) <> LCase(.DefaultExt) Then
+                If LCase(Strings.Right(FName, Len(.DefaultExt))) <> LCase(.DefaultExt) Then
                     FName &= "." & .DefaultExt
                 End If
 
@@ -358,7 +358,7 @@ Partial Public Class frm_DruckExport
 
                 Dim FName As String = .FileName
 
-                If LCase(Right(FName, Len(.DefaultExt))) <> LCase(.DefaultExt) Then
+                If LCase(Strings.Right(FName, Len(.DefaultExt))) <> LCase(.DefaultExt) Then
                     FName &= "." & .DefaultExt
                 End If
 

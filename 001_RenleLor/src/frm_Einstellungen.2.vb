@@ -354,7 +354,7 @@ Partial Public Class frm_Einstellungen
 
                 If i = 0 Then
                     'nicht korrekt, abschneiden
-                    t = Left(t, tt - 1)
+                    t = Strings.Left(t, tt - 1)
                 End If
             End If
         End If
@@ -389,8 +389,8 @@ Partial Public Class frm_Einstellungen
                 ' The slice runs from "<#" to ">", then the ">" and the leading "<#" are dropped.
                 ' For "<#39>" this leaves "39", which Val turns into 39.
                 strNummer = Mid(tReturn, a, b - a + 1)
-                strNummer = Left(strNummer, Len(strNummer) - 1)
-                strNummer = Right(strNummer, Len(strNummer) - 2)
+                strNummer = Strings.Left(strNummer, Len(strNummer) - 1)
+                strNummer = Strings.Right(strNummer, Len(strNummer) - 2)
 
                 i = Val(strNummer)
                 tReturn = Replace(tReturn, "<#" & strNummer & ">", Chr(i))

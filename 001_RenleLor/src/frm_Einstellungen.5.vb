@@ -62,7 +62,7 @@ Partial Public Class frm_Einstellungen
 
         GBFF.MakeDir(ZielOrdner)
         RootDir = Folders.TempFolder
-        If Right(RootDir, 1) <> "\" Then RootDir = RootDir & "\"
+        If Strings.Right(RootDir, 1) <> "\" Then RootDir = RootDir & "\"
         GBFF.MakeDir(RootDir)
 
         ' The stale copy is removed first because File.Copy without overwrite throws when the
@@ -265,10 +265,10 @@ Partial Public Class frm_Einstellungen
 
             ' Both folder paths are given a trailing backslash so the comparison below is not
             ' tripped by it alone.
-            If Right(GlobalSettings.Ordner_Datenbank, 1) <> "\" Then GlobalSettings.Ordner_Datenbank = GlobalSettings.Ordner_Datenbank & "\"
+            If Strings.Right(GlobalSettings.Ordner_Datenbank, 1) <> "\" Then GlobalSettings.Ordner_Datenbank = GlobalSettings.Ordner_Datenbank & "\"
             Dim tmp_DBDatei As String = .FileName
             Dim tmp_OrdnerListe As String = GBFF.FolderNameFromFilename(tmp_DBDatei)
-            If Right(tmp_OrdnerListe, 1) <> "\" Then tmp_OrdnerListe = tmp_OrdnerListe & "\"
+            If Strings.Right(tmp_OrdnerListe, 1) <> "\" Then tmp_OrdnerListe = tmp_OrdnerListe & "\"
 
             ' Compared trimmed and case-insensitive. Choosing the current folder again does
             ' nothing and shows no message.

@@ -72,7 +72,7 @@ Public Class frm_Restore
 
         Dim Dest As String = Folders.TempFolder
         ' A trailing backslash is needed because file names are appended directly.
-        If Right(Dest, 1) <> "\" Then Dest &= "\"
+        If Strings.Right(Dest, 1) <> "\" Then Dest &= "\"
 
         Dim DB_Gefunden As Boolean = False
 

@@ -178,7 +178,7 @@ Partial Public Class frm_SucheErweitert
             ' DNo1," after Trim and then "DiskBezeichnung, DNo1". With no box checked the string
             ' stays empty and no query is built.
             SpaltenString = Trim(SpaltenString)
-            If Right(SpaltenString, 1) = "," Then SpaltenString = Trim(Left(SpaltenString, Len(SpaltenString) - 1))
+            If Strings.Right(SpaltenString, 1) = "," Then SpaltenString = Trim(Strings.Left(SpaltenString, Len(SpaltenString) - 1))
 
             If Not (SpaltenString = "") Then DisknameSuchString = GBDB.ParseToSQLstring(txt_Benutzersuche.Text, "DiskList", SpaltenString, chk_Suchen_GanzesWort.Checked, "*", True)
         End If
@@ -351,7 +351,7 @@ Partial Public Class frm_SucheErweitert
             If chk_Suchen_Spalte_Titel.Checked = True Then SpaltenString &= "ACTitle, "
             If chk_Suchen_Spalte_Notizen.Checked = True Then SpaltenString &= "Notiz, "
             SpaltenString = Trim(SpaltenString)
-            If Right(SpaltenString, 1) = "," Then SpaltenString = Trim(Left(SpaltenString, Len(SpaltenString) - 1))
+            If Strings.Right(SpaltenString, 1) = "," Then SpaltenString = Trim(Strings.Left(SpaltenString, Len(SpaltenString) - 1))
 
             If Not (SpaltenString = "") Then SearchstringD = GBDB.ParseToSQLstring(txt_Benutzersuche.Text, "DiskFiles", SpaltenString, chk_Suchen_GanzesWort.Checked, "*", True)
 
@@ -415,7 +415,7 @@ Partial Public Class frm_SucheErweitert
                                     Dim DiskIDaufFolderarray As String = DiskIDs(DiskIDX)
 
                                     'Trefferfolder erstellen, wenn noch nicht gemacht und einsortieren
-                                    Dim Y_Trefferfolder As String = Right(LstSplit(0), Len(LstSplit(0)) - Len(DiskIDaufFolderarray) - 1)
+                                    Dim Y_Trefferfolder As String = Strings.Right(LstSplit(0), Len(LstSplit(0)) - Len(DiskIDaufFolderarray) - 1)
                                     Dim Y_TrefferfolderID3Timestamp As DateTime = Now
 
                                     Try
@@ -480,7 +480,7 @@ Partial Public Class frm_SucheErweitert
                                                 ' shorter than five characters always count as plain
                                                 ' folders.
                                                 If Len(Y_Trefferfolder) >= 5 Then
-                                                    Select Case Right(LCase(Trim(Y_Trefferfolder)), 5)
+                                                    Select Case Strings.Right(LCase(Trim(Y_Trefferfolder)), 5)
                                                         Case ".zip\"
                                                             .Cells(3).Text = LangTxt(823) : .Cells(1).Images.Image = My.Resources.Winzip1_16
                                                         Case ".rar\"
@@ -662,7 +662,7 @@ Partial Public Class frm_SucheErweitert
                                             .Cells(1).Text = DateiOrdner : .Cells(1).Images.Image = My.Resources.Closed_Folder_16
 
                                             If Len(DateiOrdner) >= 5 Then
-                                                Select Case Right(LCase(Trim(DateiOrdner)), 5)
+                                                Select Case Strings.Right(LCase(Trim(DateiOrdner)), 5)
                                                     Case ".zip\"
                                                         .Cells(3).Text = LangTxt(823) : .Cells(1).Images.Image = My.Resources.Winzip1_16
                                                     Case ".rar\"

@@ -118,8 +118,8 @@ Partial Public Class frm_SucheErweitert
                                     ' Node names are the disc ID joined directly to the path. The
                                     ' leading backslash is dropped so that disc "D12" and
                                     ' "\Music\Rock" give "D12Music\Rock".
-                                    If Left(tmpInfo(1), 1) = "\" Then
-                                        tmpInfo(1) = Right(tmpInfo(1), Len(tmpInfo(1)) - 1)
+                                    If Strings.Left(tmpInfo(1), 1) = "\" Then
+                                        tmpInfo(1) = Strings.Right(tmpInfo(1), Len(tmpInfo(1)) - 1)
                                     End If
                                     tmpAppl = vDiskID & tmpInfo(1)
                                     frmMain.Tree_Datentraeger.SelectedNode = frmMain.Tree_Datentraeger.FindNodeByName(tmpAppl)
@@ -133,8 +133,8 @@ Partial Public Class frm_SucheErweitert
 
 
                                 Case "File"
-                                    If Left(tmpInfo(1), 1) = "\" Then
-                                        tmpInfo(1) = Right(tmpInfo(1), Len(tmpInfo(1)) - 1)
+                                    If Strings.Left(tmpInfo(1), 1) = "\" Then
+                                        tmpInfo(1) = Strings.Right(tmpInfo(1), Len(tmpInfo(1)) - 1)
                                     End If
                                     tmpNsetFile = vDiskID & tmpInfo(1)
                                     frmMain.Tree_Datentraeger.SelectedNode = frmMain.Tree_Datentraeger.FindNodeByName(tmpNsetFile)
