@@ -4,7 +4,15 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build RenleLor.slnx -c Release
 bin="$PWD/001_RenleLor/src/bin/Release/net48"
-[ -e "$bin/libshell32.so" ] || bin="$PWD/002_ICext/src/bin/Release/net48"
+
+# The stand-ins for the servers the program calls, on 127.0.0.1 (README.md, "Servers").
+data=$(mktemp -d)
+mono stubs/Services/bin/Release/net48/Services.exe 8731 "$data/reports" & services=$!
+mono stubs/Mail/bin/Release/net48/Mail.exe 2525 "$data/mail" & mail=$!
+mono stubs/CDDB/bin/Release/net48/CDDB.exe 8880 & cddb=$!
+trap 'kill $services $mail $cddb 2>/dev/null || true' EXIT
+export RENLELOR_TEST_SERVERDATA="$data"
+
 # Mono: Windows paths (MONO_IOMAP), the native shell stand-in (stubs/WinShell) and a display for the forms.
 MONO_IOMAP=all LD_LIBRARY_PATH="$bin" LD_PRELOAD="$bin/libshell32.so" \
   xvfb-run -a dotnet test RenleLor.slnx -c Release --no-build

@@ -8,6 +8,17 @@ Namespace My
     Partial Friend Class MyApplication
 
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As StartupEventArgs) Handles Me.Startup
+            Start = SplashScreen
+            Vorbereiten()
+            ' frmMain's tmr_Load goes on with the start once the main window is on the screen.
+            AddHandler Global.RenleLor.frmMain.Shown, Sub() MainBlended = True
+        End Sub
+
+        ''' <summary>
+        ''' The work before the main window opens; GlobaleEinstellungen names another settings file than
+        ''' the machine's (WP.Load_Global_Settings).
+        ''' </summary>
+        Friend Shared Sub Vorbereiten(Optional ByVal GlobaleEinstellungen As String = "")
             ' The database moved or restored while it was open is put in place now; old folders go.
             MoveDone = NachholenKopieren("MoveDB")
             RestoreDone = NachholenKopieren("Restore")
@@ -16,7 +27,7 @@ Namespace My
             Next
             GBReg.WriteString(HKey.HKCU, RegCu, "RemoveFolder", "")
 
-            GlobalSettings = WP.Load_Global_Settings()
+            GlobalSettings = WP.Load_Global_Settings(GlobaleEinstellungen)
             If GlobalSettings.Ordner_Datenbank = "" Then GlobalSettings.Ordner_Datenbank = Folders.Local_Machine.CommonAppData & "DordaVia\" & GBFF.ErstellDateiname(Product.Name, 30, False) & "\Datenbank\"
             WP.GlobalSetInGrenzen()
             GBFF.MakeDir(GlobalSettings.Ordner_Datenbank)
@@ -39,17 +50,13 @@ Namespace My
             CUsettings = WP.Load_CU_Settings()
             If CUsettings.FMain.Bounds.IsEmpty Then WP.SetzeGrundeinstellungen(False)
             WP.DBLogin()
-            Start = SplashScreen
             WP.NetzwerkCheck_ZugriffComputer()
-
-            ' frmMain's tmr_Load goes on with the start once the main window is on the screen.
-            AddHandler Global.RenleLor.frmMain.Shown, Sub() MainBlended = True
         End Sub
 
         ''' <summary>
         ''' Carries out a copy that the last run left as "source|target" under Name, and clears it.
         ''' </summary>
-        Private Function NachholenKopieren(ByVal Name As String) As Boolean
+        Private Shared Function NachholenKopieren(ByVal Name As String) As Boolean
             Dim Teile() As String = Split(GBReg.ReadString(HKey.HKCU, RegCu, Name, ""), "|")
             If UBound(Teile) <> 1 Then Return False
             GBReg.WriteString(HKey.HKCU, RegCu, Name, "")
@@ -65,7 +72,7 @@ Namespace My
         ''' <summary>
         ''' Runs the statements of a schema file (Schema\, beside the program) on a database.
         ''' </summary>
-        Private Sub SchemaAusfuehren(ByVal Schema As String, ByVal Verbindung As String)
+        Private Shared Sub SchemaAusfuehren(ByVal Schema As String, ByVal Verbindung As String)
             Dim Conn As New OleDb.OleDbConnection(Verbindung)
             Conn.Open()
             For Each Befehl As String In Split(IO.File.ReadAllText(Arbeitspfad & "Schema\" & Schema), ";")
@@ -78,7 +85,7 @@ Namespace My
         ''' Tools1.cto holds Disk.dscdb, the empty database that each archived disc's database is copied
         ''' from; it is made from Schema\Disk.sql where it is missing.
         ''' </summary>
-        Private Sub VorlageAnlegen()
+        Private Shared Sub VorlageAnlegen()
             If IO.File.Exists(Arbeitspfad & "Tools1.cto") Then Exit Sub
             Dim Vorlage As String = SessionTemp & "Disk.dscdb"
             GBFF.DeleteFile(Vorlage, False, False)
