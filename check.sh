@@ -11,7 +11,7 @@ mono stubs/Services/bin/Release/net48/Services.exe 8731 "$data/reports" & servic
 mono stubs/Mail/bin/Release/net48/Mail.exe 2525 "$data/mail" & mail=$!
 mono stubs/CDDB/bin/Release/net48/CDDB.exe 8880 & cddb=$!
 trap 'kill $services $mail $cddb 2>/dev/null || true' EXIT
-export RENLELOR_TEST_SERVERDATA="$data"
+export RENLELOR_TEST_SERVERDATA="$data" MONO_REGISTRY_PATH="$data/registry"
 
 # Mono: Windows paths (MONO_IOMAP), the native shell stand-in (stubs/WinShell) and a display for the forms.
 MONO_IOMAP=all LD_LIBRARY_PATH="$bin" LD_PRELOAD="$bin/libshell32.so" \
