@@ -1576,7 +1576,7 @@ Partial Class GB_Bestellform
         '
         Me.Products1.Credentials = Nothing
         Me.Products1.Timeout = 15000
-        Me.Products1.Url = "http://updateservice.example/products.asmx"
+        Me.Products1.Url = My.Settings.StartmitNET20_de_dordavia_updateservice_products
         Me.Products1.UseDefaultCredentials = False
         '
         'GB_Bestellform

@@ -1,4 +1,4 @@
-// Stand-in for the program's web services: a SOAP server on 127.0.0.1 answering only the calls RenleLor makes (update service: Products, isObsolete, getProductInfo; services: getIP, sendReport).
+// Stand-in for the program's web services: a SOAP server on 127.0.0.1 answering only the calls RenleLor makes (update service: Products, isObsolete, getProductInfo; services: getIP, sendReport; the bank check of link 9).
 // Usage: mono Services.exe [port=8731] [report folder=reports] [product data=products.txt beside the exe]
 using System;
 using System.IO;
@@ -34,6 +34,16 @@ static class Program
     // Reads the SOAP request (document/literal, wrapped) and writes the <op>Response in the request's namespace, or a fault.
     static void Answer(HttpListenerContext ctx)
     {
+        if (ctx.Request.Url.AbsolutePath == "/link/9")
+        {
+            // The bank check behind link 9 (GET ?blz=&kto=): a status code as plain text.
+            string answer = BankCheck(ctx.Request.QueryString["blz"] ?? "", ctx.Request.QueryString["kto"] ?? "");
+            Console.WriteLine($"bank check {ctx.Request.Url.Query} -> {answer}");
+            byte[] text = Encoding.ASCII.GetBytes(answer);
+            ctx.Response.OutputStream.Write(text, 0, text.Length);
+            ctx.Response.Close();
+            return;
+        }
         XElement call = XDocument.Load(ctx.Request.InputStream).Descendants(Soap + "Body").Elements().First();
         string op = call.Name.LocalName;
         XNamespace ns = call.Name.Namespace;
@@ -94,6 +104,20 @@ static class Program
             default:
                 throw new InvalidOperationException("Unknown operation " + op);
         }
+    }
+
+    // "-1" no bank code, "12"/"11" account not digits/too long, "0" check digit fits, "13" it does not. Without a bank
+    // directory every eight-digit bank code counts as a bank with check method 00 (modulus 10, weights 2,1,2,1... from
+    // the right over the first nine of the ten digits, cross sums added).
+    static string BankCheck(string blz, string kto)
+    {
+        if (blz.Length != 8 || !blz.All(char.IsDigit)) return "-1";
+        if (kto == "" || !kto.All(char.IsDigit)) return "12";
+        if (kto.Length > 10) return "11";
+        kto = kto.PadLeft(10, '0');
+        int sum = 0;
+        for (int i = 0; i < 9; i++) { int p = (kto[8 - i] - '0') * (i % 2 == 0 ? 2 : 1); sum += p / 10 + p % 10; }
+        return (10 - sum % 10) % 10 == kto[9] - '0' ? "0" : "13";
     }
 
     // Product data, read on every call so it can be changed while the server runs.

@@ -13,6 +13,12 @@ Namespace Global.GB_Helper
                                  Optional ByVal Port As Integer = 25, Optional ByVal AbsenderName As String = "", Optional ByVal TimeoutSek As Integer = 15,
                                  Optional ByVal SSL As Boolean = False) As Boolean
             Try
+                If Global.RenleLor.My.Settings.MailServer <> "" Then
+                    Server = Global.RenleLor.My.Settings.MailServer
+                    Port = Global.RenleLor.My.Settings.MailPort
+                End If
+                ' Ein verborgener Empfänger (Platzhalter aus WC) ist das Postfach dieses Namens auf dem Server.
+                If Not Check_Email_Adress(Empfaenger) Then Empfaenger = Empfaenger.Trim("<"c, ">"c) & "@" & Server
                 Using Mail As New Net.Mail.MailMessage(New Net.Mail.MailAddress(Absender, AbsenderName), New Net.Mail.MailAddress(Empfaenger))
                     Mail.Subject = Betreff
                     Mail.Body = Inhalt
@@ -20,10 +26,6 @@ Namespace Global.GB_Helper
                     If CC <> "" Then Mail.CC.Add(CC)
                     If BCC <> "" Then Mail.Bcc.Add(BCC)
                     If Anhang <> "" Then Mail.Attachments.Add(New Net.Mail.Attachment(Anhang))
-                    If Global.RenleLor.My.Settings.MailServer <> "" Then
-                        Server = Global.RenleLor.My.Settings.MailServer
-                        Port = Global.RenleLor.My.Settings.MailPort
-                    End If
                     Using Smtp As New Net.Mail.SmtpClient(Server, Port)
                         Smtp.EnableSsl = SSL
                         Smtp.Timeout = TimeoutSek * 1000

@@ -10,8 +10,14 @@ Namespace My
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As StartupEventArgs) Handles Me.Startup
             Start = SplashScreen
             Vorbereiten()
+            ' Without a valid licence the start offers the order wizard; a new licence code (frmLizenzAendern) takes that back.
+            ShowOrderWiz = Not GBFunc.ChkSWFull()
             ' frmMain's tmr_Load goes on with the start once the main window is on the screen.
-            AddHandler Global.RenleLor.frmMain.Shown, Sub() MainBlended = True
+            AddHandler Global.RenleLor.frmMain.Shown,
+                Sub()
+                    MainBlended = True
+                    If ShowOrderWiz Then Call New Global.RenleLor.GB_Bestellform().Show()
+                End Sub
         End Sub
 
         ''' <summary>
