@@ -398,7 +398,7 @@ namespace DevComponents.AdvTree
                 {
                     if (c >= Columns.Count) break;
                     cx = c == 0 ? tx : ColLeft(c) - sx + 2;
-                    cw = ColLeft(c + 1) - sx - 2 - cx;
+                    cw = ColLeft(n.Cells.Count == 1 ? Columns.Count : c + 1) - sx - 2 - cx;   // a node of one cell spans the columns
                 }
                 var cs = CellStyle(n, cell);
                 var color = Pick(cs?.TextColor ?? Color.Empty, st?.TextColor ?? Color.Empty, nodeStyle?.TextColor ?? Color.Empty, ForeColor);

@@ -71,6 +71,7 @@ namespace DevComponents.DotNetBar
     public class ContextMenuBar : Control, ISupportInitialize, IItemHost
     {
         readonly SubItemsCollection items = new SubItemsCollection(e => { });
+        public ContextMenuBar() { Visible = false; }
         SubItemsCollection[] IItemHost.ItemLists => new[] { items };
         public SubItemsCollection Items => items;
         public bool Stretch { get; set; }

@@ -55,7 +55,17 @@ namespace DevComponents.DotNetBar
             ShowFor(target, c != null && PositionBelowControl ? c.PointToScreen(new Point(0, c.Height)) : Cursor.Position);
         }
 
-        public void HideTooltip() { shown?.Dispose(); shown = null; }
+        public void HideTooltip() { shown?.Dispose(); shown = null; away?.Dispose(); away = null; }
+
+        // A tooltip shown for a control away from the mouse (a tree node's, on the status bar) goes when the mouse moves on.
+        Timer away;
+        void HideWhenMouseMoves()
+        {
+            var at = Cursor.Position;
+            away = new Timer { Interval = 200 };
+            away.Tick += (s, e) => { if (Math.Abs(Cursor.Position.X - at.X) + Math.Abs(Cursor.Position.Y - at.Y) > 16) HideTooltip(); };
+            away.Start();
+        }
 
         void OnHover(object sender, EventArgs e) => ShowTooltip(sender);
         void OnLeave(object sender, EventArgs e) => HideTooltip();
@@ -72,6 +82,7 @@ namespace DevComponents.DotNetBar
             shown.Items.Add(new ToolStripLabel(Markup.Plain(info.BodyText, null), info.BodyImage) { ImageScaling = ToolStripItemImageScaling.None, TextAlign = ContentAlignment.TopLeft });
             if (info.FooterVisible && !string.IsNullOrEmpty(info.FooterText)) { shown.Items.Add(new ToolStripSeparator()); shown.Items.Add(new ToolStripLabel(Markup.Plain(info.FooterText, null))); }
             shown.Show(screen + new Size(0, 18));
+            if (target is Control c && !c.ClientRectangle.Contains(c.PointToClient(Cursor.Position))) HideWhenMouseMoves();
         }
 
         protected override void Dispose(bool disposing) { if (disposing) HideTooltip(); base.Dispose(disposing); }

@@ -31,7 +31,7 @@ Namespace My
             If GlobalSettings.Ordner_Datenbank = "" Then GlobalSettings.Ordner_Datenbank = Folders.Local_Machine.CommonAppData & "DordaVia\" & GBFF.ErstellDateiname(Product.Name, 30, False) & "\Datenbank\"
             WP.GlobalSetInGrenzen()
             GBFF.MakeDir(GlobalSettings.Ordner_Datenbank)
-            GBFF.MakeDir(CacheOrdner)
+            GBFF.MakeDir(CacheOrdner & "Ext\") ' the cache with its folder of file type icons, which the searches fill
 
             AppConnDefault.ConnServer = ""
             AppConnDefault.ConnServerTyp = ConSrv.Access
