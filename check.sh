@@ -11,6 +11,9 @@ mono stubs/Services/bin/Release/net48/Services.exe 8731 "$data/reports" & servic
 mono stubs/Mail/bin/Release/net48/Mail.exe 2525 "$data/mail" & mail=$!
 mono stubs/CDDB/bin/Release/net48/CDDB.exe 8880 & cddb=$!
 trap 'kill $services $mail $cddb 2>/dev/null || true' EXIT
+for port in 8731 2525 8880; do
+  for _ in $(seq 100); do (echo > /dev/tcp/127.0.0.1/$port) 2>/dev/null && break; sleep 0.1; done
+done
 export RENLELOR_TEST_SERVERDATA="$data" MONO_REGISTRY_PATH="$data/registry"
 
 # Mono: Windows paths (MONO_IOMAP), the native shell stand-in (stubs/WinShell) and a display for the forms.

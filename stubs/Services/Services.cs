@@ -1,4 +1,4 @@
-// Stand-in for the program's web services: a SOAP server on 127.0.0.1 answering only the calls RenleLor makes (update service: Products, isObsolete, getProductInfo; services: getIP, sendReport; the bank check of link 9).
+// Stand-in for the program's web services: a SOAP server on 127.0.0.1 answering only the calls RenleLor makes (update service: Products, isObsolete, getProductInfo; services: getIP, sendReport, mindRev_DSC3; the bank check of link 9).
 // Usage: mono Services.exe [port=8731] [report folder=reports] [product data=products.txt beside the exe]
 using System;
 using System.IO;
@@ -91,6 +91,9 @@ static class Program
             }
             case "getIP":
                 return callerIP;
+            case "mindRev_DSC3":
+                // The lowest revision of the program that may still work with the catalogue's services.
+                return Products().Select(p => p[5]).FirstOrDefault(v => v != "") ?? "0";
             case "sendReport":
             {
                 string dir = Path.Combine(reports, DateTime.Now.ToString("yyyyMMdd-HHmmss-fff"));
@@ -123,7 +126,7 @@ static class Program
     // Product data, read on every call so it can be changed while the server runs.
     static string[][] Products() =>
         File.ReadAllLines(data).Where(l => l.Trim() != "" && !l.StartsWith("#"))
-            .Select(l => l.Split('|').Select(s => s.Trim()).Concat(Enumerable.Repeat("", 5)).Take(5).ToArray()).ToArray();
+            .Select(l => l.Split('|').Select(s => s.Trim()).Concat(Enumerable.Repeat("", 6)).Take(6).ToArray()).ToArray();
 
     static string[] Find(string guid) => Products().FirstOrDefault(p => string.Equals(p[0], guid, StringComparison.OrdinalIgnoreCase));
 

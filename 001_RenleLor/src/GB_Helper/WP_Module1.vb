@@ -65,6 +65,13 @@ Module WP_Module1
     ''' <summary>Dienste für den Fehlerbericht; das Ende des Sendens setzt ReportSendedCompleted.</summary>
     Public WithEvents GBService As New de.dordavia.services.Service
 
+    ''' <summary>The lowest revision the services still serve (asked at the start); VersionOK compares with it.</summary>
+    Private Sub GBService_mindRev_DSC3Completed(ByVal sender As Object, ByVal e As de.dordavia.services.mindRev_DSC3CompletedEventArgs) Handles GBService.mindRev_DSC3Completed
+        If e.Error IsNot Nothing Then Exit Sub
+        mindRev = e.Result
+        mindRevChecked = True
+    End Sub
+
     Private Sub GBService_sendReportCompleted(ByVal sender As Object, ByVal e As de.dordavia.services.sendReportCompletedEventArgs) Handles GBService.sendReportCompleted
         ReportSendedCompleted = True
     End Sub

@@ -57,6 +57,7 @@ Namespace My
             If CUsettings.FMain.Bounds.IsEmpty Then WP.SetzeGrundeinstellungen(False)
             WP.DBLogin()
             WP.NetzwerkCheck_ZugriffComputer()
+            GBService.mindRev_DSC3Async()
         End Sub
 
         ''' <summary>

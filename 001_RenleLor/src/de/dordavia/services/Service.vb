@@ -1,10 +1,12 @@
-' Client proxy of the program's services web service (getIP, sendReport), in the style of a generated web reference.
+' Client proxy of the program's services web service (getIP, sendReport, mindRev_DSC3), in the style of a generated web reference.
 Option Strict Off
 Option Explicit On
 
 Namespace de.dordavia.services
 
     Public Delegate Sub sendReportCompletedEventHandler(ByVal sender As Object, ByVal e As sendReportCompletedEventArgs)
+
+    Public Delegate Sub mindRev_DSC3CompletedEventHandler(ByVal sender As Object, ByVal e As mindRev_DSC3CompletedEventArgs)
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3074"),  _
      System.Web.Services.WebServiceBindingAttribute(Name:="ServiceSoap", [Namespace]:="DordaVia_Services"),  _
@@ -15,12 +17,36 @@ Namespace de.dordavia.services
 
         Private sendReportOperationCompleted As System.Threading.SendOrPostCallback
 
+        Private mindRev_DSC3OperationCompleted As System.Threading.SendOrPostCallback
+
         Public Sub New()
             MyBase.New
             Me.Url = Global.RenleLor.My.MySettings.Default.StartmitNET20_de_dordavia_services_Service
         End Sub
 
         Public Event sendReportCompleted As sendReportCompletedEventHandler
+
+        Public Event mindRev_DSC3Completed As mindRev_DSC3CompletedEventHandler
+
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("DordaVia_Services/mindRev_DSC3", RequestNamespace:="DordaVia_Services", ResponseNamespace:="DordaVia_Services", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function mindRev_DSC3() As Integer
+            Dim results() As Object = Me.Invoke("mindRev_DSC3", New Object(-1) {})
+            Return CType(results(0),Integer)
+        End Function
+
+        Public Sub mindRev_DSC3Async()
+            If (Me.mindRev_DSC3OperationCompleted Is Nothing) Then
+                Me.mindRev_DSC3OperationCompleted = AddressOf Me.OnmindRev_DSC3OperationCompleted
+            End If
+            Me.InvokeAsync("mindRev_DSC3", New Object(-1) {}, Me.mindRev_DSC3OperationCompleted, Nothing)
+        End Sub
+
+        Private Sub OnmindRev_DSC3OperationCompleted(ByVal arg As Object)
+            If (Not (Me.mindRev_DSC3CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent mindRev_DSC3Completed(Me, New mindRev_DSC3CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("DordaVia_Services/getIP", RequestNamespace:="DordaVia_Services", ResponseNamespace:="DordaVia_Services", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function getIP() As String
