@@ -10,6 +10,9 @@ Namespace My
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As StartupEventArgs) Handles Me.Startup
             Start = SplashScreen
             Vorbereiten()
+            ' The cores and the priority chosen in the options, as frm_Einstellungen applies them.
+            Try : Process.GetCurrentProcess.ProcessorAffinity = New IntPtr(GlobalSettings.CPUCores) : Catch : End Try
+            Try : Process.GetCurrentProcess.PriorityClass = {ProcessPriorityClass.High, ProcessPriorityClass.Normal, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.RealTime}(GlobalSettings.ProzessPrioritaet) : Catch : End Try
             ' frmMain's tmr_Load goes on with the start once the main window is on the screen.
             AddHandler Global.RenleLor.frmMain.Shown, Sub() MainBlended = True
         End Sub
