@@ -292,8 +292,8 @@ Partial Public Class frm_Archivieren
                     arr.Add(UCase(strDrives(ilw)))
                 Next
                 ' Free drive letters are searched from Z (90) down to A (65). The share is mapped
-                ' to the first letter not returned by GetDrivesList, so DriveInfo can read its
-                ' label and sizes. The mapping is removed again once the tree is finished.
+                ' to the first letter not returned by GetDrivesList; DriveInfo reads its label
+                ' and sizes from the share's path. The mapping is removed again once the tree is finished.
                 Dim searchChar As Integer = 90
                 Dim searchadd As Integer = 0
                 Do
@@ -311,7 +311,7 @@ Partial Public Class frm_Archivieren
 
                         wshNetwork.MapNetworkDrive(Chr(searchChar) & ":", tmplw)
                         temp_netz_laufwerk = Chr(searchChar) & ":"
-                        laufwerk = New System.IO.DriveInfo(Chr(searchChar))
+                        laufwerk = New System.IO.DriveInfo(Replace(tmplw, "\", "/"))
                         Bez = ""
                         Try
                             Bez = laufwerk.VolumeLabel

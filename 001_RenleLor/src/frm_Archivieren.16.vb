@@ -182,7 +182,7 @@ Partial Public Class frm_Archivieren
         command.Connection = connection
         connection.Open()
 
-        di = New DriveInfo(currLW)
+        di = New DriveInfo(Replace(currLW, "\", "/"))
         volLabel = ""
         Try
             ' If reading the label fails, the label is stored empty.

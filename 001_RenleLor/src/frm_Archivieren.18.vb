@@ -442,9 +442,9 @@ Partial Public Class frm_Archivieren
                 .ShowNewFolderButton = False
 
                 If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                    Dim l_Unc As String = .SelectedPath
-                    ' Only UNC paths are accepted. A folder picked through a drive letter or a
-                    ' local path is rejected here.
+                    Dim l_Unc As String = Replace(Replace(.SelectedPath, "/", "\\", 1, 1), "/", "\")
+                    ' Only UNC paths are accepted; a Linux path /srv/share is the share \\srv\share. A
+                    ' folder picked through a drive letter is rejected here.
                     If Not Strings.Left(l_Unc, 2) = "\\" Then
                         GBFunc.GBmsg(LangTxt(1018), LangTxt(1019), GB_Functions.MsgboxImage.Critical, GB_Functions.GBMSGButton.OkOnly, 1, False, False, "", False, "", 30, False)
                         Exit Sub
@@ -454,10 +454,9 @@ Partial Public Class frm_Archivieren
                     ' least a server and a share are needed, so UBound must be 3 or more.
                     Dim parts() As String = Split(l_Unc, "\")
                     If UBound(parts) >= 3 Then
-                        ' Only the server and share are kept, and only the server name is
-                        ' upper-cased. Deeper folders picked in the browser are dropped, so the
-                        ' example gives "\\SRV\share\".
-                        Dim l_Servername As String = "\\" & UCase(parts(2)) & "\" & parts(3) & "\"
+                        ' Only the server and share are kept. Deeper folders picked in the browser
+                        ' are dropped, so the example gives "\\srv\share\".
+                        Dim l_Servername As String = "\\" & parts(2) & "\" & parts(3) & "\"
                         ' The share must be reachable before archiving starts. Otherwise an error
                         ' names the path that was tried.
                         If Directory.Exists(l_Servername) Then

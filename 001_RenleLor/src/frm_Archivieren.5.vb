@@ -145,7 +145,7 @@ Partial Public Class frm_Archivieren
 
             End If
 
-            If DI.RootDirectory.FullName.ToString.Length >= 2 Then
+            If DI.RootDirectory.FullName.ToString.Length > 0 Then
                 Try
                     ' Reduces the root "C:\" to "C:". This value becomes the button name and later
                     ' currLW.
@@ -516,6 +516,9 @@ Partial Public Class frm_Archivieren
                     ' Reached when the medium was removed or ejected after the list was built.
                     TabControl1.SelectedTab = Tab_NotReady
                 End If
+            ElseIf File.Exists(currLW & "Track01.cda") Then
+                ' A share with an audio CD's track files, as Windows shows them, is read as the CD.
+                AudioCD_Infos(currLW)
             Else
                 TabControl1.SelectedTab = Tab_Daten
                 img_Info_curr_Drive.Tag = "4"

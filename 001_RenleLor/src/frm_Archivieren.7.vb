@@ -324,8 +324,8 @@ Partial Public Class frm_Archivieren
          Exit Sub
       End If
       Try
-         Dim Files() As String = Directory.GetFiles(Root)
-         Dim Folders() As String = Directory.GetDirectories(Root)
+         Dim Files() As String = Eintraege(Root, Directory.GetFiles(Root))
+         Dim Folders() As String = Eintraege(Root, Directory.GetDirectories(Root))
          For i = 0 To UBound(Folders)
             ' Each path is kept only once in Liste_Ordner and Liste_Dateien, even when the same
             ' root is scanned again.

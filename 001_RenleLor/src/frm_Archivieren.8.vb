@@ -105,7 +105,7 @@ Partial Public Class frm_Archivieren
                                         If Not ArcZ Is Nothing And Not ZipStoped Then
                                             Dim ArcFiles() As Xceed.FileSystem.AbstractFile = ArcZ.GetFiles(True, "*.*")
                                             For z As Integer = 0 To UBound(ArcFiles)
-                                                UnzipperValue = CInt(z / UBound(ArcFiles) * 100)
+                                                UnzipperValue = CInt(z / (UBound(ArcFiles) + 1) * 100)
 
                                                 Dim ZielOrdner As String = OrdnerName & "\" & ArcFiles(z).ParentFolder.FullName
                                                 If Not IstUnterOrdner(OrdnerName, ZielOrdner) Then

@@ -45,9 +45,9 @@ Public Class frm_FreiNetzlaufwerk
 
         If UBound(Teile) >= 3 Then 'beabsichtigt  ist \\PC\C-Programme\, also UBound >= 3, weitere  \ ins Verzeichnis erlaubt
 
-            ' Only parts 2 and 3 are kept, so "\\pc\Musik\Alben" becomes "\\PC\Musik\"; deeper
+            ' Only parts 2 and 3 are kept, so "\\pc\Musik\Alben" becomes "\\pc\Musik\"; deeper
             ' folders are dropped.
-            ArchivierenFreiUNC = "\\" & UCase(Teile(2)) & "\" & Teile(3) & "\"
+            ArchivierenFreiUNC = "\\" & Teile(2) & "\" & Teile(3) & "\"
 
 
             ' Inputs stay disabled during the check because DoEvents below would otherwise let a
