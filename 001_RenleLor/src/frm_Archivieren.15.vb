@@ -830,7 +830,7 @@ Partial Public Class frm_Archivieren
             .DefaultCompressionLevel = DSC3Extended_CompressionLevel
             .DefaultCompressionMethod = DSC3Extended_CompressionMethod
             .DefaultEncryptionMethod = DSC3Extended_EncryptionMethod
-            .DefaultEncryptionPassword = "ENCRYPTION_PASSWORD"
+            .DefaultEncryptionPassword = "<ARCHIVE_PASSWORD>"
             .DefaultEncryptionStrength = 256
             .TempFolder = New Xceed.FileSystem.DiskFolder(GB_Helper.SessionTemp & "tmp\")
             If .Exists = False Then
@@ -896,7 +896,7 @@ Partial Public Class frm_Archivieren
                 .DefaultCompressionLevel = DSC3Extended_CompressionLevel
                 .DefaultCompressionMethod = DSC3Extended_CompressionMethod
                 .DefaultEncryptionMethod = DSC3Extended_EncryptionMethod
-                .DefaultEncryptionPassword = "ENCRYPTION_PASSWORD"
+                .DefaultEncryptionPassword = "<ARCHIVE_PASSWORD>"
                 .DefaultEncryptionStrength = 256
                 .TempFolder = New Xceed.FileSystem.DiskFolder(GB_Helper.SessionTemp & "tmp\")
                 If .Exists = False Then
@@ -933,7 +933,7 @@ Partial Public Class frm_Archivieren
             .DefaultCompressionLevel = DSC3Extended_CompressionLevel
             .DefaultCompressionMethod = DSC3Extended_CompressionMethod
             .DefaultEncryptionMethod = DSC3Extended_EncryptionMethod
-            .DefaultEncryptionPassword = "ENCRYPTION_PASSWORD"
+            .DefaultEncryptionPassword = "<ARCHIVE_PASSWORD>"
             .DefaultEncryptionStrength = 256
             .TempFolder = New Xceed.FileSystem.DiskFolder(GB_Helper.SessionTemp & "tmp\")
             If .Exists = False Then

@@ -270,7 +270,7 @@ Partial Public Class frm_Archivieren
             .DefaultCompressionLevel = DSC3Extended_CompressionLevel
             .DefaultCompressionMethod = DSC3Extended_CompressionMethod
             .DefaultEncryptionMethod = DSC3Extended_EncryptionMethod
-            .DefaultEncryptionPassword = "ARCHIVE_PASSWORD"
+            .DefaultEncryptionPassword = "<ARCHIVE_PASSWORD>"
             .DefaultEncryptionStrength = 256
             ' A missing archive is created first, so the icons can be added to it.
             If Not .Exists Then .Create()

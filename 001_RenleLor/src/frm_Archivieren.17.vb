@@ -269,7 +269,7 @@ Partial Public Class frm_Archivieren
                 .DefaultCompressionLevel = WP_Module1.DSC3Extended_CompressionLevel
                 .DefaultCompressionMethod = WP_Module1.DSC3Extended_CompressionMethod
                 .DefaultEncryptionMethod = WP_Module1.DSC3Extended_EncryptionMethod
-                .DefaultEncryptionPassword = "YOUR_ARCHIVE_PASSWORD"
+                .DefaultEncryptionPassword = "<ARCHIVE_PASSWORD>"
                 ' This is the key length in bits.
                 .DefaultEncryptionStrength = 256
                 .TempFolder = New DiskFolder(GB_Helper.SessionTemp + "tmp\")

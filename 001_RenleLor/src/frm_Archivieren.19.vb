@@ -5,18 +5,7 @@ Partial Public Class frm_Archivieren
 
     Private Sub frm_Archivieren_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         If Me.FontHeight < 14 Or Me.FontHeight > 16 Then GBFunc.SchriftGroesseAnpassen(Me)
-        tmr_Load.Enabled = True
-    End Sub
-
-    ''' <summary>
-    ''' The set-up that the rest of the form relies on, once the window is on the screen: the helper objects, the cover
-''' cache of audio CDs, the
-    ''' texts, the stock disc icons (cbo_DriveIcon 0 to 32, as cbo_DriveIcon_SelectedIndexChanged and
-    ''' Uebernahme_Daten number them), the categories, the saved bounds, the entry in the main window's list of
-    ''' open windows (FormClosing removes it) and the drive list.
-    ''' </summary>
-    Private Sub tmr_Load_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr_Load.Tick
-        tmr_Load.Enabled = False
+        ' The objects that FormClosing and the reading threads use.
         CleanUpDir = New ArrayList
         GBexi = New cls_getIcons
         AGenie = New AudioGenie2
@@ -24,6 +13,17 @@ Partial Public Class frm_Archivieren
         TXC2 = TextControl2
         mConn = New OleDb.OleDbConnection(oConnConStr)
         pConn = New OleDb.OleDbConnection(oConnConStr)
+        tmr_Load.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' The set-up that the rest of the form relies on, once the window is on the screen: the cover cache of audio CDs,
+    ''' the texts, the stock disc icons (cbo_DriveIcon 0 to 32, as cbo_DriveIcon_SelectedIndexChanged and
+    ''' Uebernahme_Daten number them), the categories, the saved bounds, the entry in the main window's list of open
+    ''' windows (FormClosing removes it) and the drive list.
+    ''' </summary>
+    Private Sub tmr_Load_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr_Load.Tick
+        tmr_Load.Enabled = False
         GBFF.MakeDir(CacheOrdner & "AudioCDs\")
         SetLangTexte()
         CreateSupertooltipps()

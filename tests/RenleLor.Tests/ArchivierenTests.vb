@@ -59,9 +59,13 @@ Public Class ArchivierenTests
         Assert.Equal({"Testarchiv|\\tmp\" & Quelle.Split("/"c)(2) & "\|" & KateID}, Zeilen("RenleLor_DB", "SELECT DiskBezeichnung, OrigDriveLetter, KateID FROM DiskList WHERE DiskID='" & DiskID & "'"))
         Assert.Equal({"\|Bericht.rtf|Hallo Word|1", "\|Bild.png|40|30|1", "\|Brief.txt|Hallo Archiv|1", "\|Lied.mp3|Testlied|Tester|128|0", "\Daten.zip\|Innen.txt|Im Zip|1", "\Unterordner\|Notiz.txt|Unten|1"},
                      Zeilen(DiskID, "SELECT Ordner, Dateiname, CASE Extens WHEN 'png' THEN PicW || '|' || PicH WHEN 'mp3' THEN ID3Title || '|' || ID3Artist || '|' || ID3Bitrate ELSE SuchIndex END, PrevExist FROM DiskFiles ORDER BY Ordner, Dateiname"))
-        For i As Integer = 1 To 3
-            Assert.True(File.Exists(GlobalSettings.Ordner_Datenbank & DiskID & ".DSC3extended" & i))
-        Next
+        ' The folder list and the previews, as the main window takes them from the disc's archives.
+        Dim Nmmr As String = Zeilen(DiskID, "SELECT Nmmr FROM DiskFiles WHERE Dateiname='Brief.txt'")(0)
+        WP.Entpacke_AusExtended(DiskID, "Folder.lst", 2)
+        WP.Entpacke_AusExtended(DiskID, Nmmr & ".txt", 3)
+        Assert.Contains(DiskID & ":\Daten.zip\", File.ReadAllText(CacheOrdner & "Media\" & DiskID & "\Folder.lst"))
+        Assert.Equal("Hallo Archiv", File.ReadAllText(CacheOrdner & "Media\" & DiskID & "\" & Nmmr & ".txt"))
+        Assert.True(File.Exists(GlobalSettings.Ordner_Datenbank & DiskID & ".DSC3extended1"))
     End Sub
 
     <Fact>
