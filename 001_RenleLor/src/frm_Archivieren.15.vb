@@ -293,7 +293,7 @@ Partial Public Class frm_Archivieren
                 Next
                 ' Free drive letters are searched from Z (90) down to A (65). The share is mapped
                 ' to the first letter not returned by GetDrivesList; DriveInfo reads its label
-                ' and sizes from the share's path. The mapping is removed again once the tree is finished.
+                ' and sizes from its path. The mapping is removed again once the tree is finished.
                 Dim searchChar As Integer = 90
                 Dim searchadd As Integer = 0
                 Do
