@@ -182,7 +182,7 @@ Partial Public Class frm_Archivieren
         command.Connection = connection
         connection.Open()
 
-        di = New DriveInfo(currLW)
+        di = New DriveInfo(Replace(currLW, "\", "/"))
         volLabel = ""
         Try
             ' If reading the label fails, the label is stored empty.
@@ -270,7 +270,7 @@ Partial Public Class frm_Archivieren
             .DefaultCompressionLevel = DSC3Extended_CompressionLevel
             .DefaultCompressionMethod = DSC3Extended_CompressionMethod
             .DefaultEncryptionMethod = DSC3Extended_EncryptionMethod
-            .DefaultEncryptionPassword = "ARCHIVE_PASSWORD"
+            .DefaultEncryptionPassword = "<ARCHIVE_PASSWORD>"
             .DefaultEncryptionStrength = 256
             ' A missing archive is created first, so the icons can be added to it.
             If Not .Exists Then .Create()
