@@ -21,6 +21,8 @@ Public Module Umgebung
     End Property
 
     Public Sub Starten()
+        ' xunit runs the tests on changing threads; the windows made in one test stay usable in the next.
+        Control.CheckForIllegalCrossThreadCalls = False
         If Bereit Then Return
         Directory.CreateDirectory(Ordner)
         Dim Einstellungen As New WP_Class1.GlobalSetting With {.Ordner_Datenbank = Ordner & "DB\"}
