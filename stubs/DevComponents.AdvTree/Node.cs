@@ -30,7 +30,8 @@ namespace DevComponents.AdvTree
         internal bool HasNodes => nodes != null && nodes.Count > 0;
         public string Text { get => Cells[0].Text; set => Cells[0].Text = value; }
         public string Name { get => name; set { name = value; Tree?.Restructured(); } }
-        public object Tag { get; set; }
+        object tag;
+        public object Tag { get => tag ?? TagString; set => tag = value; }   // RenleLor reads what it wrote to TagString through Tag
         public string TagString { get; set; } = "";
         public bool DragDropEnabled { get; set; } = true;
         public ButtonItem ContextMenu { get; set; }

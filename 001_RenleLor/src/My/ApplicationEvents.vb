@@ -32,6 +32,8 @@ Namespace My
             WP.GlobalSetInGrenzen()
             GBFF.MakeDir(GlobalSettings.Ordner_Datenbank)
             GBFF.MakeDir(CacheOrdner)
+            ' The file type icons of the file lists are kept here.
+            GBFF.MakeDir(CacheOrdner & "Ext\")
 
             AppConnDefault.ConnServer = ""
             AppConnDefault.ConnServerTyp = ConSrv.Access
