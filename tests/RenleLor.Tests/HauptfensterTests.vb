@@ -128,7 +128,7 @@ Public Class HauptfensterTests
         DiscWaehlen(Disc)
         Assert.Equal("Sicht", Hauptfenster.txt_Bezeichnung.Text)
         Assert.Equal("Regal", Hauptfenster.txt_Aufbewahrungsort.Text)
-        Assert.Equal({"Musik", "liesmich.txt"}, Zeilen())
+        Assert.Equal({"Musik", "liesmich.txt", "start.bat", "zahlen.csv"}, Zeilen())
     End Sub
 
     <Fact>
@@ -175,7 +175,7 @@ Public Class HauptfensterTests
         Dim Disc As String = NeuerDatentraeger("Spuren", NeueKategorie("Spuren"), Audio:=True)
         DiscWaehlen(Disc)
         Dim Gitter = Hauptfenster.Grid_AudioTracks
-        Assert.Equal(4, Gitter.Rows.Count)
+        Assert.Equal(6, Gitter.Rows.Count)
         Bearbeiten(Gitter, 2, 1, "Zweites Lied")
         Assert.Equal("Zweites Lied", DiscWert("SELECT ACTitle FROM DiskFiles WHERE ACTrackNo=2", Disc))
     End Sub
@@ -213,7 +213,212 @@ Public Class HauptfensterTests
         Fenster.Close()
     End Sub
 
+    ' ---- Dateien und Ordner ----
+
+    <Fact>
+    Public Sub OrdnerbaumAufklappen()
+        Dim Kate As String = NeueKategorie("Baum")
+        NeuerDatentraeger("Erste", Kate)
+        Dim Disc As String = NeuerDatentraeger("Zweite", Kate)
+        Waehlen(Kate)
+        Dim Knoten As Node = Hauptfenster.Tree_Datentraeger.FindNodeByName(Disc)
+        Knoten.Expanded = True
+        Assert.Equal("Musik", Knoten.Nodes.Cast(Of Node).Single.Text)
+        Assert.Equal("Alt", Knoten.Nodes(0).Nodes.Cast(Of Node).Single.Text)
+    End Sub
+
+    <Fact>
+    Public Sub KontextmenueDerDateiliste()
+        DiscWaehlen(NeuerDatentraeger("Menue", NeueKategorie("Menue")))
+        Dim Offene As New List(Of String)
+        For Each Menue In {Hauptfenster.Kontext_OrdnerListe, Hauptfenster.Kontext_Dateiliste, Hauptfenster.mnu_Spalten}
+            AddHandler Menue.PopupOpen, Sub() Offene.Add(Menue.Name)
+        Next
+        Rechtsklick(0)
+        Rechtsklick(1)
+        Rechtsklick(2)
+        Assert.Equal({"mnu_Spalten", "Kontext_OrdnerListe", "Kontext_Dateiliste"}, Offene)
+        Assert.True(Hauptfenster.btn_DateiOeffnen.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub OrdnerInDerListeOeffnen()
+        Dim Disc As String = NeuerDatentraeger("Ordner", NeueKategorie("Ordner"))
+        DiscWaehlen(Disc)
+        Hauptfenster.Grid_Dateiliste.Select(1, 0, 1, 0, True)
+        Aufrufen(Hauptfenster.Grid_Dateiliste, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal(Disc & "Musik\", Hauptfenster.Tree_Datentraeger.SelectedNode.Name)
+        Assert.Equal({"Alt", "lied.mp3"}, Zeilen())
+    End Sub
+
+    <Fact>
+    Public Sub DateiOeffnenStartetDasOriginal()
+        DiscWaehlen(NeuerDatentraeger("Start", NeueKategorie("Start")))
+        Dim Marke As String = Original("liesmich.txt")
+        Hauptfenster.Grid_Dateiliste.Select(2, 0, 2, 0, True)
+        Aufrufen(Hauptfenster.Grid_Dateiliste, "OnDoubleClick", EventArgs.Empty)
+        Warten(Function() File.Exists(Marke))
+        Assert.True(File.Exists(Marke))
+    End Sub
+
+    <Fact>
+    Public Sub GefaehrlicheDateiNurNachWarnung()
+        DiscWaehlen(NeuerDatentraeger("Gefahr", NeueKategorie("Gefahr")))
+        Dim Marke As String = Original("start.bat")
+        Beantwortet.Clear()
+        Antworten(DialogResult.Yes)
+        Hauptfenster.Grid_Dateiliste.Select(3, 0, 3, 0, True)
+        Aufrufen(Hauptfenster.Grid_Dateiliste, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({GetType(frm_WarnungGefaehrliche_Datei)}, Beantwortet)
+        Warten(Function() File.Exists(Marke))
+        Assert.True(File.Exists(Marke))
+    End Sub
+
+    <Fact>
+    Public Sub VerschobenesOriginalWirdGesucht()
+        DiscWaehlen(NeuerDatentraeger("Weg", NeueKategorie("Verschoben")))
+        File.Delete(Ordner.TrimEnd("\"c) & "/Original/zahlen.csv")
+        Beantwortet.Clear()
+        Antworten(DialogResult.Cancel)
+        Hauptfenster.Grid_Dateiliste.Select(4, 0, 4, 0, True)
+        Aufrufen(Hauptfenster.Grid_Dateiliste, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({GetType(frm_DateiOeffnenSuchen)}, Beantwortet)
+        Assert.Equal("zahlen.csv", DateiOeffnenSuchen_OrdnerDateiname)
+    End Sub
+
+    <Fact>
+    Public Sub DateiUndOrdnerNotizBearbeiten()
+        Dim Disc As String = NeuerDatentraeger("Notizen", NeueKategorie("Notizen"))
+        DiscWaehlen(Disc)
+        Dim Gitter = Hauptfenster.Grid_Dateiliste
+        Gitter.Select(2, 6, 2, 6, True)
+        Aufrufen(Gitter, "OnDoubleClick", EventArgs.Empty)
+        Dim Editor As TextBox = Gitter.Controls.OfType(Of TextBox).Single(Function(t) t.Visible)
+        Editor.Text = "Wichtig"
+        Taste(Editor, Keys.Enter)
+        Assert.Equal("Wichtig", DiscWert("SELECT Notiz FROM DiskFiles WHERE Nmmr=1", Disc))
+        Hauptfenster.Tree_Datentraeger.SelectedNode = Hauptfenster.Tree_Datentraeger.FindNodeByName(Disc & "Musik\")
+        Assert.Equal("Lieder", Hauptfenster.txt_OrdnerNotiz.Text)
+        Hauptfenster.txt_OrdnerNotiz.Text = "Neue Lieder"
+        Assert.Equal("Neue Lieder", DiscWert("SELECT Notiz FROM OrdnerNotizen WHERE Ordner='\Musik\'", Disc))
+    End Sub
+
+    <Fact>
+    Public Sub OrdnerImBaumLoeschen()
+        Dim Disc As String = NeuerDatentraeger("Baumloeschen", NeueKategorie("Baumloeschen"))
+        DiscWaehlen(Disc)
+        Hauptfenster.Tree_Datentraeger.SelectedNode = Hauptfenster.Tree_Datentraeger.FindNodeByName(Disc & "Musik\")
+        Antworten(DialogResult.Yes)
+        Ausloesen(Hauptfenster.mnu_OrdnerLoeschen, "Click")
+        Assert.Equal(0, CInt(DiscWert("SELECT COUNT(*) FROM DiskFiles WHERE Ordner LIKE '\Musik\%'", Disc)))
+        Assert.Equal(3, CInt(DiscWert("SELECT COUNT(*) FROM DiskFiles", Disc)))
+        Assert.Single(GBFF.LoadArrayList(CacheOrdner & "Media\" & Disc & "\Folder.lst"))
+        Assert.Empty(Hauptfenster.Tree_Datentraeger.FindNodeByName(Disc).Nodes)
+    End Sub
+
+    <Fact>
+    Public Sub OrdnerInDerListeLoeschen()
+        Dim Disc As String = NeuerDatentraeger("Listenloeschen", NeueKategorie("Listenloeschen"))
+        DiscWaehlen(Disc)
+        Rechtsklick(1)
+        Antworten(DialogResult.Yes)
+        Ausloesen(Hauptfenster.mnu_OrdnerLoeschen2, "Click")
+        Assert.Equal(0, CInt(DiscWert("SELECT COUNT(*) FROM DiskFiles WHERE Ordner LIKE '\Musik\%'", Disc)))
+        Assert.Equal({"liesmich.txt", "start.bat", "zahlen.csv"}, Zeilen())
+    End Sub
+
+    <Fact>
+    Public Sub DateiLoeschen()
+        Dim Disc As String = NeuerDatentraeger("Dateiloeschen", NeueKategorie("Dateiloeschen"))
+        DiscWaehlen(Disc)
+        Rechtsklick(3)
+        Antworten(DialogResult.Yes)
+        Ausloesen(Hauptfenster.btn_DateiLoeschen, "Click")
+        Assert.Equal(0, CInt(DiscWert("SELECT COUNT(*) FROM DiskFiles WHERE Dateiname='start.bat'", Disc)))
+        Assert.Equal({"Musik", "liesmich.txt", "zahlen.csv"}, Zeilen())
+    End Sub
+
+    <Fact>
+    Public Sub VorschauDerGewaehltenDatei()
+        DiscWaehlen(NeuerDatentraeger("Vorschau", NeueKategorie("Vorschau")))
+        Hauptfenster.Grid_Dateiliste.Select(2, 0, 2, 0, True)
+        Assert.Equal("Vorschau von liesmich", Hauptfenster.TextBox_Preview.Text)
+        Assert.Same(Hauptfenster.TabItem_Txt, Hauptfenster.TabControl_Preview.SelectedTab)
+    End Sub
+
+    <Fact>
+    Public Sub SpaltenAusblendenUndZuruecksetzen()
+        DiscWaehlen(NeuerDatentraeger("Spalten", NeueKategorie("Spalten")))
+        Dim Gitter = Hauptfenster.Grid_Dateiliste
+        Ausloesen(Hauptfenster.btn_SP1, "Click")
+        Assert.False(Gitter.Cols("NAME_1").Visible)
+        Assert.NotEqual(0, CUsettings.SpaltenSet.Hidden(1))
+        Ausloesen(Hauptfenster.btn_ResetColView, "Click")
+        Assert.True(Gitter.Cols("NAME_1").Visible)
+        Assert.Equal(0, CUsettings.SpaltenSet.Hidden(1))
+    End Sub
+
+    <Fact>
+    Public Sub SpaltenbreiteNachInhalt()
+        DiscWaehlen(NeuerDatentraeger("Breite", NeueKategorie("Breite")))
+        Dim Gitter = Hauptfenster.Grid_Dateiliste
+        Gitter.Cols(0).Width = 10
+        Ausloesen(Hauptfenster.btn_AutoSizeCols, "Click")
+        Assert.True(Gitter.Cols(0).Width > TextRenderer.MeasureText("liesmich.txt", Gitter.Font).Width)
+    End Sub
+
+    <Fact>
+    Public Sub NachGroesseSortieren()
+        DiscWaehlen(NeuerDatentraeger("Sortieren", NeueKategorie("Sortieren")))
+        Dim Gitter = Hauptfenster.Grid_Dateiliste
+        Klick(Gitter, New Point(Gitter.Cols(0).Width + Gitter.Cols(1).Width \ 2, 5), MouseButtons.Left)
+        Assert.Equal({"Musik", "zahlen.csv", "start.bat", "liesmich.txt"}, Zeilen())
+        Assert.EndsWith("kByte", CStr(Gitter.GetData(4, 1)))
+    End Sub
+
+    <Fact>
+    Public Sub ZeilenumbruchUmschalten()
+        DiscWaehlen(NeuerDatentraeger("Umbruch", NeueKategorie("Umbruch")))
+        Dim Vorher As Boolean = CUsettings.SpaltenSet.RowWordWrap
+        Ausloesen(Hauptfenster.btn_RowWordWrap, "Click")
+        Assert.Equal(Not Vorher, CUsettings.SpaltenSet.RowWordWrap)
+        Assert.Equal(Not Vorher, GridCS_Normal.WordWrap)
+        Assert.Equal(Not Vorher, Hauptfenster.btn_RowWordWrap2.Checked)
+    End Sub
+
     ' ---- helpers ----
+
+    ''' <summary>
+    ''' The disc's original file in its folder (OrigDriveLetter) as a small program that leaves a
+    ''' mark when it is started; returns the mark's path.
+    ''' </summary>
+    Private Shared Function Original(ByVal Name As String) As String
+        Dim Pfad As String = Ordner.TrimEnd("\"c) & "/Original/"
+        Dim Marke As String = Pfad & Guid.NewGuid.ToString & ".mark"
+        Directory.CreateDirectory(Pfad)
+        File.WriteAllText(Pfad & Name, "#!/bin/sh" & vbLf & "touch '" & Marke & "'" & vbLf)
+        Process.Start("chmod", "+x " & Pfad & Name).WaitForExit()
+        Return Marke
+    End Function
+
+    ''' <summary>A right click on a row of the file list (0 is the header), its rows selected first.</summary>
+    Private Shared Sub Rechtsklick(ByVal Reihe As Integer)
+        Dim Gitter = Hauptfenster.Grid_Dateiliste
+        If Reihe > 0 Then Gitter.Select(Reihe, 0, Reihe, 0, True)
+        Dim Y As Integer = 0
+        Do
+            Cursor.Position = Gitter.PointToScreen(New Point(20, Y))
+            Y += 2
+        Loop Until Gitter.MouseRow = Reihe
+        Klick(Gitter, Gitter.PointToClient(Cursor.Position), MouseButtons.Right)
+    End Sub
+
+    ''' <summary>Press and release of a mouse button at a point of a control.</summary>
+    Private Shared Sub Klick(ByVal Ziel As Control, ByVal Punkt As Point, ByVal Knopf As MouseButtons)
+        Cursor.Position = Ziel.PointToScreen(Punkt)
+        Aufrufen(Ziel, "OnMouseDown", New MouseEventArgs(Knopf, 1, Punkt.X, Punkt.Y, 0))
+        Aufrufen(Ziel, "OnMouseUp", New MouseEventArgs(Knopf, 1, Punkt.X, Punkt.Y, 0))
+    End Sub
 
     ''' <summary>Selects the disc (in its category) in the disc tree.</summary>
     Private Shared Sub DiscWaehlen(ByVal Disc As String)
@@ -355,12 +560,15 @@ Public Class HauptfensterTests
         File.Move(SessionTemp & "Disk.dscdb", GlobalSettings.Ordner_Datenbank & ID & ".dscdb")
         Dim Dateien As String = Replace(Files_oConnConStr, "%DB%", GlobalSettings.Ordner_Datenbank & ID & ".dscdb")
         Dim Nr As Integer = 0
-        For Each D As String() In {({"\", "liesmich.txt", "txt"}), ({"\Musik\", "lied.mp3", "mp3"}), ({"\Musik\Alt\", "alt.txt", "txt"})}
+        For Each D As String() In {({"\", "liesmich.txt", "10000"}), ({"\", "start.bat", "2048"}), ({"\", "zahlen.csv", "900"}), ({"\Musik\", "lied.mp3", "2048"}), ({"\Musik\Alt\", "alt.txt", "2048"})}
             Nr += 1
             Ausfuehren(Dateien, "INSERT INTO DiskFiles (DiskID, Nmmr, Ordner, Dateiname, Extens, Groesse, Attr, LastWrite, PicW, PicH, PicRes, SuchIndex, ID3Album, ID3Artist, ID3Genre, " &
-                       "ID3Title, ID3Track, ID3Year, ID3Bitrate, ID3Duration, ACTrackNo, ACTitle, ACDuration, Notiz, PrevExist, MInfo) VALUES (?, ?, ?, ?, ?, 2048, 'A', ?, 0, 0, 0, '', '', '', '', '', '', '', 0, '', ?, ?, '3:20', '', 0, 0)",
-                       ID, Nr, D(0), D(1), D(2), New Date(2020, 5, 1, 14, 30, 0), Nr, "Spur " & Nr)
+                       "ID3Title, ID3Track, ID3Year, ID3Bitrate, ID3Duration, ACTrackNo, ACTitle, ACDuration, Notiz, PrevExist, MInfo) VALUES (?, ?, ?, ?, ?, ?, 'A', ?, 0, 0, 0, '', '', '', '', '', '', '', 0, '', ?, ?, '3:20', '', ?, 0)",
+                       ID, Nr, D(0), D(1), D(1).Split("."c)(1), CDbl(D(2)), New Date(2020, 5, 1, 14, 30, 0), Nr, "Spur " & Nr, If(Nr = 1, 1, 0))
         Next
+        ' The text preview of liesmich.txt (file number 1) in the disc's preview archive.
+        File.WriteAllText(SessionTemp & "1.txt", "Vorschau von liesmich", Text.Encoding.Unicode)
+        GBFF.ZIPP_Eine_DateiHinzufuegen(GlobalSettings.Ordner_Datenbank & ID & ".DSC3extended3", SessionTemp & "1.txt", "<ARCHIVE_PASSWORD>")
         Ausfuehren(Dateien, "INSERT INTO OrdnerNotizen (DiskID, Ordner, Notiz) VALUES (?, '\Musik\', 'Lieder')", ID)
         GBFF.MakeDir(CacheOrdner & "Media\" & ID & "\")
         GBFF.SaveArrayList(CacheOrdner & "Media\" & ID & "\Folder.lst", New ArrayList From {
