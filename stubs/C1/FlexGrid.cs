@@ -397,6 +397,7 @@ namespace C1.Win.C1FlexGrid
         public void AutoSizeCols()
         {
             BeginUpdate();
+            try {
             for (int c = 0; c < Cols.Count; c++)
             {
                 if (!Cols[c].Visible) continue;
@@ -417,13 +418,14 @@ namespace C1.Win.C1FlexGrid
                 if (Cols.MaxSize > 0) w = Math.Min(w, Cols.MaxSize);
                 Cols[c].Width = w;
             }
-            EndUpdate();
+            } finally { EndUpdate(); }   // also when a cell's image was disposed by the caller (it throws then)
         }
 
         public void AutoSizeRows()
         {
             var lineHeights = new Dictionary<Font, int>();
             BeginUpdate();
+            try {
             for (int r = 0; r < Rows.Count; r++)
             {
                 int h = 0;
@@ -443,7 +445,7 @@ namespace C1.Win.C1FlexGrid
                 if (Rows.MaxSize > 0) h = Math.Min(h, Rows.MaxSize);
                 Rows.list[r].Height = h;
             }
-            EndUpdate();
+            } finally { EndUpdate(); }
         }
 
         // ---- selection and sorting ----

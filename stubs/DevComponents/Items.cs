@@ -63,9 +63,28 @@ namespace DevComponents.DotNetBar
             {
                 if (!it.Visible && it.IsContainer) continue;
                 if (it.BeginGroup && it.Visible && target.Count > 0) target.Add(new ToolStripSeparator());
-                if (it.IsContainer) Fill(target, it.SubItems, menu);
+                if (it is GalleryContainer && menu) { var t = Tiles(it); target.Add(new ToolStripControlHost(t) { AutoSize = false, Size = t.Size }); }
+                else if (it.IsContainer) Fill(target, it.SubItems, menu);
                 else target.Add(it.CreateView(menu));
             }
+        }
+
+        /// <summary>A gallery's buttons as image tiles, six to a row; their texts are the tiles' tooltips.</summary>
+        static Control Tiles(BaseItem gallery)
+        {
+            var buttons = gallery.SubItems.OfType<ButtonItem>().Where(b => b.Visible).ToList();
+            var size = new Size(6 * 46, (buttons.Count + 5) / 6 * 46);
+            var tiles = new FlowLayoutPanel { Size = size, MinimumSize = size, MaximumSize = size };
+            var tips = new ToolTip();
+            tiles.Disposed += (s, e) => tips.Dispose();
+            foreach (var b in buttons)
+            {
+                var t = new Button { Image = b.Image, Size = new Size(40, 40), Enabled = b.Enabled, FlatStyle = FlatStyle.Flat };
+                tips.SetToolTip(t, Markup.Plain(b.Text, null));
+                t.Click += (s, e) => { (tiles.Parent as ToolStripDropDown)?.Close(); b.PerformClick(); };
+                tiles.Controls.Add(t);
+            }
+            return tiles;
         }
 
         internal static void Clear(ToolStripItemCollection target)

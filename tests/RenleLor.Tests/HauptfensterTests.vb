@@ -105,6 +105,27 @@ Public Class HauptfensterTests
         Assert.Equal("(2)", Zelle.Text)
     End Sub
 
+    <Fact>
+    Public Sub AlleUndOhneKategorieBleibenFest()
+        For Each Name As String In {"ALLE", "KEINE"}
+            Waehlen(Name)
+            Assert.False(Hauptfenster.btn_Kategorie_Umbenennen.Enabled)
+            Assert.False(Hauptfenster.btn_Kategorie_Loeschen.Enabled)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub NachOhneKategorieVerschieben()
+        Dim Kate As String = NeueKategorie("Raus")
+        Dim Disc As String = NeuerDatentraeger("Heimatlos", Kate)
+        Waehlen(Kate)
+        Ausloesen(Hauptfenster.Kontext_Datentraeger, "PopupOpen", New DevComponents.DotNetBar.PopupOpenEventArgs)
+        Ausloesen(Hauptfenster.mnu_MoveToKate.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem).Single(Function(b) b.Name = "KEINE"), "Click")
+        Assert.Equal("", Wert("SELECT KateID FROM DiskList WHERE DiskID='" & Disc & "'"))
+        Waehlen("KEINE")
+        Assert.NotNull(Hauptfenster.Tree_Datentraeger.FindNodeByName(Disc))
+    End Sub
+
     ' ---- Datenträger ----
 
     <Fact>
@@ -187,7 +208,7 @@ Public Class HauptfensterTests
         Ausloesen(Hauptfenster.btn_DriveIcon05, "Click")
         Assert.True(File.Exists(CacheOrdner & "Media\" & Disc & "\Driveicon_16.png"))
         Assert.True(File.Exists(GlobalSettings.Ordner_Datenbank & Disc & ".DSC3extended2"))
-        ' A new selection of the category shows the disc with its new icon.
+        ' The disc's node shows the new small image.
         Assert.Equal(16, Hauptfenster.Tree_Datentraeger.SelectedNode.Image.Width)
     End Sub
 
@@ -200,6 +221,16 @@ Public Class HauptfensterTests
         Assert.Equal(0, CInt(Wert("SELECT COUNT(*) FROM DiskList WHERE DiskID='" & Disc & "'")))
         Assert.False(File.Exists(GlobalSettings.Ordner_Datenbank & Disc & ".dscdb"))
         Assert.Empty(Hauptfenster.Tree_Datentraeger.Nodes)
+    End Sub
+
+    <Fact>
+    Public Sub DatentraegerBleibtBeiNein()
+        Dim Disc As String = NeuerDatentraeger("Bleibt", NeueKategorie("Bleibt"))
+        DiscWaehlen(Disc)
+        Antworten(DialogResult.No)
+        Ausloesen(Hauptfenster.btn_DTLoeschen, "Click")
+        Assert.Equal(1, CInt(Wert("SELECT COUNT(*) FROM DiskList WHERE DiskID='" & Disc & "'")))
+        Assert.True(File.Exists(GlobalSettings.Ordner_Datenbank & Disc & ".dscdb"))
     End Sub
 
     <Fact>
@@ -223,6 +254,8 @@ Public Class HauptfensterTests
         Waehlen(Kate)
         Dim Knoten As Node = Hauptfenster.Tree_Datentraeger.FindNodeByName(Disc)
         Knoten.Expanded = True
+        ' A folder list still loading for another disc is ended first; tmr_CancelAndLoadTreeNode loads this one then.
+        Warten(Function() Not Hauptfenster.tmr_CancelAndLoadTreeNode.Enabled)
         Assert.Equal("Musik", Knoten.Nodes.Cast(Of Node).Single.Text)
         Assert.Equal("Alt", Knoten.Nodes(0).Nodes.Cast(Of Node).Single.Text)
     End Sub
@@ -276,8 +309,8 @@ Public Class HauptfensterTests
 
     <Fact>
     Public Sub VerschobenesOriginalWirdGesucht()
+        ' The disc's original folder holds no zahlen.csv.
         DiscWaehlen(NeuerDatentraeger("Weg", NeueKategorie("Verschoben")))
-        File.Delete(Ordner.TrimEnd("\"c) & "/Original/zahlen.csv")
         Beantwortet.Clear()
         Antworten(DialogResult.Cancel)
         Hauptfenster.Grid_Dateiliste.Select(4, 0, 4, 0, True)
@@ -423,8 +456,6 @@ Public Class HauptfensterTests
     ''' <summary>Selects the disc (in its category) in the disc tree.</summary>
     Private Shared Sub DiscWaehlen(ByVal Disc As String)
         Waehlen(CStr(Wert("SELECT KateID FROM DiskList WHERE DiskID='" & Disc & "'")))
-        ' A selection made while the list loads is carried out by tmr_DRVLoad afterwards.
-        Warten(Function() Not Hauptfenster.tmr_DRVLoad.Enabled)
         Hauptfenster.Tree_Datentraeger.SelectedNode = Hauptfenster.Tree_Datentraeger.FindNodeByName(Disc)
     End Sub
 
@@ -520,6 +551,8 @@ Public Class HauptfensterTests
     Private Shared Sub Waehlen(ByVal Kate As String)
         Offen()
         Hauptfenster.Tree_Kategorien.SelectedNode = Hauptfenster.Tree_Kategorien.FindNodeByName(Kate)
+        ' The first disc's selection, made while the list loads, is carried out by tmr_DRVLoad afterwards.
+        Warten(Function() Not Hauptfenster.tmr_DRVLoad.Enabled)
     End Sub
 
     ''' <summary>A category made with the ribbon button and named in its in-place editor; its ID.</summary>
@@ -546,9 +579,11 @@ Public Class HauptfensterTests
     End Sub
 
     ''' <summary>
-    ''' A disc as archiving stores it: its DiskList row, its own database from the template in
-    ''' Tools1.cto with a file in the root, "\Musik\lied.mp3" and "\Musik\Alt\alt.txt", a note on
-    ''' "\Musik\", and the folder list (Folder.lst) in its cache folder. Returns its DiskID.
+    ''' A disc as archiving stores it: its DiskList row; its own database from the template in
+    ''' Tools1.cto with liesmich.txt, start.bat and zahlen.csv in the root, "\Musik\lied.mp3" and
+    ''' "\Musik\Alt\alt.txt" (as audio CD: tracks 1 to 5), a note on "\Musik\"; the text preview of
+    ''' liesmich.txt in its preview archive; its folder list (Folder.lst) in its cache folder.
+    ''' Its original folder (OrigDriveLetter) is Ordner\Original. Returns its DiskID.
     ''' </summary>
     Private Shared Function NeuerDatentraeger(ByVal Name As String, Optional ByVal Kate As String = "", Optional ByVal Audio As Boolean = False) As String
         Dim ID As String = "{" & Guid.NewGuid.ToString & "}"
@@ -566,7 +601,6 @@ Public Class HauptfensterTests
                        "ID3Title, ID3Track, ID3Year, ID3Bitrate, ID3Duration, ACTrackNo, ACTitle, ACDuration, Notiz, PrevExist, MInfo) VALUES (?, ?, ?, ?, ?, ?, 'A', ?, 0, 0, 0, '', '', '', '', '', '', '', 0, '', ?, ?, '3:20', '', ?, 0)",
                        ID, Nr, D(0), D(1), D(1).Split("."c)(1), CDbl(D(2)), New Date(2020, 5, 1, 14, 30, 0), Nr, "Spur " & Nr, If(Nr = 1, 1, 0))
         Next
-        ' The text preview of liesmich.txt (file number 1) in the disc's preview archive.
         File.WriteAllText(SessionTemp & "1.txt", "Vorschau von liesmich", Text.Encoding.Unicode)
         GBFF.ZIPP_Eine_DateiHinzufuegen(GlobalSettings.Ordner_Datenbank & ID & ".DSC3extended3", SessionTemp & "1.txt", "<ARCHIVE_PASSWORD>")
         Ausfuehren(Dateien, "INSERT INTO OrdnerNotizen (DiskID, Ordner, Notiz) VALUES (?, '\Musik\', 'Lieder')", ID)

@@ -41,7 +41,8 @@ Namespace Global.GB_Helper
 
                 Tafel.AutoSize = True : Tafel.ColumnCount = 2
                 Tafel.Controls.Add(New PictureBox With {.Image = Ico.ToBitmap, .SizeMode = PictureBoxSizeMode.AutoSize, .Margin = New Padding(0, 0, 12, 12)}, 0, 0)
-                Tafel.Controls.Add(New Label With {.Text = Meldung, .AutoSize = True, .MaximumSize = New Size(480, 0), .Margin = New Padding(0, 6, 0, 12)}, 1, 0)
+                ' Meldungen tragen das Markup der Programm-Labels (<b>, <br/>); das Fenster zeigt sie als reinen Text.
+                Tafel.Controls.Add(New Label With {.Text = Text.RegularExpressions.Regex.Replace(Replace(Meldung, "<br/>", vbCrLf), "<[^>]*>", ""), .AutoSize = True, .MaximumSize = New Size(480, 0), .Margin = New Padding(0, 6, 0, 12)}, 1, 0)
                 Leiste.AutoSize = True : Leiste.Anchor = AnchorStyles.Right
                 Tafel.Controls.Add(Leiste, 0, 1)
                 Tafel.SetColumnSpan(Leiste, 2)
