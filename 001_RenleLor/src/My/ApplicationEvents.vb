@@ -40,7 +40,7 @@ Namespace My
             If GlobalSettings.Ordner_Datenbank = "" Then GlobalSettings.Ordner_Datenbank = Folders.Local_Machine.CommonAppData & "DordaVia\" & GBFF.ErstellDateiname(Product.Name, 30, False) & "\Datenbank\"
             WP.GlobalSetInGrenzen()
             GBFF.MakeDir(GlobalSettings.Ordner_Datenbank)
-            GBFF.MakeDir(CacheOrdner & "Ext\") ' the cache with its folder of file type icons, which the searches fill
+            GBFF.MakeDir(CacheOrdner & "Ext\") ' the cache, with its folder of the file type icons that the file lists and searches show
 
             AppConnDefault.ConnServer = ""
             AppConnDefault.ConnServerTyp = ConSrv.Access
