@@ -75,7 +75,7 @@ Partial Public Class frmMain
             Dim tList As New ArrayList
             tList.Add(SessionTemp & "Driveicon_32.png")
             tList.Add(SessionTemp & "Driveicon_16.png")
-            GBFF.ZIPP_Mehrere_DateienHinzufuegen(GlobalSettings.Ordner_Datenbank & node_key & ".DSC3extended2", tList, "WP5")
+            GBFF.ZIPP_Mehrere_DateienHinzufuegen(GlobalSettings.Ordner_Datenbank & node_key & ".DSC3extended2", tList, "<ARCHIVE_PASSWORD>")
 
             ' The images are read back from the saved PNGs and cloned, so the controls keep their
             ' own copies after the PictureBoxes are disposed.

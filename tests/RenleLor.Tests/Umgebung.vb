@@ -4,14 +4,21 @@ Imports System.Reflection
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The program's own start-up work (My.MyApplication.Vorbereiten), on a database and cache in a folder
-''' of the tests' own; and the raising of a control's event, as a user's action raises it.
+''' The program's own start-up work (My.MyApplication.Vorbereiten), for each test class on a database, cache and
+''' user settings in a folder of its own, with new windows; and the raising of a control's event, as a user's
+''' action raises it.
 ''' </summary>
 Public Module Umgebung
 
-    Public ReadOnly Ordner As String = Path.Combine(Path.GetTempPath(), "RenleLorTest_" & Guid.NewGuid.ToString("N")) & "\"
+    Private Klasse As Type
+    Private mOrdner As String
 
-    Private Bereit As Boolean
+    ''' <summary>The folder of the current test class.</summary>
+    Public ReadOnly Property Ordner As String
+        Get
+            Return mOrdner
+        End Get
+    End Property
 
     ''' <summary>The main window as the program's code reaches it: its default instance.</summary>
     Public ReadOnly Property Hauptfenster As frmMain
@@ -20,18 +27,33 @@ Public Module Umgebung
         End Get
     End Property
 
+    ''' <summary>Called by each test's constructor; a new test class gets a fresh start.</summary>
     Public Sub Starten()
         ' xunit runs the tests on changing threads; the windows made in one test stay usable in the next.
         Control.CheckForIllegalCrossThreadCalls = False
-        If Bereit Then Return
-        Directory.CreateDirectory(Ordner)
-        Dim Einstellungen As New WP_Class1.GlobalSetting With {.Ordner_Datenbank = Ordner & "DB\"}
-        Using Datei As New FileStream(Ordner & "GlobalSettings.xml", FileMode.Create)
+        Dim Aufrufer As Type = New StackFrame(1).GetMethod.DeclaringType
+        If Aufrufer Is Klasse Then Return
+        Klasse = Aufrufer
+
+        Dim Fenster As Object = RenleLor.My.MyProject.Forms
+        For Each Feld As FieldInfo In Fenster.GetType.GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+            Dim Offen As Form = TryCast(Feld.GetValue(Fenster), Form)
+            If Offen IsNot Nothing Then
+                Offen.Dispose()
+                Feld.SetValue(Fenster, Nothing)
+            End If
+        Next
+
+        If mOrdner IsNot Nothing Then Try : Directory.Delete(mOrdner, True) : Catch : End Try
+        mOrdner = Path.Combine(Path.GetTempPath(), "RenleLorTest_" & Guid.NewGuid.ToString("N")) & ""
+        Directory.CreateDirectory(mOrdner)
+        Dim Einstellungen As New WP_Class1.GlobalSetting With {.Ordner_Datenbank = mOrdner & "DB"}
+        Using Datei As New FileStream(mOrdner & "GlobalSettings.xml", FileMode.Create)
             Call New Xml.Serialization.XmlSerializer(GetType(WP_Class1.GlobalSetting)).Serialize(Datei, Einstellungen)
         End Using
-        CacheOrdner = Ordner & "Cache\"
-        RenleLor.My.MyApplication.Vorbereiten(Ordner & "GlobalSettings.xml")
-        Bereit = True
+        CacheOrdner = mOrdner & "Cache\"
+        File.Delete(SessionTemp & "CurrentUserSettings.xml")
+        RenleLor.My.MyApplication.Vorbereiten(mOrdner & "GlobalSettings.xml")
     End Sub
 
     ''' <summary>The first value of a query on the main database, through the program's GBDB.</summary>
