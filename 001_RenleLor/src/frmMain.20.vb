@@ -46,6 +46,7 @@ Partial Public Class frmMain
 
             With Lvw_DateiFilter
                 .BeginUpdate()
+                .Groups.Clear()
 
                 Dim Gruppe01 As New ListViewGroup
                 With Gruppe01

@@ -6,9 +6,15 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Starts the background workers that StopTheThreads ends through CancelAllThreads. Each waits for
     ''' its Jetzt... flag: DB info, category counts, the 16 pixel file icons and the system icon preload.
+    ''' At the start each of them runs once; the icon cache folder they and the lists write to is made first.
     ''' </summary>
     Private Sub StartTheThreads()
         CancelAllThreads = False
+        GBFF.MakeDir(CacheOrdner & "Ext\")
+        JetztDBInfoErstellen = True
+        WP.RenewImageListKeys()
+        JetztSysIconsPreload = True
+        Jetzt_16erIconsExtrahieren = True
         For Each Arbeit As Threading.ThreadStart In New Threading.ThreadStart() {AddressOf warten_AufDBInfo, AddressOf Warten_AufZaehlen, AddressOf WP.WartenAuf16erIconsExtrakt, AddressOf WP.WartenAufSysIconsPreload}
             Dim T As New Threading.Thread(Arbeit)
             T.IsBackground = True

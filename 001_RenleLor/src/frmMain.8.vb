@@ -60,9 +60,9 @@ Partial Public Class frmMain
                     ' Names with a path separator, or 16 characters and longer, are skipped. Their
                     ' temp files are not deleted.
                     If Not icname.Contains("/") And Not icname.Contains("\") And Len(icname) < 16 Then
-                        If File.Exists(SessionTemp & icname & "_16p.png") Then
+                        If File.Exists(CacheOrdner & "Ext\" & icname & "_16p.png") Then
                             SrcPng = New PictureBox
-                            SrcPng.Load(SessionTemp & icname & "_16p.png")
+                            SrcPng.Load(CacheOrdner & "Ext\" & icname & "_16p.png")
                             Try
                                 ' The image is cloned so it stays valid after the PictureBox is
                                 ' disposed. A failed add is ignored.

@@ -250,9 +250,9 @@ Partial Public Class frmMain
                         .SetData(x, 2, LangTxt(824)) 'Ordner
                     End If
 
-                    ' A folder node's Tag holds "attributes|date|sort value". If a Tag lacks the
+                    ' A folder node's TagString holds "attributes|date|sort value". If it lacks the
                     ' date part, indexing throws and loading stops.
-                    Dim pTag() As String = Split(CType(yNode.Tag, String), "|")
+                    Dim pTag() As String = Split(yNode.TagString, "|")
 
                     ' CancelLoadNode is checked once per subfolder row.
                     If CancelLoadNode Then GoTo LLLEnd

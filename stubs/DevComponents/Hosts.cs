@@ -71,6 +71,7 @@ namespace DevComponents.DotNetBar
     public class ContextMenuBar : Control, ISupportInitialize, IItemHost
     {
         readonly SubItemsCollection items = new SubItemsCollection(e => { });
+        public ContextMenuBar() { Visible = false; }
         SubItemsCollection[] IItemHost.ItemLists => new[] { items };
         public SubItemsCollection Items => items;
         public bool Stretch { get; set; }
@@ -84,7 +85,12 @@ namespace DevComponents.DotNetBar
     {
         readonly ItemStrip strip = new ItemStrip { Dock = DockStyle.Fill, CanOverflow = false };
         readonly Label title = new Label { Dock = DockStyle.Bottom, Height = 16, TextAlign = ContentAlignment.MiddleCenter };
-        public RibbonBar() { Controls.Add(strip); Controls.Add(title); }
+        public RibbonBar() { Controls.Add(strip); Controls.Add(title); strip.Changed = Fit; strip.Layout += (s, e) => Fit(); }
+        // As in the ribbon, a bar lined up from the left is as wide as its items or its title, whatever width it is given.
+        bool Fits => Dock == DockStyle.Left || Dock == DockStyle.None;
+        int FitWidth => Math.Max(strip.GetPreferredSize(Size.Empty).Width, TextRenderer.MeasureText(title.Text, title.Font).Width + 8) + 4;
+        void Fit() { if (Fits && Width != FitWidth) Width = FitWidth; }
+        protected override void SetBoundsCore(int x, int y, int width, int height, BoundsSpecified specified) => base.SetBoundsCore(x, y, Fits ? FitWidth : width, height, specified);
         SubItemsCollection[] IItemHost.ItemLists => strip.Lists;
         public SubItemsCollection Items => strip.Lists[0];
         public ElementStyle BackgroundStyle { get; } = new ElementStyle();
@@ -98,7 +104,7 @@ namespace DevComponents.DotNetBar
         public bool TitleVisible { get => title.Visible; set => title.Visible = value; }
         eOrientation orientation;
         public eOrientation LayoutOrientation { get => orientation; set { orientation = value; strip.Vertical = value == eOrientation.Vertical; } }
-        protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); title.Text = Markup.Plain(Text, null); }
+        protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); title.Text = Markup.Plain(Text, null); Fit(); }
     }
 
     public class RibbonSystemText
@@ -146,7 +152,20 @@ namespace DevComponents.DotNetBar
         public Font KeyTipsFont { get; set; }
         public int TabGroupHeight { get; set; }
         public eDotNetBarStyle Style { get; set; }
-        public bool Expanded { get => expanded; set { expanded = value; Select(SelectedRibbonTabItem); } }
+        // Collapsed, only the tab strip shows; a double click on a tab collapses or expands the ribbon.
+        public bool Expanded
+        {
+            get => expanded;
+            set
+            {
+                if (expanded == value) return;
+                expanded = value;
+                if (!value) expandedHeight = Height;
+                Height = value ? expandedHeight : strip.Bottom + Padding.Bottom;
+                Select(SelectedRibbonTabItem);
+            }
+        }
+        int expandedHeight;
 
         public RibbonTabItem SelectedRibbonTabItem
         {
@@ -170,6 +189,8 @@ namespace DevComponents.DotNetBar
 
     public class RibbonPanel : Panel
     {
+        // The panel lines its bars up from the left.
+        protected override void OnControlAdded(ControlEventArgs e) { base.OnControlAdded(e); if (e.Control is RibbonBar && e.Control.Dock == DockStyle.None) e.Control.Dock = DockStyle.Left; }
         public eDotNetBarStyle ColorSchemeStyle { get; set; }
         public ElementStyle Style { get; } = new ElementStyle();
         public ElementStyle StyleMouseDown { get; } = new ElementStyle();

@@ -228,6 +228,8 @@ namespace DevComponents.DotNetBar
         public int ImagePaddingHorizontal { get; set; }
         public int ImagePaddingVertical { get; set; }
         public bool ShowSubItems { get => ShowArrow; set { ShowArrow = value; Refresh(); } }
+        // Shows its text beside the image, as the file button of the newer ribbon styles does.
+        internal override void Apply(ToolStripItem v) { base.Apply(v); v.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText; }
     }
 
     public class LabelItem : BaseItem
@@ -355,8 +357,9 @@ namespace DevComponents.DotNetBar
 
         internal override ToolStripItem MakeView(bool menu)
         {
-            var v = new ToolStripButton();
+            var v = new ToolStripButton { DoubleClickEnabled = true };
             v.Click += (s, e) => Checked = true;
+            v.DoubleClick += (s, e) => { if (Ribbon != null) Ribbon.Expanded = !Ribbon.Expanded; };
             return v;
         }
 

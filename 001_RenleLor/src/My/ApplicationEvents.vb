@@ -51,6 +51,24 @@ Namespace My
             If CUsettings.FMain.Bounds.IsEmpty Then WP.SetzeGrundeinstellungen(False)
             WP.DBLogin()
             WP.NetzwerkCheck_ZugriffComputer()
+            DateitypenEintragen()
+        End Sub
+
+        ''' <summary>
+        ''' The file types that Windows keeps in HKEY_CLASSES_ROOT (".ext" names its type, the type holds its
+        ''' description; the file filters list them) come, where the registry has none (Mono), from /etc/mime.types.
+        ''' </summary>
+        Private Shared Sub DateitypenEintragen()
+            Dim Klassen As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot
+            If Not IO.File.Exists("/etc/mime.types") OrElse Klassen.GetSubKeyNames.Any(Function(Name) Name.StartsWith(".")) Then Exit Sub
+            For Each Zeile As String In IO.File.ReadAllLines("/etc/mime.types")
+                If Zeile.StartsWith("#") Then Continue For
+                Dim Teile() As String = Zeile.Split({" "c, vbTab(0)}, StringSplitOptions.RemoveEmptyEntries)
+                For Each Endung As String In Teile.Skip(1)
+                    Klassen.CreateSubKey("." & Endung).SetValue("", Endung & "file")
+                    Klassen.CreateSubKey(Endung & "file").SetValue("", Teile(0))
+                Next
+            Next
         End Sub
 
         ''' <summary>
