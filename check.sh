@@ -17,5 +17,12 @@ done
 export RENLELOR_TEST_SERVERDATA="$data" MONO_REGISTRY_PATH="$data/registry"
 
 # Mono: Windows paths (MONO_IOMAP), the native shell stand-in (stubs/WinShell) and a display for the forms.
-MONO_IOMAP=all LD_LIBRARY_PATH="$bin" LD_PRELOAD="$bin/libshell32.so" \
-  xvfb-run -a dotnet test RenleLor.slnx -c Release --no-build
+export MONO_IOMAP=all LD_LIBRARY_PATH="$bin" LD_PRELOAD="$bin/libshell32.so"
+xvfb-run -a dotnet test tests/ICext.Tests -c Release --no-build
+# The program keeps its state in globals and windows: each test class runs in a process of its own.
+failed=0
+for file in tests/RenleLor.Tests/*Tests.vb; do
+  class=$(basename "$file" .vb)
+  xvfb-run -a dotnet test tests/RenleLor.Tests -c Release --no-build --filter "FullyQualifiedName~RenleLor.Tests.$class." || failed=1
+done
+exit $failed

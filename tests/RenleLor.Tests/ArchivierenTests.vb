@@ -19,6 +19,7 @@ Public Class ArchivierenTests
         CUsettings.Archivieren.minSize_Bild = 0
         CUsettings.Archivieren.minSize_ID3 = 0
         CUsettings.Archivieren.minSize_Word = 0
+        CUsettings.Archivieren.Disable_ZIP = False
         Directory.CreateDirectory(Quelle & "Unterordner")
     End Sub
 

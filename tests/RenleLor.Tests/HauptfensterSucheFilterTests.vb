@@ -10,6 +10,9 @@ Public Class HauptfensterSucheFilterTests
     Public Sub New()
         Starten()
         If Feld("LoadComplete") Then Return
+        ' A file type as the system's registry holds it, for the own filters.
+        Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(".mp3").SetValue("", "mp3file")
+        Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("mp3file").SetValue("", "audio/mpeg")
         MainBlended = True
         Hauptfenster.Show()
         Warten(Function() Feld("LoadComplete"))

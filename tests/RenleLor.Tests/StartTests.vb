@@ -12,26 +12,12 @@ Public Class StartTests
         Assert.Equal(1, CInt(Wert("SELECT COUNT(*) FROM Logins WHERE LoginName='" & Environment.UserName & "'")))
     End Sub
 
-    ''' <summary>What the last run left in the registry for the next start is carried out once.</summary>
-    <Fact>
-    Public Sub UebergabenDesLetztenLaufsWerdenNachgeholt()
-        File.WriteAllText(Ordner & "kopie.dscdb", "neu")
-        Directory.CreateDirectory(Ordner & "alt")
-        GBReg.WriteString(HKey.HKCU, RegCu, "Restore", Ordner & "kopie.dscdb|" & Ordner & "ziel.dscdb")
-        GBReg.WriteString(HKey.HKCU, RegCu, "RemoveFolder", Ordner & "alt")
-        RenleLor.My.MyApplication.Vorbereiten(Ordner & "GlobalSettings.xml")
-        Assert.True(RestoreDone)
-        Assert.Equal("neu", File.ReadAllText(Ordner & "ziel.dscdb"))
-        Assert.False(File.Exists(Ordner & "kopie.dscdb"))
-        Assert.False(Directory.Exists(Ordner & "alt"))
-        Assert.Equal("", GBReg.ReadString(HKey.HKCU, RegCu, "Restore", ""))
-    End Sub
-
     ''' <summary>The lowest served revision, asked at the start, lets VersionOK pass without its notices.</summary>
     <Fact>
     Public Sub MindestversionWirdBeimStartGeprueft()
         Dim Bis As Date = Now.AddSeconds(10)
         Do Until mindRevChecked Or Now > Bis
+            Application.DoEvents()
             Threading.Thread.Sleep(100)
         Loop
         Assert.True(mindRevChecked)

@@ -35,6 +35,9 @@ Public Module Umgebung
         If Aufrufer Is Klasse Then Return
         Klasse = Aufrufer
 
+        ' The last class's workers end before its windows go (frmMain's StartTheThreads starts them anew).
+        CancelAllThreads = True
+        Threading.Thread.Sleep(500)
         Dim Fenster As Object = RenleLor.My.MyProject.Forms
         For Each Feld As FieldInfo In Fenster.GetType.GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
             Dim Offen As Form = TryCast(Feld.GetValue(Fenster), Form)
@@ -45,9 +48,9 @@ Public Module Umgebung
         Next
 
         If mOrdner IsNot Nothing Then Try : Directory.Delete(mOrdner, True) : Catch : End Try
-        mOrdner = Path.Combine(Path.GetTempPath(), "RenleLorTest_" & Guid.NewGuid.ToString("N")) & ""
+        mOrdner = Path.Combine(Path.GetTempPath(), "RenleLorTest_" & Guid.NewGuid.ToString("N")) & "\"
         Directory.CreateDirectory(mOrdner)
-        Dim Einstellungen As New WP_Class1.GlobalSetting With {.Ordner_Datenbank = mOrdner & "DB"}
+        Dim Einstellungen As New WP_Class1.GlobalSetting With {.Ordner_Datenbank = mOrdner & "DB\"}
         Using Datei As New FileStream(mOrdner & "GlobalSettings.xml", FileMode.Create)
             Call New Xml.Serialization.XmlSerializer(GetType(WP_Class1.GlobalSetting)).Serialize(Datei, Einstellungen)
         End Using

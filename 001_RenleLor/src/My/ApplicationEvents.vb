@@ -10,6 +10,8 @@ Namespace My
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As StartupEventArgs) Handles Me.Startup
             Start = SplashScreen
             Vorbereiten()
+            ' Filling the registry's file types takes a while on a first start: it goes on in the background.
+            Threading.ThreadPool.QueueUserWorkItem(Sub() DateitypenEintragen())
             ' The cores and the priority chosen in the options, as frm_Einstellungen applies them.
             Try : Process.GetCurrentProcess.ProcessorAffinity = New IntPtr(GlobalSettings.CPUCores) : Catch : End Try
             Try : Process.GetCurrentProcess.PriorityClass = {ProcessPriorityClass.High, ProcessPriorityClass.Normal, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.RealTime}(GlobalSettings.ProzessPrioritaet) : Catch : End Try
@@ -61,7 +63,6 @@ Namespace My
             WP.DBLogin()
             WP.NetzwerkCheck_ZugriffComputer()
             GBService.mindRev_DSC3Async()
-            DateitypenEintragen()
         End Sub
 
         ''' <summary>
