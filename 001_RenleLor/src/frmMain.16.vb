@@ -518,6 +518,8 @@ Partial Public Class frmMain
 
                         SuchACTitle = Restore_Sonderzeichen(DBreader.GetString(DBreader.GetOrdinal("ACTitle")))
                         SuchNotiz = Restore_Sonderzeichen(DBreader.GetString(DBreader.GetOrdinal("Notiz")))
+                        Dim SuchIndex As String = ""
+                        If Me.chk_Suchen_Dokumentvorschauen.Checked Then SuchIndex = Restore_Sonderzeichen(DBreader.GetString(DBreader.GetOrdinal("SuchIndex")))
 
                         If Not oAL_DiskRootNodes.Contains(tmpDiskId) Then
                             'Create diskNode:
@@ -653,7 +655,7 @@ Partial Public Class frmMain
                             End If
                             '----------------Dateiname----------------------
                             If Me.chk_Suchen_Alles.Checked Or Me.chk_Suchen_Spalte_DateienOrdner.Checked Then
-                                If SuchWortIstIn(DownupFileName, oAL_tmpSp) Then
+                                If SuchWortIstIn(DownupFileName, oAL_tmpSp) Or SuchWortIstIn(SuchIndex, oAL_tmpSp) Then
                                     ' Skipped when an ID3 or note node already stands for this
                                     ' file.
                                     If Not oAL_Files.Contains(tmpDiskId & DownupFolder & DownupFileName) Then

@@ -230,8 +230,8 @@ Partial Public Class frm_Archivieren
 
     Private Shared Function IstUnterOrdner(ByVal Basis As String, ByVal Ziel As String) As Boolean
         Try
-            Dim BasisVoll As String = System.IO.Path.GetFullPath(Basis).TrimEnd("\"c) & "\"
-            Dim ZielVoll As String = System.IO.Path.GetFullPath(Ziel).TrimEnd("\"c) & "\"
+            Dim BasisVoll As String = System.IO.Path.GetFullPath(Basis).TrimEnd("\"c, "/"c) & System.IO.Path.DirectorySeparatorChar
+            Dim ZielVoll As String = System.IO.Path.GetFullPath(Ziel).TrimEnd("\"c, "/"c) & System.IO.Path.DirectorySeparatorChar
             Return ZielVoll.StartsWith(BasisVoll, StringComparison.OrdinalIgnoreCase)
         Catch ex As Exception
             Return False

@@ -67,11 +67,11 @@ Partial Public Class frm_Einstellungen
         ' when nothing changed.
         Select Case NewColorScheme
             Case 1
-                If CUsettings.ColorSchema <> DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.Silver Then VisStyleChanged = True
-                CUsettings.ColorSchema = DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.Silver
-            Case 2
                 If CUsettings.ColorSchema <> DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.Black Then VisStyleChanged = True
                 CUsettings.ColorSchema = DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.Black
+            Case 2
+                If CUsettings.ColorSchema <> DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.Silver Then VisStyleChanged = True
+                CUsettings.ColorSchema = DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.Silver
             Case 3
                 If CUsettings.ColorSchema <> DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.VistaGlass Then VisStyleChanged = True
                 CUsettings.ColorSchema = DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.VistaGlass

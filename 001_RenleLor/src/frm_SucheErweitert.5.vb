@@ -536,7 +536,7 @@ Partial Public Class frm_SucheErweitert
                 Dim oRead_ACID As OleDbDataReader = Nothing 'Datenbank-Lesecommand initialisieren
                 oConnDisk_ACID.Open() 'Dateidatenbank öffnen
 
-                Dim DateiName As String, DateiOrdner As String, DiskID As String, Notiz As String
+                Dim DateiName As String, DateiOrdner As String, DiskID As String, Notiz As String, SuchIndex As String
                 Dim Dateincreation As DateTime, PicW As Integer, PicH As Integer, PicRes As Integer
                 Dim Dateisize As Double, Dateiattribs As String, Dateiinterpret As String
                 Dim Dateititel As String, ACTitle As String, ACTitleEntry As String, ACDuration As String
@@ -560,6 +560,8 @@ Partial Public Class frm_SucheErweitert
                         Dateincreation = oRead_ACID.GetDateTime(oRead_ACID.GetOrdinal("LastWrite"))
                         Dateiattribs = Restore_Sonderzeichen(oRead_ACID.GetString(oRead_ACID.GetOrdinal("Attr")))
                         Notiz = Restore_Sonderzeichen(oRead_ACID.GetString(oRead_ACID.GetOrdinal("Notiz")))
+                        SuchIndex = ""
+                        If chk_Suchen_Dokumentvorschauen.Checked = True Then SuchIndex = Restore_Sonderzeichen(oRead_ACID.GetString(oRead_ACID.GetOrdinal("SuchIndex")))
                         ImageInfo = ""
                         ' Extensions are matched exactly and case-sensitively, without a dot.
                         ' "MP3" selects neither branch and leaves ImageInfo empty.
@@ -723,6 +725,7 @@ Partial Public Class frm_SucheErweitert
                                         If chk_Suchen_Alles.Checked = True Or chk_Suchen_Spalte_Titel.Checked = True Then TrefferFACTitle = SuchWortIstIn(ACTitle, M_Suchwoerter_A)
                                         If TrefferFACTitle = False Then
                                             If chk_Suchen_Alles.Checked = True Or chk_Suchen_Spalte_DateienOrdner.Checked = True Then TrefferFDateiName = SuchWortIstIn(DateiName, M_Suchwoerter_A)
+                                            If TrefferFDateiName = False Then TrefferFDateiName = SuchWortIstIn(SuchIndex, M_Suchwoerter_A)
                                         End If
                                     End If
                                 End If

@@ -104,6 +104,23 @@ Public Class ArchivierenTests
         Assert.Equal({"\Geheim.zip\|Innen.txt|Verschlossen|1"}, Zeilen(DiskID, "SELECT Ordner, Dateiname, SuchIndex, PrevExist FROM DiskFiles"))
     End Sub
 
+    <Fact>
+    Public Sub ZipUnterordnerWerdenArchiviertUndPfadNachAussenNicht()
+        Using Zip As New Ionic.Zip.ZipFile
+            Zip.AddEntry("Innen.txt", "Oben")
+            Zip.AddEntry("Innen/Unter.txt", "Unten")
+            Zip.AddEntry("../Aussen.txt", "Draussen")
+            Zip.Save(Quelle & "Archiv.zip")
+        End Using
+        Dim Fenster As frm_Archivieren = Oeffnen()
+        OrdnerWaehlen(Fenster)
+        Warten(Function() Fenster.btn_OK.Enabled)
+        Dim DiskID As String = Feld(Fenster, "currDiskID")
+        Fenster.btn_OK.PerformClick()
+        Warten(Function() Fenster.IsDisposed)
+        Assert.Equal({"\Archiv.zip\|Innen.txt", "\Archiv.zip\Innen\|Unter.txt"}, Zeilen(DiskID, "SELECT Ordner, Dateiname FROM DiskFiles ORDER BY Ordner"))
+    End Sub
+
     ''' <summary>Needs the CDDB stand-in on its port (check.sh starts it), which holds the made-up disc 20027b03.</summary>
     <Fact>
     Public Sub AudioCDOrdnerWirdMitCddbTitelnArchiviert()

@@ -22,7 +22,7 @@ Public Class EinstellungenSicherungTests
         Warten(Function() F.Timer1.Enabled)
         F.chk_DisableTooltipps.Checked = Not F.chk_DisableTooltipps.Checked
         Dim Tooltipps As Boolean = F.chk_DisableTooltipps.Checked
-        F.cbo_Farbschema.SelectedIndex = 2
+        F.cbo_Farbschema.SelectedIndex = 1
         F.cbo_ProzessPrio.SelectedIndex = 2
         CType(F.ItemPanel_CPUCores.Items(0), DevComponents.DotNetBar.CheckBoxItem).Checked = False
         F.Num_Archivieren_maxMB.Value = 123

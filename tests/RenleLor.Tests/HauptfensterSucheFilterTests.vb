@@ -144,6 +144,15 @@ Public Class HauptfensterSucheFilterTests
     End Sub
 
     <Fact>
+    Public Sub SchnellsucheFindetDateiInDokumentvorschau()
+        Dim ID As String = Datentraeger("Verkehr", "\Texte\weg.txt")
+        Ausfuehren(Replace(Files_oConnConStr, "%DB%", GlobalSettings.Ordner_Datenbank & ID & ".dscdb"), "UPDATE DiskFiles SET SuchIndex=?", "Am Zebrastreifen warten")
+        Hauptfenster.chk_Suchen_Dokumentvorschauen.Checked = True
+        Suchen("Zebrastreifen")
+        Assert.Contains(Treffer(), Function(T) T.Contains("weg.txt"))
+    End Sub
+
+    <Fact>
     Public Sub SuchoptionenGeltenUndWerdenGespeichert()
         Datentraeger("Reise", "\Bilder\reise.jpg")
         With Hauptfenster

@@ -31,6 +31,20 @@ Public Class SucheDruckTests
         Suche.Close()
     End Sub
 
+    <Fact>
+    Public Sub SucheFindetDateiInDokumentvorschau()
+        Dim DiskID As String = Datentraeger("Vorschaudisk", {"\Texte\", "Weg.txt", ""})
+        Ausfuehren(Replace(Files_oConnConStr, "%DB%", GlobalSettings.Ordner_Datenbank & DiskID & ".dscdb"), "UPDATE DiskFiles SET SuchIndex=?", "Am Zebrastreifen warten")
+        Dim Suche As New frm_SucheErweitert With {.Name = "SucheErweitert_Vorschau"}
+        Suche.Show()
+        Warten(Function() Suche.Tree_Suchergebnis.Columns.Count = 8)
+        Suche.chk_Suchen_Dokumentvorschauen.Checked = True
+        Suche.txt_Benutzersuche.Text = "Zebrastreifen"
+        Ausloesen(Suche.txt_Benutzersuche, "ButtonCustomClick")
+        Assert.Contains("File|\Texte\|Weg.txt", Suche.Tree_Suchergebnis.Nodes.Cast(Of Node).SelectMany(Function(d) d.Nodes.Cast(Of Node)).Select(Function(n) n.TagString))
+        Suche.Close()
+    End Sub
+
     <Theory>
     <InlineData("_XLS", "xls")>
     <InlineData("_XLSX", "xlsx")>
