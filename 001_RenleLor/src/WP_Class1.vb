@@ -1548,7 +1548,7 @@ Partial Public Class WP_Class1
         Dim HelpF As String = Folders.GBCommonPfad & "DordaVia Help System\GBHS.exe"
         If GBFF.FileExist(HelpF) Then
             If GBFF.FileExist(Arbeitspfad & LangString & "\RenleLor.gbhs") Then
-                HelpF = """" & HelpF & """"
+                ' Der Programmpfad ohne Anführungszeichen: die setzt Process.Start selbst (unter Mono fände es ihn sonst nicht).
                 Dim HlpFL As String = """" & Arbeitspfad & LangString & "\RenleLor.gbhs" & """"
                 If StartSeite = "" Then
                     Process.Start(HelpF, HlpFL)

@@ -79,4 +79,26 @@ Public Class BibliothekTests
         Assert.InRange(Uhr.Elapsed.TotalSeconds, 0.9, 10)
     End Sub
 
+    ''' <summary>A help button's call starts the help stand-in (stubs/GBHS) on the help file and the page.</summary>
+    <Fact>
+    Public Sub HilfeOeffnetDieSeite()
+        Dim Aufruf = Function(P As Process) As String
+                         Try : Return File.ReadAllText("/proc/" & P.Id & "/cmdline").Replace(vbNullChar, " ") : Catch : Return "" : End Try
+                     End Function
+        Dim Vorher As List(Of Integer) = Process.GetProcesses.Select(Function(P) P.Id).ToList
+        WP.HilfeOeffnen("Archivieren")
+        Dim Hilfe As Process = Nothing
+        Dim Uhr = Stopwatch.StartNew
+        Do While Hilfe Is Nothing AndAlso Uhr.Elapsed.TotalSeconds < 10
+            Hilfe = Process.GetProcesses.FirstOrDefault(Function(P) Not Vorher.Contains(P.Id) AndAlso Aufruf(P).Contains("GBHS.exe "))
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.NotNull(Hilfe)
+        Try
+            Assert.EndsWith(GB_Helper.Arbeitspfad & "de\RenleLor.gbhs /file:Archivieren ", Aufruf(Hilfe))
+        Finally
+            Hilfe.Kill()
+        End Try
+    End Sub
+
 End Class
