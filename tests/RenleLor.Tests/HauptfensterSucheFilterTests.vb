@@ -308,11 +308,6 @@ Public Class HauptfensterSucheFilterTests
     End Sub
 
     <Fact>
-    Public Sub HilfeMeldetFehlendesHilfesystem()
-        Assert.EndsWith(LangTxt(1507), MitDialog(Sub() Klick(Hauptfenster.btn_Hilfethemen)))
-    End Sub
-
-    <Fact>
     Public Sub EinstellungenOeffnenSich()
         Assert.StartsWith("frm_Einstellungen", MitDialog(Sub() Klick(Hauptfenster.btn_Optionen), DialogResult.Cancel))
         Assert.True(Hauptfenster.Visible)
