@@ -61,6 +61,9 @@ Partial Public Class frm_SucheErweitert
                             OrdnerNichtLaden = True
                             frmMain.Tree_Kategorien.SelectedNode = KatNode
                             frmMain.Datentraegerliste_Laden(False)
+                            ' The go-to selects the disc itself; the selection deferred while the
+                            ' list loaded (tmr_DRVLoad) would load it again afterwards.
+                            frmMain.tmr_DRVLoad.Enabled = False
                             OrdnerNichtLaden = False
                         End If
                         frmMain.Tree_Datentraeger.SelectedNode = frmMain.Tree_Datentraeger.FindNodeByName(vDiskID)
@@ -101,6 +104,7 @@ Partial Public Class frm_SucheErweitert
                                 OrdnerNichtLaden = True
                                 frmMain.Tree_Kategorien.SelectedNode = KatNode
                                 frmMain.Datentraegerliste_Laden(False)
+                                frmMain.tmr_DRVLoad.Enabled = False
                                 OrdnerNichtLaden = False
 
 

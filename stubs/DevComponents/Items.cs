@@ -63,7 +63,7 @@ namespace DevComponents.DotNetBar
             {
                 if (!it.Visible && it.IsContainer) continue;
                 if (it.BeginGroup && it.Visible && target.Count > 0) target.Add(new ToolStripSeparator());
-                if (it is GalleryContainer && menu) { var t = Tiles(it); target.Add(new ToolStripControlHost(t) { AutoSize = false, Size = t.Size }); }
+                if (it is GalleryContainer && menu) { var t = Tiles(it); target.Add(Host(new ToolStripControlHost(t) { AutoSize = false, Size = t.Size })); }
                 else if (it.IsContainer) Fill(target, it.SubItems, menu);
                 else target.Add(it.CreateView(menu));
             }
@@ -86,6 +86,10 @@ namespace DevComponents.DotNetBar
             }
             return tiles;
         }
+
+        // Mono's ToolStripControlHost disposes its control also from its finalizer, on the finalizer thread, where the
+        // control's handle may not be touched: a host is disposed from code only (Clear, or with its strip).
+        internal static ToolStripControlHost Host(ToolStripControlHost host) { GC.SuppressFinalize(host); return host; }
 
         internal static void Clear(ToolStripItemCollection target)
         {
@@ -309,7 +313,7 @@ namespace DevComponents.DotNetBar
             }
             var cb = new CheckBox { AutoSize = true, BackColor = Color.Transparent };
             cb.CheckedChanged += (s, e) => Checked = cb.Checked;
-            return new ToolStripControlHost(cb);
+            return Host(new ToolStripControlHost(cb));
         }
 
         internal override void Apply(ToolStripItem v)

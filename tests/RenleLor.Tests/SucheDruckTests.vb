@@ -45,6 +45,26 @@ Public Class SucheDruckTests
         Suche.Close()
     End Sub
 
+    <Fact>
+    Public Sub GehezuBleibtNachDemKategoriewechselAufDerDatei()
+        Dim DiskID As String = Datentraeger("Gehezudisk", {"\Texte\", "Anfang.txt", ""}, {"\Texte\", "Ziel.txt", ""})
+        Hauptfenster.Tree_Kategorien.SelectedNode = Hauptfenster.Tree_Kategorien.FindNodeByName("ALLE")
+        Dim Suche As New frm_SucheErweitert With {.Name = "SucheErweitert_Gehezu"}
+        Suche.Show()
+        Warten(Function() Suche.Tree_Suchergebnis.Columns.Count = 8)
+        Suche.chk_Suchen_GanzesWort.Checked = False
+        Suche.txt_Benutzersuche.Text = "Ziel"
+        Ausloesen(Suche.txt_Benutzersuche, "ButtonCustomClick")
+        Suche.Tree_Suchergebnis.SelectedNode = Suche.Tree_Suchergebnis.Nodes(0).Nodes(0)
+        Ausloesen(Suche.btn_Gehezu1, "Click")
+        Dim Bis As Date = Now.AddSeconds(1)
+        Warten(Function() Now > Bis)
+        Suche.Close()
+        Assert.Equal(DiskID & "Texte\", Hauptfenster.Tree_Datentraeger.SelectedNode.Name)
+        Dim Liste As C1FlexGrid = Hauptfenster.Grid_Dateiliste
+        Assert.Equal("Ziel.txt", CStr(Liste(Enumerable.Range(0, Liste.Rows.Count).Single(Function(r) Liste.Rows(r).Selected), 0)))
+    End Sub
+
     <Theory>
     <InlineData("_XLS", "xls")>
     <InlineData("_XLSX", "xlsx")>

@@ -11,7 +11,7 @@ Namespace My
             Start = SplashScreen
             Vorbereiten()
             ' Filling the registry's file types takes a while on a first start: it goes on in the background.
-            Threading.ThreadPool.QueueUserWorkItem(Sub() DateitypenEintragen())
+            Dateitypen.Start()
             ' The cores and the priority chosen in the options, as frm_Einstellungen applies them.
             Try : Process.GetCurrentProcess.ProcessorAffinity = New IntPtr(GlobalSettings.CPUCores) : Catch : End Try
             Try : Process.GetCurrentProcess.PriorityClass = {ProcessPriorityClass.High, ProcessPriorityClass.Normal, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.RealTime}(GlobalSettings.ProzessPrioritaet) : Catch : End Try
@@ -65,6 +65,10 @@ Namespace My
             GBService.mindRev_DSC3Async()
         End Sub
 
+        ' The fill of the file types; the end of the program stops it and waits for it (MyApplication_Shutdown).
+        Private Shared ReadOnly Dateitypen As New Threading.Thread(AddressOf DateitypenEintragen) With {.IsBackground = True}
+        Private Shared DateitypenEnde As Boolean
+
         ''' <summary>
         ''' The file types that Windows keeps in HKEY_CLASSES_ROOT (".ext" names its type, the type holds its
         ''' description; the file filters list them) come, where the registry has none (Mono), from /etc/mime.types.
@@ -73,13 +77,20 @@ Namespace My
             Dim Klassen As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot
             If Not IO.File.Exists("/etc/mime.types") OrElse Klassen.GetSubKeyNames.Any(Function(Name) Name.StartsWith(".")) Then Exit Sub
             For Each Zeile As String In IO.File.ReadAllLines("/etc/mime.types")
+                If DateitypenEnde Then Exit For
                 If Zeile.StartsWith("#") Then Continue For
                 Dim Teile() As String = Zeile.Split({" "c, vbTab(0)}, StringSplitOptions.RemoveEmptyEntries)
                 For Each Endung As String In Teile.Skip(1)
-                    Klassen.CreateSubKey("." & Endung).SetValue("", Endung & "file")
-                    Klassen.CreateSubKey(Endung & "file").SetValue("", Teile(0))
+                    Using Schluessel As Microsoft.Win32.RegistryKey = Klassen.CreateSubKey("." & Endung)
+                        Schluessel.SetValue("", Endung & "file")
+                    End Using
+                    Using Schluessel As Microsoft.Win32.RegistryKey = Klassen.CreateSubKey(Endung & "file")
+                        Schluessel.SetValue("", Teile(0))
+                    End Using
                 Next
             Next
+            ' Mono's registry looks at each changed key again 3 s later, on a timer; the process ends after that.
+            Threading.Thread.Sleep(3500)
         End Sub
 
         ''' <summary>
@@ -141,6 +152,8 @@ Namespace My
         End Sub
 
         Private Sub MyApplication_Shutdown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shutdown
+            DateitypenEnde = True
+            If Dateitypen.IsAlive Then Dateitypen.Join()
             If SaveLicDB Then WP.SaveLicInDB()
             WP.DBLogout()
             If DelCurrentUserSettings Then
