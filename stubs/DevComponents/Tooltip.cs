@@ -3,6 +3,7 @@ using System;
 using System.Collections;
 using System.ComponentModel;
 using System.Drawing;
+using System.Reflection;
 using System.Windows.Forms;
 
 namespace DevComponents.DotNetBar
@@ -81,7 +82,12 @@ namespace DevComponents.DotNetBar
             if (info.HeaderVisible && !string.IsNullOrEmpty(info.HeaderText)) shown.Items.Add(new ToolStripLabel(Markup.Plain(info.HeaderText, null)) { Font = new Font(shown.Font, FontStyle.Bold) });
             shown.Items.Add(new ToolStripLabel(Markup.Plain(info.BodyText, null), info.BodyImage) { ImageScaling = ToolStripItemImageScaling.None, TextAlign = ContentAlignment.TopLeft });
             if (info.FooterVisible && !string.IsNullOrEmpty(info.FooterText)) { shown.Items.Add(new ToolStripSeparator()); shown.Items.Add(new ToolStripLabel(Markup.Plain(info.FooterText, null))); }
+            // Mono's ToolStripDropDown.Show takes the keyboard capture and keeps it after the drop-down is gone, so the
+            // next click in a message loop would read the disposed tooltip's handle: the capture stays where it was.
+            var capture = typeof(Application).GetProperty("KeyboardCapture", BindingFlags.Static | BindingFlags.NonPublic);
+            var before = capture?.GetValue(null);
             shown.Show(screen + new Size(0, 18));
+            capture?.SetValue(null, before);
             if (target is Control c && !c.ClientRectangle.Contains(c.PointToClient(Cursor.Position))) HideWhenMouseMoves();
         }
 
