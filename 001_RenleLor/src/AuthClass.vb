@@ -84,6 +84,10 @@ Namespace WorkingWithGuids
                 nhashvalue = nhash.Hash
                 nhash.Clear()
 
+                Dim guidBytes(15) As Byte
+                Array.Copy(nhashvalue, guidBytes, 16)
+                Return New Guid(guidBytes)
+
             End Function
 
             Private Function MakeNamespaceGuid( _
@@ -119,6 +123,10 @@ Namespace WorkingWithGuids
 
                 nhashvalue = nhash.Hash
                 nhash.Clear()
+
+                Dim guidBytes(15) As Byte
+                Array.Copy(nhashvalue, guidBytes, 16)
+                Return New Guid(guidBytes)
 
             End Function
         End Module
