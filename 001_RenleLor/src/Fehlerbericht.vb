@@ -121,6 +121,7 @@ Public Class Fehlerbericht
 
         ' Format "#00000" pads the serial to at least five digits, so 812 is written as "00812".
         ' Each entry ends with a blank line.
+        Dim fVorher As String = f
         f = f & Format(GBFunc.DateToSerial(Now.Date), "#00000") & "|" & st & vbCrLf & vbCrLf
         GBFF.CreateFile(Folders.Local_Machine.CommonAppData & "DordaVia\" & GBFF.ErstellDateiname(Product.Name, 30, False) & "\Reported.log", f, False)
 
@@ -144,6 +145,9 @@ Public Class Fehlerbericht
         Try
             GBFF.CreateFile(ErFn, Text1.Text & vbCrLf & vbCrLf & GBFunc.GetErrorSystemInfo() & "Aktionen:" & vbCrLf & "------------------------" & vbCrLf & UserActionLogString, False)
         Catch ex As Exception
+            GBFF.CreateFile(Folders.Local_Machine.CommonAppData & "DordaVia\" & GBFF.ErstellDateiname(Product.Name, 30, False) & "\Reported.log", fVorher, False)
+            Me.Close()
+            Exit Sub
 
         End Try
         Try
@@ -246,6 +250,7 @@ Public Class Fehlerbericht
                 End While
             End If
         Catch ex As Exception
+            GBFF.CreateFile(Folders.Local_Machine.CommonAppData & "DordaVia\" & GBFF.ErstellDateiname(Product.Name, 30, False) & "\Reported.log", fVorher, False)
 
         End Try
 
@@ -308,6 +313,7 @@ Public Class Fehlerbericht
             My.Application.DoEvents()
         Else
             service = New de.dordavia.updateservice.products
+            Try
             With service
                 value = Split(.getProductInfo(Product.GUID, Product.Version), "|")
                 ' A reply is only evaluated when it has exactly 18 fields (UBound 17). A non-empty
@@ -316,7 +322,11 @@ Public Class Fehlerbericht
                     If Trim(value(5)) <> "" Then isUpdate = True
                 End If
             End With
-            service.Dispose()
+            Catch ex As Exception
+                isUpdate = False
+            Finally
+                service.Dispose()
+            End Try
             service = Nothing
 
 

@@ -111,6 +111,28 @@ Public Class LizenzBestellungTests
         Assert.Single(Directory.GetFiles(Path.Combine(Serverdaten, "reports"), "report.txt", SearchOption.AllDirectories).Where(Function(D) File.ReadAllText(D).Contains(Meldung)))
     End Sub
 
+    <Fact>
+    Public Sub AbsturzberichtOhneVerbindungZumDienst()
+        Const Dienst As String = "StartmitNET20_de_dordavia_updateservice_products"
+        Dim Adresse As Object = RenleLor.My.MySettings.Default(Dienst)
+        RenleLor.My.MySettings.Default(Dienst) = "http://127.0.0.1:9/updateservice/products.asmx"
+        ' A crash not reported before, so the report is offered.
+        OutFn = "Vermutliche Quelle: " & Guid.NewGuid.ToString("N") & vbCrLf & "Meldung: offline"
+        Try
+            Using F As New Fehlerbericht
+                F.Show()
+                Dim Ende As Date = Now.AddSeconds(20)
+                Do While F.tmr_Load.Enabled And Now < Ende
+                    Application.DoEvents()
+                Loop
+                ' Without an answer from the update service the report can still be sent.
+                Assert.True(F.cmd_Send.Enabled)
+            End Using
+        Finally
+            RenleLor.My.MySettings.Default(Dienst) = Adresse
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("0.9.0.0", True)>
     <InlineData("1.0.0.0", False)>
