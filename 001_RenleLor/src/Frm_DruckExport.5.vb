@@ -128,6 +128,7 @@ TryAgain:
             ' ORDER BY. It must be empty or a complete SQL fragment that fits there.
             comm.CommandText = "SELECT " & strFeldnamen & " FROM DiskList " + comboItem.Tag + " ORDER BY ACAlbum ASC"
 
+            Try
             Conn.Open()
             rs = comm.ExecuteReader()
             Dim lngRow As Integer
@@ -208,9 +209,14 @@ TryAgain:
                     If btn_ErstellenAbbrechen.Enabled = False Then Exit Do
                 End If
             Loop
-            rs.Close()
-            Conn.Close()
-            Conn.Dispose()
+            Catch
+                .EndUpdate()
+                Throw
+            Finally
+                If rs IsNot Nothing Then rs.Close()
+                Conn.Close()
+                Conn.Dispose()
+            End Try
 
             ' Columns are removed only after all data is written, because SetData above relies on
             ' the fixed indices 0 to 11. Column 0 (album) is always kept, even when chkA_Album is
