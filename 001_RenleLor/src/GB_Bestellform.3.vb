@@ -62,7 +62,7 @@ Partial Public Class GB_Bestellform
             Case "20"
                 txt = "Kontonummer muß genau zehn Stellen lang sein"
             Case Else
-                txt = "Kontonummer kann verifiziert werden (" & http_result & ")"
+                txt = "Kontonummer kann nicht verifiziert werden (" & http_result & ")"
         End Select
         Label1.Text = txt
 
@@ -126,6 +126,10 @@ Partial Public Class GB_Bestellform
                 Dim s As String
                 ' PruefeAngaben enables Weiter only with a payment entry selected. Going back from
                 ' step 3 also re-enables it, with the earlier selection still in place.
+                If Combo4.SelectedIndex = -1 Then
+                    cmd_Weiter.Enabled = False
+                    Exit Sub
+                End If
                 s = Trim(LCase(Combo4.Items(Combo4.SelectedIndex)))
                 ' Payment methods are recognised by substrings of the entry text in German and
                 ' English, not by list position, because the entries and their order change with
