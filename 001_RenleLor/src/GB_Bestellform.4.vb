@@ -495,6 +495,11 @@ Partial Public Class GB_Bestellform
         ' Unterschriftfeld
         e.Graphics.DrawString(LangTxt(410) & " " & Format(Now, "dd.MM.yyyy") & ",  ____________________________________________", p1, Brushes.Black, 25 * mmm, 260 * mmm)
 
+        p1.Dispose()
+        P1b.Dispose()
+        p14b.Dispose()
+        P3.Dispose()
+
     End Sub
 
 #End Region
