@@ -485,14 +485,19 @@ Partial Public Class WP_Class1
 
             Dim SerializerObj As New System.Xml.Serialization.XmlSerializer(GetType(WP_Class1.CUsetting))
             Dim WriteFileStream As New System.IO.FileStream(Filename, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.Write)
-            SerializerObj.Serialize(WriteFileStream, CUsettings)
-            WriteFileStream.Close()
+            Try
+                SerializerObj.Serialize(WriteFileStream, CUsettings)
+            Finally
+                WriteFileStream.Close()
+            End Try
             WriteFileStream = Nothing : SerializerObj = Nothing
             Try
                 IO.File.Delete(Filename & ".bak")
             Catch : End Try
         Catch ex As Exception
             If AllowULog Then AddToUserActionLog("FEHLER: Persönliche Einstellungen speichern", Filename & ", [" & ex.Message & "]")
+            Try : IO.File.Delete(Filename) : Catch : End Try
+            Try : IO.File.Move(Filename & ".bak", Filename) : Catch : End Try
         End Try
         If Not IO.File.Exists(Filename & ".bak") And IO.File.Exists(Filename) Then
             If GBFF.FileSize(Filename) > 0 Then
@@ -796,17 +801,17 @@ Partial Public Class WP_Class1
         'Benutzeranmeldedaten eintragen: Bei Abmeldung wieder löschen!
         If Val(QueryWertParam("SELECT COUNT(*) FROM Logins WHERE Loginname=? AND LoginComputer=?", LoginNa, CompNa)) = 0 Then
             ExecuteParam("INSERT INTO LOGINS (LoginName, LoginComputer, LoginDatum, LoginZeit) VALUES (?, ?, " & _
-                         Format(WPUser.LoginDate, "") & ", " & _
-                         Format(WPUser.LoginTime, "") & ")", LoginNa, CompNa)
+                         WPUser.LoginDate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
+                         WPUser.LoginTime.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")", LoginNa, CompNa)
         Else
-            ExecuteParam("UPDATE LOGINS SET LoginDatum=" & Format(WPUser.LoginDate, "") & ", LoginZeit=" & _
-                         Format(WPUser.LoginTime, "") & " WHERE Loginname=? AND LoginComputer=?", LoginNa, CompNa)
+            ExecuteParam("UPDATE LOGINS SET LoginDatum=" & WPUser.LoginDate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", LoginZeit=" & _
+                         WPUser.LoginTime.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE Loginname=? AND LoginComputer=?", LoginNa, CompNa)
         End If
 
         If Val(GetDBSettingValue("DisableUserLoginLog")) = 0 Then
             ExecuteParam("INSERT INTO UserLog (LoginName, LoginComputer, LoginDatum, LoginZeit) VALUES (?, ?, " & _
-                Format(WPUser.LoginDate, "") & ", " & _
-                Format(WPUser.LoginTime, "") & ")", LoginNa, CompNa)
+                WPUser.LoginDate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
+                WPUser.LoginTime.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")", LoginNa, CompNa)
         End If
     End Sub
     Sub DBLogout()
@@ -819,10 +824,10 @@ Partial Public Class WP_Class1
 
         If Val(GetDBSettingValue("DisableUserLoginLog")) = 0 Then
             ExecuteParam("UPDATE UserLog SET LogoutDatum=" & Format(GBFunc.DateToSerial(Now), "") & _
-                         ", LogoutZeit=" & Format(GBFunc.TimeToSerial(Format(Now, "HH:mm:ss")), "") & _
+                         ", LogoutZeit=" & GBFunc.TimeToSerial(Format(Now, "HH:mm:ss")).ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                         " WHERE LoginName=? AND LoginComputer=?" & _
-                         " AND LoginDatum=" & Format(WPUser.LoginDate, "") & _
-                         " AND LoginZeit=" & Format(WPUser.LoginTime, ""), LoginNa, CompNa)
+                         " AND LoginDatum=" & WPUser.LoginDate.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                         " AND LoginZeit=" & WPUser.LoginTime.ToString(System.Globalization.CultureInfo.InvariantCulture), LoginNa, CompNa)
         End If
     End Sub
 
@@ -835,7 +840,7 @@ Partial Public Class WP_Class1
     End Sub
     Sub Save_DBsettings()
         If WPUser.WPAdmin Then
-            SetDBSettingValue("Allgemein.1", Format(Math.Abs(-1 * CInt(DBSettings.GesendeteEmailsNichtSpeichern)), "0"))
+            SetDBSettingValue("Allgemein.EmailsNichtSpeichern", Format(Math.Abs(-1 * CInt(DBSettings.GesendeteEmailsNichtSpeichern)), "0"))
 
 
         End If
@@ -1150,6 +1155,10 @@ Partial Public Class WP_Class1
         Codecs = New RasterCodecs
 
     End Sub
+    Private Sub LEAD_Freigeben()
+        If img IsNot Nothing Then img.Dispose()
+        If Codecs IsNot Nothing Then Codecs.Dispose()
+    End Sub
     Public Function ResizeImage_Durch_Lead(ByVal Filename As String, ByVal Breite As Integer, _
                                            ByVal Hoehe As Integer, Optional ByVal Qualitaet As Integer = 14, _
                                            Optional ByVal NurVerkleinern As Boolean = True, _
@@ -1179,6 +1188,7 @@ Partial Public Class WP_Class1
 
         Dim lBM As System.Drawing.Image
         lBM = ResizeImage_Durch_Lead(SourceFile, Breite, Hoehe, Qualitaet, False, True)
+        If lBM Is Nothing Then Exit Sub
         Dim bm As New Bitmap(lBM)
 
         Dim hchange As Integer = bm.PhysicalDimension.Width
@@ -1228,7 +1238,7 @@ Partial Public Class WP_Class1
 
         If AllowULog Then AddToUserActionLog("LEAD Bildinfos, Scalemode errechnen", SourceFile & ", " & Format(MaxWidth_cm, "") & "x" & Format(MaxHeight_cm, ""))
         If Not LeadInited Then InitLEADs()
-        Codecs = New RasterCodecs : img = Nothing
+        LEAD_Freigeben() : Codecs = New RasterCodecs : img = Nothing
         If GBFF.FileExist(SourceFile) Then
             If MaxWidth_cm > 0 And MaxHeight_cm > 0 Then
                 Try
@@ -1267,7 +1277,7 @@ Partial Public Class WP_Class1
         If AllowULog Then AddToUserActionLog("LEAD Bildgröße anpassen", SourceFile & ", " & DestinationFile)
         GBFF.MakeDir(GBFF.FolderNameFromFilename(DestinationFile))
         If Not LeadInited Then InitLEADs()
-        Codecs = New RasterCodecs : img = Nothing
+        LEAD_Freigeben() : Codecs = New RasterCodecs : img = Nothing
 
         Dim geklappt As Boolean = False
 
@@ -1302,7 +1312,10 @@ Partial Public Class WP_Class1
                     ' Size the image 
                     Dim TmpWidth As Integer
                     Dim TmpHeight As Integer
-                    If img.Width >= img.Height Then
+                    If NurVerkleinern And img.Width <= Width And img.Height <= Height Then
+                        TmpWidth = img.Width
+                        TmpHeight = img.Height
+                    ElseIf img.Width >= img.Height Then
                         TmpWidth = Width
                         Try
                             TmpHeight = img.Height * Width / img.Width
@@ -1376,7 +1389,7 @@ Partial Public Class WP_Class1
     Function LEAD_getImgInfo_and_Thumb(ByVal SourceFile As String, ByVal DestThumbFile As String, ByVal ThumbSize As Integer) As String
         LEAD_getImgInfo_and_Thumb = ""
         If Not LeadInited Then InitLEADs()
-        Codecs = New RasterCodecs : img = Nothing
+        LEAD_Freigeben() : Codecs = New RasterCodecs : img = Nothing
 
         Dim geklappt As Boolean = False
 
@@ -1466,7 +1479,7 @@ Partial Public Class WP_Class1
 
         If AllowULog Then AddToUserActionLog("LEAD als JPEG speichern", SourceFile & ", " & DestinationFile)
         If Not LeadInited Then InitLEADs()
-        Codecs = New RasterCodecs : img = Nothing
+        LEAD_Freigeben() : Codecs = New RasterCodecs : img = Nothing
 
         Dim geklappt As Boolean = False
 
@@ -1857,7 +1870,7 @@ Partial Public Class WP_Class1
                 Dim wasgefunden As String = Mid(Temp, I, Len(Suche))
                 Dim Tmp1 As String = Left(Temp, I - 1)
                 Dim Tmp2 As String = ""
-                If Len(Temp) - I - Len(Suche) > 0 Then
+                If Len(Temp) - I - Len(Suche) >= 0 Then
                     Tmp2 = Right(Temp, Len(Temp) - I - Len(Suche) + 1)
                 Else
                     Tmp2 = ""
@@ -2119,7 +2132,7 @@ Partial Public Class WP_Class1
                     .EndUpdate()
                 End With
                 Try
-                    SetAttr(SessionTemp & DiskID, FileAttribute.Hidden)
+                    SetAttr(SessionTemp & "cb\" & DiskID, FileAttribute.Hidden)
                 Catch ex As Exception
                 End Try
                 Try

@@ -24,10 +24,11 @@ namespace Leadtools
         public RasterColor(int r, int g, int b) { R = r; G = g; B = b; }
     }
 
-    public sealed class RasterImage
+    public sealed class RasterImage : IDisposable
     {
         internal Bitmap Bitmap;
         internal RasterImage(Bitmap bitmap) { Bitmap = bitmap; }
+        public void Dispose() => Bitmap.Dispose();
         public int Width => Bitmap.Width;
         public int Height => Bitmap.Height;
         public int XResolution => Dpi(Bitmap.HorizontalResolution);
@@ -64,9 +65,11 @@ namespace Leadtools.Codecs
         public CodecsPngOptions Png { get; } = new CodecsPngOptions();
     }
 
-    public sealed class RasterCodecs
+    public sealed class RasterCodecs : IDisposable
     {
         public static void Startup() { }
+        // The stand-in holds nothing to release.
+        public void Dispose() { }
         public CodecsOptions Options { get; } = new CodecsOptions();
 
         public CodecsImageInfo GetInformation(string fileName, bool totalPages)
