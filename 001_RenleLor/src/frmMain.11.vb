@@ -231,6 +231,11 @@ Partial Public Class frmMain
                 End While
                 oConn.Close()
                 oConn.Dispose()
+                If fehler Then
+                    DatentraegerMarkierungenEntfernen()
+                    AllowChanges = True
+                    Exit Sub
+                End If
                 AllowChanges = True
                 Panel_Datentraegerbezeichnung.Tag = DiskID
                 If SelectedDiskIsAudio = False Then
