@@ -146,6 +146,8 @@ Partial Public Class frmMain
                     If Microsoft.VisualBasic.Right(NumID, 1) <> "\" Then NumID = NumID & "\"
                     ' Delete followed by insert keeps at most one note per folder. A failed delete
                     ' is ignored so the insert still runs.
+                    Dim trans As OleDb.OleDbTransaction = connOdbc.BeginTransaction()
+                    cmdOdbc.Transaction = trans
                     cmdOdbc.CommandText = "DELETE FROM OrdnerNotizen WHERE Ordner=?"
                     cmdOdbc.Parameters.Clear()
                     cmdOdbc.Parameters.AddWithValue("@Ordner", Remove_Sonderzeichen(NumID, True, 0, False))
@@ -161,8 +163,10 @@ Partial Public Class frmMain
                     cmdOdbc.Parameters.AddWithValue("@Notiz", Remove_Sonderzeichen(tmpNote, True, 60000, False))
                     Try
                         cmdOdbc.ExecuteNonQuery()
+                        trans.Commit()
                     Catch ex As Exception
-
+                        trans.Rollback()
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                     End Try
                 Else
                     cmdOdbc.CommandText = "UPDATE DiskFiles SET Notiz=? WHERE Nmmr=" & NumID

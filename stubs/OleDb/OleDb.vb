@@ -35,6 +35,10 @@ Namespace Global.System.Data.OleDb
             SetState(ConnectionState.Closed)
         End Sub
 
+        Public Function BeginTransaction() As OleDbTransaction
+            Return New OleDbTransaction(Db.BeginTransaction())
+        End Function
+
         ' As in the framework, a disposed connection forgets its connection string and can be opened again once it is set.
         Public Sub Dispose()
             Close()
@@ -51,6 +55,7 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbCommand
         Public Property CommandText As String = ""
         Public Property Connection As OleDbConnection
+        Public Property Transaction As OleDbTransaction
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New()
@@ -98,6 +103,7 @@ Namespace Global.System.Data.OleDb
             Dim count As Integer
             Dim c = Connection.Db.CreateCommand()
             c.CommandText = JetSql.Translate(CommandText, count)
+            If Transaction IsNot Nothing Then c.Transaction = Transaction.Tx
             If count > Parameters.Count Then Throw New OleDbException("No value given for one or more required parameters.")
             For i = 0 To count - 1
                 c.Parameters.AddWithValue("@p" & i, JetSql.DbValue(Parameters(i).Value))
@@ -112,6 +118,22 @@ Namespace Global.System.Data.OleDb
                 Throw New OleDbException(ex.Message, ex)
             End Try
         End Function
+    End Class
+
+    Public Class OleDbTransaction
+        Friend ReadOnly Tx As SqliteTransaction
+
+        Friend Sub New(tx As SqliteTransaction)
+            Me.Tx = tx
+        End Sub
+
+        Public Sub Commit()
+            Tx.Commit()
+        End Sub
+
+        Public Sub Rollback()
+            Tx.Rollback()
+        End Sub
     End Class
 
     Public Class OleDbParameter
