@@ -80,6 +80,7 @@ Partial Public Class frmMain
                         Catch ex As Exception
                             'NICHT ALLE FORMATE KÖNNEN ALS TEXTDATEI GELESEN WERDEN - AUFZÄHLUNG HIER NICHT VOLLSTÄNDIG
                             FehlerBeimLesen = True
+                            Me.Cursor = Cursors.Default
                         End Try
                         ' Hidden before any load, and shown again only through ZeigeKeineVorschau.
                         lbl_InfoKeineVorschau.Visible = False
