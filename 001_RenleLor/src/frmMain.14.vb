@@ -560,8 +560,8 @@ Partial Public Class frmMain
             If File.Exists(dbfile) Then
                 ' Files_oConnConStr carries a %DB% placeholder that is replaced with the file
                 ' path.
-                Dim oConn As New OleDbConnection(Replace(Files_oConnConStr, "%DB%", dbfile))
-                Dim oCmd As New OleDbCommand()
+                Using oConn As New OleDbConnection(Replace(Files_oConnConStr, "%DB%", dbfile))
+                Using oCmd As New OleDbCommand()
                 oCmd.Connection = oConn
 
                 oConn.Open()
@@ -572,6 +572,8 @@ Partial Public Class frmMain
                 oConn.Close()
 
                 oConn.Dispose()
+                End Using
+                End Using
             End If
         End If
     End Sub

@@ -4,6 +4,7 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
+        Implements IDisposable
         Private mState As ConnectionState = ConnectionState.Closed
         Friend Db As SqliteConnection
         Public Property ConnectionString As String = ""
@@ -40,7 +41,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ' As in the framework, a disposed connection forgets its connection string and can be opened again once it is set.
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
             Close()
             ConnectionString = ""
         End Sub
@@ -53,6 +54,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbCommand
+        Implements IDisposable
         Public Property CommandText As String = ""
         Public Property Connection As OleDbConnection
         Public Property Transaction As OleDbTransaction
@@ -94,7 +96,7 @@ Namespace Global.System.Data.OleDb
                        End Function)
         End Function
 
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
         ' Translates the Jet SQL and binds the "?" placeholders in order to the parameters (their names do not matter).
