@@ -50,6 +50,8 @@ Partial Public Class frmMain
 
         Me.ControlBox = False
 
+        Try
+
         Cursor = Cursors.WaitCursor
         ' Lets the disabled state and the wait cursor repaint before the long work starts.
         My.Application.DoEvents()
@@ -370,7 +372,7 @@ Partial Public Class frmMain
                 tmpCols &= "Ordner, Dateiname, "
             End If
             If Me.chk_Suchen_Spalte_ID3Tag.Checked Then
-                tmpCols &= "ID3Album, ID3Artist, ID3Genre, ID3Title, ID3Year, "
+                tmpCols &= "ID3Album, ID3Artist, ID3Title, "
             End If
             If Me.chk_Suchen_Spalte_Titel.Checked Then
                 tmpCols &= "ACTitle, "
@@ -491,6 +493,7 @@ Partial Public Class frmMain
                 Dim DBreader As OleDbDataReader = Nothing
                 DBCommand.Connection = DBConnection
                 '-------------------------------------------------------------------------------------
+                Try
                 DBConnection.Open()
                 ' Both queries run on this disk's connection one after the other, and each reader
                 ' is closed before the next ExecuteReader.
@@ -775,8 +778,11 @@ Partial Public Class frmMain
                     End While
                     DBreader.Close()
                 End If
+                Finally
+                If DBreader IsNot Nothing AndAlso Not DBreader.IsClosed Then DBreader.Close()
                 DBConnection.Close()
                 DBConnection.Dispose()
+                End Try
             End If '</DB>
         Next q
 
@@ -795,6 +801,7 @@ Partial Public Class frmMain
         ' Sorted only after the empty roots are gone.
         Tree_Suchergebnis.Nodes.Sort()
 
+        Finally
         pic_Progress_Suche.Visible = False
         txt_Benutzersuche.Visible = True
         System.IO.File.Delete(SessionTemp & "SuchProgress.png")
@@ -819,6 +826,7 @@ Partial Public Class frmMain
 
         Me.ControlBox = True
         Cursor = Cursors.Default
+        End Try
 
         ' The text box was shown again above, so once pending messages are processed it can take
         ' selection and focus for the next query.

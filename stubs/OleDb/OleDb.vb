@@ -189,6 +189,12 @@ Namespace Global.System.Data.OleDb
             Rows = Nothing
         End Sub
 
+        Public ReadOnly Property IsClosed As Boolean
+            Get
+                Return Rows Is Nothing
+            End Get
+        End Property
+
         Default Public ReadOnly Property Item(ordinal As Integer) As Object
             Get
                 Return GetValue(ordinal)
