@@ -234,10 +234,6 @@ Partial Public Class frmMain
 				Tree_Datentraeger.BeginUpdate()
 				Dim del_NameList As New ArrayList
 
-				' All removals go through the first node's parent, so the selected folders are
-				' expected to share it.
-				Dim del_Datentraeger As DevComponents.AdvTree.Node = Tree_Datentraeger.SelectedNodes(0).Parent
-
 				For Each cNode As DevComponents.AdvTree.Node In Tree_Datentraeger.SelectedNodes
 
 					'OrdnerFile (1.ter Parameter)
@@ -258,10 +254,12 @@ Partial Public Class frmMain
 				Next
 
 				' Nodes are removed after the loop so that SelectedNodes is not modified while it
-				' is being enumerated.
+				' is being enumerated. Each goes through its own parent node, so the selected
+				' folders may lie under different parents.
 				For del_Item As Integer = 0 To del_NameList.Count - 1
 					Try
-						del_Datentraeger.Nodes.Remove(Tree_Datentraeger.FindNodeByName(del_NameList(del_Item).ToString))
+						Dim del_Node As DevComponents.AdvTree.Node = Tree_Datentraeger.FindNodeByName(del_NameList(del_Item).ToString)
+						del_Node.Parent.Nodes.Remove(del_Node)
 					Catch ex As Exception
 					End Try
 				Next
@@ -395,10 +393,10 @@ Partial Public Class frmMain
 			For CC_arr As Integer = 0 To Arr_Folder.Count - 1
 				Dim cArr() = Split(Arr_Folder(CC_arr), "¦")
 
-				' Only the first Len(DiskID)+1+Len(Ordner) characters are compared,
-				' case-insensitively. For DiskID "{A}" and Ordner "\Docs", the first 9 characters
-				' must equal "{a}:\docs", so entries below that folder are dropped too.
-				If LCase(Microsoft.VisualBasic.Left(cArr(0), Microsoft.VisualBasic.Len(DiskID) + 1 + Microsoft.VisualBasic.Len(Ordner))) = LCase(DiskID & ":" & Ordner) Then
+				' Compared case-insensitively. For DiskID "{A}" and Ordner "\Docs", an entry is
+				' dropped when it equals "{a}:\docs" or starts with "{a}:\docs\", so entries below
+				' that folder are dropped too, but not siblings such as "\Docs2".
+				If LCase(cArr(0)) = LCase(DiskID & ":" & Ordner) OrElse LCase(Microsoft.VisualBasic.Left(cArr(0), Microsoft.VisualBasic.Len(DiskID) + 1 + Microsoft.VisualBasic.Len(Ordner.TrimEnd("\"c) & "\"))) = LCase(DiskID & ":" & Ordner.TrimEnd("\"c) & "\") Then
 					Continue For
 				Else
 					Arr_Folder_neu.Add(Arr_Folder(CC_arr))
@@ -436,9 +434,11 @@ Partial Public Class frmMain
 			lbl_Bar2Info.Refresh()
 			Bar2.RecalcLayout()
 
-			' LIKE with a trailing % is a prefix match, so rows for the folder and every folder
-			' below it are deleted in one statement.
-			Comm_Files.CommandText = "DELETE FROM DiskFiles WHERE Ordner LIKE '" & Remove_Sonderzeichen(Ordner, True, 0, False) & "%'"
+			' Rows for the folder itself and, through LIKE with "\%", for every folder below it
+			' are deleted in one statement. Wildcard characters in the name are bracketed.
+			Dim OrdnerSql As String = Remove_Sonderzeichen(Ordner, True, 0, False)
+			Dim OrdnerLike As String = Replace(Replace(Replace(OrdnerSql.TrimEnd("\"c), "[", "[[]"), "%", "[%]"), "_", "[_]")
+			Comm_Files.CommandText = "DELETE FROM DiskFiles WHERE Ordner = '" & OrdnerSql & "' OR Ordner LIKE '" & OrdnerLike & "\%'"
 			Comm_Files.ExecuteNonQuery()
 
 			Conn_Files.Close()

@@ -122,6 +122,7 @@ Namespace Global.System.Data.OleDb
 
         ' Jet SQL as RenleLor writes it → SQLite: ? → @p0, @p1 ...; #m/d/yyyy hh:mm:ss AM# → 'yyyy-MM-dd HH:mm:ss';
         ' a & b → IFNULL(a,'') || IFNULL(b,'') (Jet's & treats Null as ""); DELETE * FROM → DELETE FROM;
+        ' LIKE 'a[_]b[%]' (Jet's brackets take a wildcard literally) → LIKE 'a^_b^%' ESCAPE '^';
         ' in CREATE/ALTER TABLE: COUNTER/AUTOINCREMENT/IDENTITY(s,i) → INTEGER PRIMARY KEY AUTOINCREMENT (ALTER: INTEGER),
         ' text types compare case-insensitively as in Jet (COLLATE NOCASE). The other Jet type names (TEXT(n), MEMO, DOUBLE,
         ' DATETIME, OLEOBJECT, DECIMAL ...) stay: Mono.Data.Sqlite reads their values back as the matching .NET types.
@@ -145,6 +146,8 @@ Namespace Global.System.Data.OleDb
                     s = "'" & Date.Parse(s.Trim("#"c), Invariant).ToString("yyyy-MM-dd HH:mm:ss", Invariant) & "'"
                 ElseIf s = "&" Then
                     s = "||"
+                ElseIf s.StartsWith("'") AndAlso s.Contains("[") AndAlso Neighbour(t, i, -1).ToUpperInvariant() = "LIKE" Then
+                    s = Regex.Replace(s.Replace("^", "^^"), "\[(.)\]", Function(m) If("%_".Contains(m.Groups(1).Value), "^", "") & m.Groups(1).Value) & " ESCAPE '^'"
                 ElseIf s = "*" AndAlso Neighbour(t, i, -1).ToUpperInvariant() = "DELETE" Then
                     s = ""
                 ElseIf (Char.IsLetter(s(0)) OrElse s(0) = "["c) AndAlso (Neighbour(t, i, -1) = "&" OrElse Neighbour(t, i, 1) = "&") Then
