@@ -171,7 +171,7 @@ Partial Public Class frmMain
                         ' On the first pass next_Ordner still starts with the "\" kept when the
                         ' outer archive was split off, and this drops that first character.
                         ' Example: "\x.rar\y.txt" gives ArPfad "x.rar" and nARNextPath "y.txt".
-                        ArPfad = Strings.Right(ArPfad, Len(ArPfad) - 1)
+                        If Strings.Left(ArPfad, 1) = "\" Then ArPfad = Strings.Right(ArPfad, Len(ArPfad) - 1)
                         Dim nARNextPath As String = Strings.Right(next_Ordner, Len(next_Ordner) - Val(aPos(0)) - 4)
 
                         Entpacken(Ar_File, ArPfad)
