@@ -353,7 +353,19 @@ Partial Public Class frmMain
 
         ' After a thread error the flag is reset and only the markings are cleared and the
         ' selection restored. The filtering is not run.
-        If LastWasThreadErr = False Then Call DatentraegerMarkierungenEntfernen() Else LastWasThreadErr = False : Call DatentraegerMarkierungenEntfernen() : If IsNothing(SelNode) = False Then Tree_Datentraeger.SelectedNode = SelNode : Exit Sub
+        If LastWasThreadErr = False Then
+            Call DatentraegerMarkierungenEntfernen()
+        Else
+            LastWasThreadErr = False
+            Call DatentraegerMarkierungenEntfernen()
+            If IsNothing(SelNode) = False Then
+                Tree_Datentraeger.EndUpdate()
+                Cursor = Cursors.Default
+                If FreshBegin = True Then Tree_Datentraeger.EndUpdate()
+                Tree_Datentraeger.SelectedNode = SelNode
+                Exit Sub
+            End If
+        End If
 
         ' The filter string looks like "|mp3|jpg|". Splitting it gives "", "mp3", "jpg", "". Empty
         ' entries are skipped, so this builds "(Extens=? OR Extens=?)". The placeholder count must
