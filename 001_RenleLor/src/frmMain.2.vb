@@ -32,6 +32,8 @@ Partial Public Class frmMain
     Dim MoveCur As New Cursor(My.Resources.Mauszeiger_Verschieben_64.GetHicon())
     Dim NoDropCur As New Cursor(My.Resources.NoDrop_2_32.GetHicon())
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
 #End Region
 
 
@@ -42,6 +44,12 @@ Partial Public Class frmMain
     'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            DestroyIcon(MoveCur.Handle)
+            MoveCur.Dispose()
+            DestroyIcon(NoDropCur.Handle)
+            NoDropCur.Dispose()
+        End If
         ' Only on explicit disposal; components stays Nothing when the designer added none, so
         ' the check avoids a null call.
         If disposing AndAlso components IsNot Nothing Then
