@@ -174,7 +174,11 @@ Partial Public Class frmMain
                     ' The extension key's default value names the file type key, and that key's
                     ' default value is the description. Any failure along the way is swallowed,
                     ' leaving the description empty.
-                    oneExtension.Description = My.Computer.Registry.ClassesRoot.OpenSubKey(My.Computer.Registry.ClassesRoot.OpenSubKey(strCurrentExtensionKeyName).GetValue("")).GetValue("")
+                    Using extKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.OpenSubKey(strCurrentExtensionKeyName)
+                        Using typeKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.OpenSubKey(extKey.GetValue(""))
+                            oneExtension.Description = typeKey.GetValue("")
+                        End Using
+                    End Using
                 Catch
                 End Try
                 ' A missing description is shown as "None".
