@@ -43,8 +43,8 @@ Partial Public Class frmMain
                     If LCase(Strings.Right(TotalFiles(XC), 8)) = "_16p.png" Then
                         Dim f As String = GBFF.FilenameOnly(TotalFiles(XC), False)
                         f = (LCase(Strings.Left(f, Len(f) - 8)))
-                        PicExt.Load(TotalFiles(XC))
                         Try
+                            PicExt.Load(TotalFiles(XC))
                             ' A clone is stored because the shared PictureBox gets a new image on
                             ' the next Load and is disposed afterwards. A failed add skips only
                             ' this icon.
@@ -88,6 +88,7 @@ Partial Public Class frmMain
         ' every path that leaves after this point.
         Me.Grid_Dateiliste.BeginUpdate()
         Dim Files_oConn As New OleDb.OleDbConnection(Replace(Files_oConnConStr, "%DB%", Dbase_temp))
+        Try
         Dim Files_oComm As New OleDb.OleDbCommand
         Files_oComm.Connection = Files_oConn
         Files_oConn.Open()
@@ -115,11 +116,13 @@ Partial Public Class frmMain
                 Next
             End If
         Next
-        Files_oConn.Close()
-        Files_oConn.Dispose()
+        Finally
+            Files_oConn.Close()
+            Files_oConn.Dispose()
 
 
-        Me.Grid_Dateiliste.EndUpdate()
+            Me.Grid_Dateiliste.EndUpdate()
+        End Try
 
     End Sub
     ''' <summary>
