@@ -92,7 +92,12 @@ Partial Public Class frmMain
                 'Ordner >SessionTemp\cb\???\< nach cb-Ordnern mit Finished.txt absuchen
                 Dim ZielDateien As String()
                 Dim ZielOrdner As String
-                ZielDateien = Directory.GetFiles(SessionTemp & "cb\", "Finished.txt", SearchOption.AllDirectories)
+                ZielDateien = Nothing
+                Try
+                    ZielDateien = Directory.GetFiles(SessionTemp & "cb\", "Finished.txt", SearchOption.AllDirectories)
+                Catch ex As Exception
+
+                End Try
 
                 If ZielDateien IsNot Nothing AndAlso ZielDateien.Length > 0 Then
                     For i As Integer = 0 To UBound(ZielDateien)
@@ -464,6 +469,7 @@ Partial Public Class frmMain
             Dim Kategorien_Reader As OleDbDataReader = Nothing
             Kategorien_Command.CommandText = "SELECT KategorieID, Bezeichnung FROM Kategorien ORDER BY Bezeichnung ASC"
 
+            Try
             oConnection.Open()
             Kategorien_Reader = Kategorien_Command.ExecuteReader()
             Do While Kategorien_Reader.Read    'Alle Sätze durchgehen
@@ -489,9 +495,15 @@ Partial Public Class frmMain
                     .Nodes.Add(KateNode)
                 End If
             Loop
-            Kategorien_Reader.Close()
-            oConnection.Close()
-            oConnection.Dispose()
+            Catch
+                .EndUpdate()
+                istKateLaden = False
+                Throw
+            Finally
+                If Kategorien_Reader IsNot Nothing Then Kategorien_Reader.Close()
+                oConnection.Close()
+                oConnection.Dispose()
+            End Try
 
             'Width der Spalten neu einstellen
             Dim ColMengeBreite As Integer = Tree_Kategorien.Width - SystemInformation.VerticalScrollBarWidth - 4 - 50 - 12
@@ -588,6 +600,7 @@ Partial Public Class frmMain
 
         Dim Check_Reader As OleDbDataReader = Nothing
         Check_Command.CommandText = "SELECT DISTINCT(DiskID) FROM DiskList"
+        Try
         oConnection.Open()
         Check_Reader = Check_Command.ExecuteReader()
 
@@ -605,9 +618,14 @@ Partial Public Class frmMain
             End If
         Loop
 
-        Check_Reader.Close()
-        oConnection.Close()
-        oConnection.Dispose()
+        Catch
+            DBGetInfoLaeuft = False
+            Throw
+        Finally
+            If Check_Reader IsNot Nothing Then Check_Reader.Close()
+            oConnection.Close()
+            oConnection.Dispose()
+        End Try
 
         'Dateigrößen ermitteln
         Dim DBFullSize As Double = 0
@@ -715,6 +733,7 @@ Partial Public Class frmMain
         Total_Command.Connection = oConnection
 
         Dim Total_Reader As OleDbDataReader = Nothing
+        Try
         oConnection.Open()
 
         ' Uses the same rule as Kategorien_Laden, which skips categories with an empty ID or name.
@@ -782,9 +801,14 @@ Partial Public Class frmMain
             End If
         Next
 
-        Total_Reader.Close()
-        oConnection.Close()
-        oConnection.Dispose()
+        Catch
+            ZaehlenLaeuft = False
+            Throw
+        Finally
+            If Total_Reader IsNot Nothing Then Total_Reader.Close()
+            oConnection.Close()
+            oConnection.Dispose()
+        End Try
 
         ZaehlenLaeuft = False
     End Sub
