@@ -203,6 +203,7 @@ Partial Public Class frmMain
 
 
             Command.CommandText = SQLSTRING
+            Try
             conn.Open()
             rdr = Command.ExecuteReader()
 
@@ -310,6 +311,14 @@ Partial Public Class frmMain
                 .Nodes.Add(Node)
 
             Loop
+            Catch
+                If rdr IsNot Nothing Then rdr.Close()
+                conn.Dispose()
+                .EndUpdate()
+                Me.Cursor = Cursors.Default
+                DatentraegListeWirdGeladen = False
+                Throw
+            End Try
 
             rdr.Close()
             conn.Close()
@@ -445,7 +454,7 @@ Partial Public Class frmMain
                         ' the folder filter is not applied.
                         GoTo Schluss
                     End Try
-                    If nRoot IsNot Nothing Then
+                    If nRoot IsNot Nothing AndAlso UBound(liS) >= 4 Then
                         ThfO = Nothing
                         Try
                             ThfO = New Node
