@@ -255,11 +255,19 @@ Partial Public Class frmMain
                     Dim pTag() As String = Split(yNode.TagString, "|")
 
                     ' CancelLoadNode is checked once per subfolder row.
-                    If CancelLoadNode Then GoTo LLLEnd
+                    If CancelLoadNode Then
+                        .EndUpdate()
+                        Me.Cursor = System.Windows.Forms.Cursors.Default
+                        AllowChanges = True
+                        GoTo LLLEnd
+                    End If
 
                     Try
                         .SetData(x, 3, pTag(1))
                     Catch ex As Exception
+                        .EndUpdate()
+                        Me.Cursor = System.Windows.Forms.Cursors.Default
+                        AllowChanges = True
                         GoTo LLLEnd
                     End Try
                     .SetData(x, 4, pTag(0))
@@ -412,6 +420,9 @@ Partial Public Class frmMain
                         NumFolders = Val(odr.Item(0))
                         odr.Close()
                     Catch ex As Exception
+                        If odr IsNot Nothing Then odr.Close()
+                        oConn.Close()
+                        oConn.Dispose()
                         GoTo LLLroot
                     End Try
 
@@ -542,7 +553,9 @@ Partial Public Class frmMain
                         End If
                         If File.Exists(CacheOrdner & "Media\" & diskid & "\" & aktNmmr & "_16.png") Then
                             Try
-                                .SetCellImage(x, 0, CType(Image.FromFile(CacheOrdner & "Media\" & diskid & "\" & aktNmmr & "_16.png").Clone, Image))
+                                Using aGeladen As Image = Image.FromFile(CacheOrdner & "Media\" & diskid & "\" & aktNmmr & "_16.png")
+                                    .SetCellImage(x, 0, CType(aGeladen.Clone, Image))
+                                End Using
                             Catch ex As Exception
 
                             End Try
@@ -553,8 +566,9 @@ Partial Public Class frmMain
                             ' file's cache name, so the next load finds it.
                             Try
                                 Dim aPic = .GetCellImage(x, 0)
-                                aPic.Clone.Save(CacheOrdner & "Media\" & diskid & "\" & aktNmmr & "_16.png", Imaging.ImageFormat.Png)
-                                aPic.Dispose()
+                                Using aKopie As Image = CType(aPic.Clone, Image)
+                                    aKopie.Save(CacheOrdner & "Media\" & diskid & "\" & aktNmmr & "_16.png", Imaging.ImageFormat.Png)
+                                End Using
                                 aPic = Nothing
                             Catch ex As Exception
 
