@@ -12,6 +12,8 @@ Partial Public Class frm_Archivieren
 
 #Region "Dateiindex_erstellen"
 
+	Private ReadOnly WordZaehlerLock As New Object
+
 	Private Sub get_PDFInfos()
 
 		' Pad the shared lists to the file count first, so every index i can be assigned directly,
@@ -44,9 +46,11 @@ Partial Public Class frm_Archivieren
 								Try
 									Dim finfo As New IO.FileInfo(Liste_Dateien.Item(i))
 									' FileSize is an Integer, so a file of 2 GB or more makes this
-									' assignment throw; FileSize then stays 0 and fails the
-									' minimum check unless the minimum is 0.
+									' assignment throw; FileSize is then set to -1 and fails the
+									' minimum check.
 									FileSize = finfo.Length
+								Catch ex As OverflowException
+									FileSize = -1
 								Catch ex As Exception
 								End Try
 
@@ -65,13 +69,21 @@ Partial Public Class frm_Archivieren
 
 										Dim strFilenamePDF As String = ""
 										Dim FehlerAufgetreten As Boolean = False
+										Dim tmpPDFDoc As org.pdfbox.pdmodel.PDDocument = Nothing
 										Try
 											Dim myTextStripper As New org.pdfbox.util.PDFTextStripper
-											Dim tmpPDFDoc As org.pdfbox.pdmodel.PDDocument = org.pdfbox.pdmodel.PDDocument.load(Liste_Dateien.Item(i))
+											tmpPDFDoc = org.pdfbox.pdmodel.PDDocument.load(Liste_Dateien.Item(i))
 											strFilenamePDF = (myTextStripper.getText(tmpPDFDoc))
-											tmpPDFDoc.close()
 										Catch ex As Exception
 											FehlerAufgetreten = True
+										Finally
+											If tmpPDFDoc IsNot Nothing Then
+												Try
+													tmpPDFDoc.close()
+												Catch ex As Exception
+													FehlerAufgetreten = True
+												End Try
+											End If
 										End Try
 
 										' Text that is empty once line breaks are removed counts
@@ -254,7 +266,9 @@ Partial Public Class frm_Archivieren
 														'Halbgroße Datei anlegen, über die die Volltextsuche geht...
 														System.IO.File.WriteAllText(PreviewFolder & strSubfolder & Format(i, "") & ".txt", Trim(Replace(Replace(.Selection.Text, vbCrLf, " "), vbTab, " ")), System.Text.Encoding.Unicode)
 
-														Info_Anz_WordDateien += 1
+														SyncLock WordZaehlerLock
+															Info_Anz_WordDateien += 1
+														End SyncLock
 													End If
 
 												End If
@@ -387,7 +401,9 @@ Partial Public Class frm_Archivieren
 														'Halbgroße Datei anlegen, über die die Volltextsuche geht...
 														System.IO.File.WriteAllText(PreviewFolder & strSubfolder & Format(i, "") & ".txt", Trim(Replace(Replace(.Selection.Text, vbCrLf, " "), vbTab, " ")), System.Text.Encoding.Unicode)
 
-														Info_Anz_WordDateien += 1
+														SyncLock WordZaehlerLock
+															Info_Anz_WordDateien += 1
+														End SyncLock
 													End If
 
 												End If
