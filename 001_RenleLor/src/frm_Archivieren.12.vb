@@ -361,8 +361,11 @@ Partial Public Class frm_Archivieren
                                 graphicImage.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
                                 graphicImage.DrawRectangle(Pens.White, 0, 0, tbm.Width + 5, tbm.Height + 5)
 
-                                Try : graphicImage.DrawImage(actImage.Image, 0, 0, width, height) : Catch ex As Exception : End Try ' bild verkleinern
+                                Dim drawOK As Boolean = False
+                                Try : graphicImage.DrawImage(actImage.Image, 0, 0, width, height) : drawOK = True : Catch ex As Exception : End Try ' bild verkleinern
                                 graphicImage.Dispose()
+                                actImage.Image.Dispose()
+                                actImage.Dispose()
 
                                 '--- Speicherparameter und Speicherung
 
@@ -381,7 +384,7 @@ Partial Public Class frm_Archivieren
                                 ' If no JPEG encoder was found, Save fails inside this Try and the
                                 ' record gets flag 0.
                                 Try
-                                    tbm.Save(PreviewFolder & PreviewFolderN & Format(ii, "###########0") & ".jpg", jgpEncoder, myEncoderParameters)
+                                    If drawOK Then tbm.Save(PreviewFolder & PreviewFolderN & Format(ii, "###########0") & ".jpg", jgpEncoder, myEncoderParameters)
                                 Catch ex As Exception
                                 End Try
                                 tbm.Dispose()
@@ -396,7 +399,7 @@ Partial Public Class frm_Archivieren
                                 ' for example "4000¦3000¦72¦¦1". The flag is the fifth field,
                                 ' after an empty fourth one.
                                 Arr_StandardBilder.Item(ii) = Format(Original_width, "###########0") & "¦" & Format(Original_height, "###########0") & "¦" & Format(Original_hrez, "###########0") & "¦"
-                                If File.Exists(PreviewFolder & PreviewFolderN & Format(ii, "###########0") & ".jpg") Then
+                                If drawOK AndAlso File.Exists(PreviewFolder & PreviewFolderN & Format(ii, "###########0") & ".jpg") Then
                                     Arr_StandardBilder.Item(ii) += "¦1"
                                 Else
                                     Arr_StandardBilder.Item(ii) += "¦0"
