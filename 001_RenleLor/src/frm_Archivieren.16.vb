@@ -181,6 +181,7 @@ Partial Public Class frm_Archivieren
         command = New OleDbCommand
         command.Connection = connection
         connection.Open()
+        Try
 
         di = New DriveInfo(Replace(currLW, "\", "/"))
         volLabel = ""
@@ -230,8 +231,10 @@ Partial Public Class frm_Archivieren
         command.CommandText = sql
         command.ExecuteNonQuery()
 
+        Finally
         connection.Close()
         connection.Dispose()
+        End Try
 
         ' Leftover icon files are removed before new ones are saved. Delete failures are ignored.
         Try
