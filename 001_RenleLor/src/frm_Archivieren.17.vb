@@ -280,11 +280,13 @@ Partial Public Class frm_Archivieren
                 'Driveicon_32 Diskfile On SessionTemp
                 Dim DW_DI_32 As DiskFile = New DiskFile(GB_Helper.SessionTemp + "Driveicon_32.png")
                 ' Passing True replaces an icon entry of the same name left by an earlier run.
-                Dim DW_DI_32_Z As ZippedFile = CType(DW_DI_32.CopyTo(Archiv, True), ZippedFile)
+                Dim DW_DI_32_Z As ZippedFile = Nothing
+                If IO.File.Exists(GB_Helper.SessionTemp + "Driveicon_32.png") Then DW_DI_32_Z = CType(DW_DI_32.CopyTo(Archiv, True), ZippedFile)
 
                 'Driveicon_16 Diskfile On SessionTemp
                 Dim DW_DI_16 As DiskFile = New DiskFile(GB_Helper.SessionTemp + "Driveicon_16.png")
-                Dim DW_DI_16_Z As ZippedFile = CType(DW_DI_16.CopyTo(Archiv, True), ZippedFile)
+                Dim DW_DI_16_Z As ZippedFile = Nothing
+                If IO.File.Exists(GB_Helper.SessionTemp + "Driveicon_16.png") Then DW_DI_16_Z = CType(DW_DI_16.CopyTo(Archiv, True), ZippedFile)
 
             End With
 
@@ -323,7 +325,7 @@ Partial Public Class frm_Archivieren
 
             ' This is a fallback for a move that failed. When the target is still missing and the
             ' source is still in SessionTemp, the file is copied with overwrite and the temporary
-            ' copy is deleted.
+            ' copy is deleted once the target exists.
             If IO.File.Exists(WP_Module1.GlobalSettings.Ordner_Datenbank + currDiskID + ".DSC3extended1") = False And IO.File.Exists(GB_Helper.SessionTemp + currDiskID + ".DSC3extended1") = True Then
                 Try
                     IO.File.Copy(GB_Helper.SessionTemp + currDiskID + ".DSC3extended1", WP_Module1.GlobalSettings.Ordner_Datenbank + currDiskID + ".DSC3extended1", True)
@@ -332,7 +334,7 @@ Partial Public Class frm_Archivieren
                 End Try
 
                 Try
-                    IO.File.Delete(GB_Helper.SessionTemp + currDiskID + ".DSC3extended1")
+                    If IO.File.Exists(WP_Module1.GlobalSettings.Ordner_Datenbank + currDiskID + ".DSC3extended1") Then IO.File.Delete(GB_Helper.SessionTemp + currDiskID + ".DSC3extended1")
                 Catch ex As Exception
 
                 End Try
@@ -346,7 +348,7 @@ Partial Public Class frm_Archivieren
                 End Try
 
                 Try
-                    IO.File.Delete(GB_Helper.SessionTemp + currDiskID + ".DSC3extended2")
+                    If IO.File.Exists(WP_Module1.GlobalSettings.Ordner_Datenbank + currDiskID + ".DSC3extended2") Then IO.File.Delete(GB_Helper.SessionTemp + currDiskID + ".DSC3extended2")
                 Catch ex As Exception
 
                 End Try
@@ -360,7 +362,7 @@ Partial Public Class frm_Archivieren
                 End Try
 
                 Try
-                    IO.File.Delete(GB_Helper.SessionTemp + currDiskID + ".DSC3extended3")
+                    If IO.File.Exists(WP_Module1.GlobalSettings.Ordner_Datenbank + currDiskID + ".DSC3extended3") Then IO.File.Delete(GB_Helper.SessionTemp + currDiskID + ".DSC3extended3")
                 Catch ex As Exception
 
                 End Try
