@@ -434,6 +434,11 @@ Partial Public Class frm_Archivieren
                 SelectedDriveButton = New ButtonItem
                 Laufwerk_Click(SelectedDriveButton, Nothing, ArchivierenFreiUNC)
             End If
+
+            Try
+                l_frm.Dispose()
+            Catch ex As Exception
+            End Try
         Else
             With FolderBrowserDialog1
                 .Description = LangTxt(1017)
