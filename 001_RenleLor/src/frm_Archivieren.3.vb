@@ -102,7 +102,7 @@ Partial Public Class frm_Archivieren
             If doch > 0 Then
                 Dim zce As Integer = InStr(doch, RC, ">")
 
-                If zce = 0 Then
+                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
                     RC = Strings.Left(RC, doch - 1)
                 End If
             End If
