@@ -230,8 +230,8 @@ Partial Public Class frm_Archivieren
             cbo_AudioCD_Kategorie.Items.Add(ohneKateacd)
             .Items.Add(ohneKate)
             While mDR.Read
-                Dim tmpKateID As String = Restore_Sonderzeichen(mDR.GetString(mDR.GetOrdinal("KategorieID")))
-                Dim tmpKateBez As String = Restore_Sonderzeichen(mDR.GetString(mDR.GetOrdinal("Bezeichnung")))
+                Dim tmpKateID As String = Restore_Sonderzeichen(mDR(mDR.GetOrdinal("KategorieID")).ToString)
+                Dim tmpKateBez As String = Restore_Sonderzeichen(mDR(mDR.GetOrdinal("Bezeichnung")).ToString)
                 ' Rows whose ID or name is empty after restoring gets no entry in either list.
                 If Not tmpKateID = "" And Not tmpKateBez = "" Then
                     Dim Kate As New DevComponents.Editors.ComboItem
