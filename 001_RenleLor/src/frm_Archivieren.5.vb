@@ -110,6 +110,7 @@ Partial Public Class frm_Archivieren
         Dim hatRemoveable As Boolean = False
 
         IDX = 0
+        Try
         For Each DI As System.IO.DriveInfo In My.Computer.FileSystem.Drives
             Dim volLabel As String = ""
             Dim volGESAMT As String = ""
@@ -232,6 +233,7 @@ Partial Public Class frm_Archivieren
                             ' Centres the 32-pixel icon in a 48-pixel canvas, (48 - 32) / 2 = 8,
                             ' to match the size of the 48-pixel drive images.
                             .DrawImage(PB.Image, 8, 8, 32, 32) 'Here u change the size of your icon
+                            PB.Image.Dispose()
                             PB.Dispose()
 
 
@@ -345,6 +347,7 @@ Partial Public Class frm_Archivieren
 
             IDX += 1
         Next
+        Finally
 
         ItmC_CDRom.Visible = hatCDRom
         ItmC_Fixed.Visible = hatFixed
@@ -360,6 +363,7 @@ Partial Public Class frm_Archivieren
         ItemPanel1.Enabled = True
         Panel_OKAbbrechen.Enabled = True
         Me.ControlBox = True
+        End Try
 
     End Sub
 
