@@ -173,7 +173,12 @@ Partial Public Class frm_Archivieren
         txt_AudioCD_Year.Text = ""
 
         ' currLW is joined with "\" to form the root, e.g. "E:" gives "E:\".
-        Dim cdatei() As String = Directory.GetFiles(currLW & "\", "*.cda", SearchOption.TopDirectoryOnly)
+        ' A drive that is not ready or holds no disc leaves the list empty.
+        Dim cdatei() As String = New String() {}
+        Try
+            cdatei = Directory.GetFiles(currLW & "\", "*.cda", SearchOption.TopDirectoryOnly)
+        Catch ex As Exception
+        End Try
 
 
         With Grid_AudioCDTracks
