@@ -96,7 +96,7 @@ Partial Public Class frm_Archivieren
 
 
         'Alle Threads fertig?
-        If Not Running_Musikdateien And Not Running_FileFolder And Not Running_Textdateien And Not Running_StandardBilder And Not Running_LEADBilder And Not Running_ExcelDateien And Not Running_Worddateien And Not Running_Worddateien2 And Not Running_Symbole And Not Running_PDFDateien Then
+        If Not Running_Musikdateien And Not Running_FileFolder And Not Running_Textdateien And Not Running_Textdateien2 And Not Running_StandardBilder And Not Running_LEADBilder And Not Running_ExcelDateien And Not Running_Worddateien And Not Running_Worddateien2 And Not Running_Symbole And Not Running_PDFDateien Then
 
 
             ' The timer is stopped first so this finishing branch runs only once, because the
