@@ -216,6 +216,7 @@ Public Class frm_Backup
         Dim UNC_Liste As New ArrayList
         Dim falsche_dateien As New ArrayList
         Dim conConnection As New OleDb.OleDbConnection(oConnConStr)
+        Try
         Dim objCommand As New OleDb.OleDbCommand()
         objCommand.Connection = conConnection
         Dim objReader As OleDb.OleDbDataReader = Nothing
@@ -248,6 +249,7 @@ Public Class frm_Backup
 
         objCommand.CommandText = "DELETE FROM UNC"
         objCommand.ExecuteNonQuery()
+        Try
 
         conConnection.Close()
 
@@ -304,10 +306,12 @@ Public Class frm_Backup
 
                 If btn_SicherungAbbrechen.Enabled = False Then Exit For
             Next
+            If falsche_dateien.Count > 0 Then btn_SicherungAbbrechen.Enabled = False
 
             .EndUpdate()
         End With
 
+        Finally
         conConnection.Open()
         Me.Text = LangTxt(1050)
         ' The UNC rows are restored before the cancel check, so they come back whether the backup
@@ -322,10 +326,14 @@ Public Class frm_Backup
             objCommand.ExecuteNonQuery()
         Next
         conConnection.Dispose()
+        End Try
+        Finally
+            conConnection.Dispose()
+        End Try
 
         LabelX10.Text = LangTxt(1066)
 
-        ' Enabled still being True means the run was not cancelled.
+        ' Enabled still being True means the run was not cancelled and every file was packed.
         If btn_SicherungAbbrechen.Enabled = True Then
             ' find the size of the zip
             ' aktuelle Größe der packdatei herausfinden!
