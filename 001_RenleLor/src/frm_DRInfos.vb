@@ -402,9 +402,10 @@ nxti:
 
         DBcmd.CommandText = "SELECT * FROM DiskList WHERE DiskID=?"
         DBcmd.Parameters.AddWithValue("DiskID", tDisk)
+        Try
         DBcon.Open()
         DBr = DBcmd.ExecuteReader
-        DBr.Read()
+        If DBr.Read() Then
 
         Dim DriveIcon As Integer = DBr.GetValue(DBr.GetOrdinal("DrIcon"))
         ' Codes 2 and 3 share the same type text and differ only in the icon. Any code not listed
@@ -435,13 +436,15 @@ nxti:
 
         ' If a cached icon for this disk exists, it replaces the icon chosen from DrIcon.
         If System.IO.File.Exists(CacheOrdner & "Media\" & tDisk & "\Driveicon_32.png") = True Then
-            img_DriveIcon.Image = Image.FromFile(CacheOrdner & "Media\" & tDisk & "\Driveicon_32.png").Clone
+            Using tIcon As Image = Image.FromFile(CacheOrdner & "Media\" & tDisk & "\Driveicon_32.png")
+                img_DriveIcon.Image = tIcon.Clone
+            End Using
         End If
 
         txt_Bezeichnung.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DiskBezeichnung")))
-        txt_Aufbewahrungsort.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("Aufbewahrung")))
-        txt_Datentraegernotiz.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DiskNotiz")))
-        txt_DatentraegerNr.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DNo1")))
+        txt_Aufbewahrungsort.Text = Restore_Sonderzeichen(DBr("Aufbewahrung").ToString)
+        txt_Datentraegernotiz.Text = Restore_Sonderzeichen(DBr("DiskNotiz").ToString)
+        txt_DatentraegerNr.Text = Restore_Sonderzeichen(DBr("DNo1").ToString)
 
         lbl_OrigLW.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("OrigDriveLetter")))
         lbl_OrigVolumelabel.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DrVolumeLabel")))
@@ -454,9 +457,12 @@ nxti:
         HDBelegtAlt = HDGesamtkapazitätAlt - HDFreiAlt
 
 
-        DBr.Close()
+        End If
+        Finally
+        If DBr IsNot Nothing Then DBr.Close()
         DBcon.Close()
         DBcon.Dispose()
+        End Try
 
         lbl_Belegt.Text = WP.FormatSpeicherplatz(HDBelegtAlt, "#")
         lbl_Frei.Text = WP.FormatSpeicherplatz(HDFreiAlt, "#")

@@ -201,6 +201,12 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        Default Public ReadOnly Property Item(name As String) As Object
+            Get
+                Return GetValue(GetOrdinal(name))
+            End Get
+        End Property
+
         Public Function GetValue(ordinal As Integer) As Object
             If Rows Is Nothing OrElse Pos < 0 OrElse Pos >= Rows.Count Then Throw New InvalidOperationException("No data exists for the row/column.")
             Return Rows(Pos)(ordinal)
