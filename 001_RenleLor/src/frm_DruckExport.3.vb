@@ -43,6 +43,9 @@ Partial Public Class frm_DruckExport
         If LeerzeichenErhalten = False Then temp = Replace(temp, Chr(32), "<#32>")
 
         If MaxTextLaenge > 0 Then
+            ' A cut between the "<" and "#" of a token would leave a stray "<", so the cut goes one
+            ' character earlier.
+            If Mid(temp, MaxTextLaenge, 2) = "<#" Then temp = Strings.Left(temp, MaxTextLaenge - 1)
             temp = TextMaxLaenge(temp, MaxTextLaenge)
 
             ' Cutting to length can split the last token. For "ab<#39>" cut to 5 characters,
@@ -308,6 +311,7 @@ getGO:      .Rows.Fixed = 1
                 .SetUserData(tmpGuiID, 0, tmpDiskID)
                 ' Checked after AddItem, so the row just read stays in the table when the run is
                 ' stopped.
+                My.Application.DoEvents()
                 If btn_ErstellenAbbrechen.Enabled = False Then Exit Do
 
             Loop
