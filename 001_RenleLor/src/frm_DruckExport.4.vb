@@ -122,6 +122,7 @@ LoadData:
             Dim ComboItem As DevComponents.Editors.ComboItem = cbo_Kate2.SelectedItem
             ' The table name is DiskList followed by the Tag of the selected category item.
             oCmd.CommandText = "SELECT DiskID, DrIcon, ArchivDatum, DiskBezeichnung, DiskNotiz, DNo1, KateID, Aufbewahrung FROM DiskList" + ComboItem.Tag + " ORDER BY DiskBezeichnung ASC"
+            Try
             oConn.Open()
             oReader = oCmd.ExecuteReader()
             While oReader.Read
@@ -135,6 +136,7 @@ LoadData:
 
                 ' The disk's own file database is opened only when files are listed, kept open for
                 ' all its folders, and closed after the folder loop.
+                Try
                 If chkD_OrdnerDateien.Checked Then
                     Dim sConnStr As String = GlobalSettings.Ordner_Datenbank & DiskID & ".dscdb"
                     r_oConn = New OleDbConnection(Replace(Files_oConnConStr, "%DB%", sConnStr))
@@ -297,14 +299,18 @@ LoadData:
                         End If
                     Next
                 End If
-                If chkD_OrdnerDateien.Checked Then r_oConn.Close() : r_oConn.Dispose()
+                Finally
+                    If r_oConn IsNot Nothing Then r_oConn.Close() : r_oConn.Dispose()
+                End Try
                 If btn_ErstellenAbbrechen.Enabled = False Then
                     Exit While
                 End If
             End While
-            oReader.Close()
+            Finally
+            If oReader IsNot Nothing Then oReader.Close()
             oConn.Close()
             oConn.Dispose()
+            End Try
 
             If Not chkD_Typ.Checked Then
                 .Cols.Remove("NAME_01")
