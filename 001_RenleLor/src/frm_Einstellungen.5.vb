@@ -5,6 +5,8 @@ Imports DevComponents.DotNetBar
 Partial Public Class frm_Einstellungen
     Inherits DevComponents.DotNetBar.Office2007Form
 
+    Private DBverschiebenFehler As Boolean = False
+
 
     Private Sub MoveDB()
         ' Spins until WP.KillCacheBuilder turns False. DoEvents keeps messages pumping meanwhile,
@@ -21,18 +23,21 @@ Partial Public Class frm_Einstellungen
         Dim rd As OleDbDataReader = Nothing
 
         DBCommand.CommandText = "SELECT DiskID FROM DiskList"
-        DBConnection.Open()
-        rd = DBCommand.ExecuteReader
-        Dim tmp_DiskID As String
-        Do While rd.Read
-            tmp_DiskID = rd.GetString(rd.GetOrdinal("DiskID"))
-            ' Empty DiskIDs are skipped. Each remaining ID is the base name of that disc's files
-            ' beside the main database.
-            If tmp_DiskID <> "" Then StromOnlineModeList.Add(tmp_DiskID)
-        Loop
-        rd.Close()
-        DBConnection.Close()
-        DBConnection.Dispose()
+        Try
+            DBConnection.Open()
+            rd = DBCommand.ExecuteReader
+            Dim tmp_DiskID As String
+            Do While rd.Read
+                tmp_DiskID = rd.GetString(rd.GetOrdinal("DiskID"))
+                ' Empty DiskIDs are skipped. Each remaining ID is the base name of that disc's files
+                ' beside the main database.
+                If tmp_DiskID <> "" Then StromOnlineModeList.Add(tmp_DiskID)
+            Loop
+        Finally
+            If rd IsNot Nothing Then rd.Close()
+            DBConnection.Close()
+            DBConnection.Dispose()
+        End Try
 
         Dim RootDir As String
 
@@ -72,10 +77,10 @@ Partial Public Class frm_Einstellungen
         Catch ex As Exception : End Try
         Try
             System.IO.File.Copy(QuellOrdner & "RenleLor_DB.dscdb", RootDir & "RenleLor_DB.dscdb")
-        Catch ex As Exception : End Try
+        Catch ex As Exception : DBverschiebenFehler = True : End Try
         ' Stores the temp copy and the final path of the main database, separated by '|'. This
         ' value is the only record of where the copied database has to go.
-        GBReg.WriteString(GB_Helper.HKey.HKCU, RegCu, "MoveDB", RootDir & "RenleLor_DB.dscdb" & "|" & ZielOrdner & "RenleLor_DB.dscdb")
+        If DBverschiebenFehler = False Then GBReg.WriteString(GB_Helper.HKey.HKCU, RegCu, "MoveDB", RootDir & "RenleLor_DB.dscdb" & "|" & ZielOrdner & "RenleLor_DB.dscdb")
 
         ' Starts at 1 so entry 0, the main database, is never moved here. It travels only through
         ' the temp copy and the MoveDB registry value written above.
@@ -84,11 +89,11 @@ Partial Public Class frm_Einstellungen
             ' set explicitly after it.
             DBmoveProgress = x / FolderList.Count * 100
             Try
-                ' A failed move is skipped silently and leaves that file in the source folder. The
+                ' A failed move leaves that file in the source folder and keeps that folder. The
                 ' path is rewritten by replacing QuellOrdner with ZielOrdner, so only entries
                 ' whose text contains QuellOrdner end up in the new folder.
                 File.Move(FolderList(x), Replace(FolderList(x), QuellOrdner, ZielOrdner))
-            Catch ex As Exception : End Try
+            Catch ex As Exception : DBverschiebenFehler = True : End Try
         Next
         DBmoveProgress = 100
         ' The tick handler below polls this flag. It must be set last, after the progress value,
@@ -108,9 +113,9 @@ Partial Public Class frm_Einstellungen
                 Directory.Delete(SessionTemp, True)
             Catch ex As Exception : End Try
             ' Lists the folders to remove, separated by '|'. The old database folder, QuellOrdner,
-            ' is included. The deletes just above ignore errors, so anything still locked can be
-            ' handled from this list.
-            GBReg.WriteString(GB_Helper.HKey.HKCU, RegCu, "RemoveFolder", SessionTemp & "|" & CacheOrdner & "|" & QuellOrdner)
+            ' is included only when every file was copied or moved. The deletes just above ignore
+            ' errors, so anything still locked can be handled from this list.
+            If DBverschiebenFehler = False Then GBReg.WriteString(GB_Helper.HKey.HKCU, RegCu, "RemoveFolder", SessionTemp & "|" & CacheOrdner & "|" & QuellOrdner) Else GBReg.WriteString(GB_Helper.HKey.HKCU, RegCu, "RemoveFolder", SessionTemp & "|" & CacheOrdner)
 
             ' Points the default connection at the Access file in the new folder. The settings are
             ' saved before closing so the restart opens the moved database.
