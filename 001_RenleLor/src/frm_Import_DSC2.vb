@@ -1064,7 +1064,11 @@ Public Class frm_Import_DSC2
                             Case 3 'Datum
                                 ' ArchivDatum already holds a #...# literal from
                                 ' Datum_zu_AccessString, so it is appended without quotes.
-                                ImportString &= ", " & .GetData(I, XI)
+                                If CStr(.GetData(I, XI)) = "" Then
+                                    ImportString &= ", #01/01/1001 00:00:00#"
+                                Else
+                                    ImportString &= ", " & .GetData(I, XI)
+                                End If
                             Case 12, 17, 24 'MEMO
                                 ImportString &= ", '" & Remove_Sonderzeichen(CStr(.GetData(I, XI)), True, 60000, False) & "'"
                             Case Else
@@ -1193,7 +1197,7 @@ Public Class frm_Import_DSC2
                             Dim TmpArr() As String = Split(CStr(Grid_Dummy.GetData(XI, 5)), " ")
                             If TmpArr.Length = 2 Then
                                 While Len(TmpArr(1)) < 8 'Immer auf 8 Zeichen (00:00:00) auffüllen
-                                    TmpArr(1) = TmpArr(1) & "0"
+                                    TmpArr(1) = "0" & TmpArr(1)
                                 End While
 
                                 ' Two-digit years 80 to 99 become 19xx and all others 20xx. So
@@ -1292,7 +1296,7 @@ Public Class frm_Import_DSC2
                                                 ' cell, an "A" column header and a "1" row header,
                                                 ' that header row and column are removed so the
                                                 ' .xlsx holds only the sheet data.
-                                                If .GetData(0, 0) = "" And .GetData(0, 1) = "A" And .GetData(1, 0) = "1" Then
+                                                If .Rows.Count > 1 AndAlso .Cols.Count > 1 AndAlso (.GetData(0, 0) = "" And .GetData(0, 1) = "A" And .GetData(1, 0) = "1") Then
                                                     .Rows.Remove(0)
                                                     .Cols.Remove(0)
                                                 End If
@@ -1382,6 +1386,8 @@ Public Class frm_Import_DSC2
                                 End If
                             Next
                         End With
+                    Else
+                        Grid_Dummy2.Rows.Count = 0
                     End If
                 End If
 

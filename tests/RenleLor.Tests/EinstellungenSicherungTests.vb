@@ -107,6 +107,7 @@ Public Class EinstellungenSicherungTests
         ' Path, size, 3 unused, date, attributes A D H R S C, 2 unused, type, preview, details.
         File.WriteAllText(Alt & "Disk1\FileFolder.txt", String.Join(vbCrLf,
             "D:\Filme\Strand.avi" & vbTab & "1048576" & vbTab & vbTab & vbTab & vbTab & "12.05.05 14:30:00" & vbTab & "1" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & vbTab & vbTab & "",
+            "D:\Filme\Morgen.avi" & vbTab & "1048576" & vbTab & vbTab & vbTab & vbTab & "12.05.05 9:45:30" & vbTab & "1" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & vbTab & vbTab & "",
             "D:\Filme" & vbTab & "0" & vbTab & vbTab & vbTab & vbTab & "12.05.05 14:30:00" & vbTab & "0" & vbTab & "1" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & vbTab & vbTab & ""))
         Dim Archiv As New Xceed.Zip.ZipArchive(New Xceed.FileSystem.DiskFile(Alt & "Disk1.EVLATRO"))
         For Each Datei As String In Directory.GetFiles(Alt & "Disk1\")
@@ -126,6 +127,7 @@ Public Class EinstellungenSicherungTests
         Dim DiskID As Object = Ausfuehren("", "SELECT DiskID FROM DiskList WHERE DiskBezeichnung=? AND KateID=?", "Urlaub 2005", KateID)
         Assert.NotNull(DiskID)
         Assert.Equal("Strand.avi", Ausfuehren(DiskID, "SELECT Dateiname FROM DiskFiles WHERE Ordner=?", "\Filme\"))
+        Assert.Equal(New Date(2005, 5, 12, 9, 45, 30), CDate(Ausfuehren(DiskID, "SELECT LastWrite FROM DiskFiles WHERE Dateiname=?", "Morgen.avi")))
     End Sub
 
     <Fact>
