@@ -561,6 +561,7 @@ Partial Public Class frm_SucheErweitert
         ' "".
         mCmd.Parameters.AddWithValue("@DiskID", If(DiskID, ""))
 
+        Try
         mConn.Open()
         mDBr = mCmd.ExecuteReader
         mDBr.Read()
@@ -573,10 +574,13 @@ Partial Public Class frm_SucheErweitert
         Catch ex As Exception
 
         End Try
-        mDBr.Close()
+        Finally
+        If mDBr IsNot Nothing Then mDBr.Close()
 
         mConn.Close()
         mConn.Dispose()
+        mCmd.Dispose()
+        End Try
 
         Return RetVal
 
