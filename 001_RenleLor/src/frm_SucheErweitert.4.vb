@@ -39,7 +39,9 @@ Partial Public Class frm_SucheErweitert
             If Me.pic_Progress_Suche.IsHandleCreated AndAlso Not Me.pic_Progress_Suche.InvokeRequired Then
                 ' A clone is shown because ImageTo is disposed below. Calls from another thread,
                 ' or before the handle exists, leave the picture unchanged.
+                Dim oldImage As Image = Me.pic_Progress_Suche.Image
                 Me.pic_Progress_Suche.Image = CType(ImageTo.Clone(), Image)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
             End If
         End If
         G.Dispose()
@@ -71,6 +73,7 @@ Partial Public Class frm_SucheErweitert
         ' OleDb binds "?" by position, so the parameter name is ignored.
         oDbCommandSUCHEpre.CommandText = "SELECT * FROM DiskList WHERE DiskID=?"
         oDbCommandSUCHEpre.Parameters.AddWithValue("@DiskID", ID)
+        Try
         oConnSUCHEpre.Open()
         stmtSuchPRe = oDbCommandSUCHEpre.ExecuteReader()
         ' The result of Read is not checked, so ID must exist in DiskList or the reads below
@@ -123,9 +126,11 @@ Partial Public Class frm_SucheErweitert
             .ContextMenu = Kontext_Anderer
         End With
         Tree_Suchergebnis.Nodes.Add(nodDI)
-        stmtSuchPRe.Close()
+        Finally
+        If stmtSuchPRe IsNot Nothing Then stmtSuchPRe.Close()
         oConnSUCHEpre.Close()
         oConnSUCHEpre.Dispose()
+        End Try
     End Sub
 
 
