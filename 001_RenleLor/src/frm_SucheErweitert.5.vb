@@ -33,6 +33,7 @@ Partial Public Class frm_SucheErweitert
         ControlBox = False
         ' Lets the disabled panel and buttons paint before the long-running work starts.
         My.Application.DoEvents()
+        Try
 
         'Suchbegriff in der Autoschlagwortliste speichern!
         WP_Module1.WP.CheckAddAutoComplete(txt_Benutzersuche)
@@ -534,6 +535,7 @@ Partial Public Class frm_SucheErweitert
                 Dim oConnDisk_ACID As New OleDbConnection(SourceDB_ACIDConnStr)
                 Dim oCmdDisk_ACID As New OleDbCommand : oCmdDisk_ACID.Connection = oConnDisk_ACID
                 Dim oRead_ACID As OleDbDataReader = Nothing 'Datenbank-Lesecommand initialisieren
+                Try
                 oConnDisk_ACID.Open() 'Dateidatenbank öffnen
 
                 Dim DateiName As String, DateiOrdner As String, DiskID As String, Notiz As String, SuchIndex As String
@@ -939,8 +941,11 @@ Partial Public Class frm_SucheErweitert
                 End If
 
 
+                Finally
                 'Oleconn Dateidatenbank schließen
+                If oRead_ACID IsNot Nothing AndAlso Not oRead_ACID.IsClosed Then oRead_ACID.Close()
                 oConnDisk_ACID.Close() : oConnDisk_ACID.Dispose()
+                End Try
             End If
 
         Next DiskIDX
@@ -960,6 +965,7 @@ Partial Public Class frm_SucheErweitert
         ' Only the top-level disc nodes are sorted here.
         Tree_Suchergebnis.Nodes.Sort()
 
+        Finally
         pic_Progress_Suche.Visible = False : txt_Benutzersuche.Visible = True
 
         Try : System.IO.File.Delete(GB_Helper.SessionTemp & SPBack) : Catch ex As Exception : End Try
@@ -976,6 +982,7 @@ Partial Public Class frm_SucheErweitert
         ExpandablePanel_Suchoptionen.Enabled = True : btn_Abbrechen.Enabled = True
         ControlBox = True : CancelButton = btn_Abbrechen
         My.Application.DoEvents()
+        End Try
 
         Try : txt_Benutzersuche.SelectAll() : Catch ex As Exception : End Try
         Try : txt_Benutzersuche.Focus() : Catch ex As Exception : End Try
