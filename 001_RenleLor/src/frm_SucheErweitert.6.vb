@@ -275,6 +275,7 @@ Partial Public Class frm_SucheErweitert
 
                                     oCmd.Connection = oConn
                                     Dim oreader As OleDb.OleDbDataReader = Nothing
+                                    Try
                                     oConn.Open()
 
                                     ' OLE DB binds the ? placeholders by position and ignores the
@@ -330,6 +331,11 @@ Partial Public Class frm_SucheErweitert
                                             CP.Dispose()
                                         End If
                                     End If
+                                    Finally
+                                        If oreader IsNot Nothing Then oreader.Close()
+                                        oCmd.Dispose()
+                                        oConn.Dispose()
+                                    End Try
                                 End If
                             End If
                     End Select
