@@ -115,6 +115,7 @@ Versuch: hImgSmall = New IntPtr()
 
 
     Try
+      PIC16.Dispose()
       PIC16 = System.Drawing.Icon.FromHandle(shinfo.hIcon)
     Catch ex As Exception
       bFehler = True
@@ -135,16 +136,23 @@ Versuch: hImgSmall = New IntPtr()
       PICDraw.DrawIcon(PIC16, 0, 0)
     Catch ex As Exception
       bFehler = True
+      PICDraw.Dispose()
+      BILD.Dispose()
     End Try
 
     If bFehler Then GoTo pnged
 
 
     ' Bild ausgeben als ...
-    BILD.Save(Dest16Png, System.Drawing.Imaging.ImageFormat.Png)
+    Try
+      BILD.Save(Dest16Png, System.Drawing.Imaging.ImageFormat.Png)
+    Finally
+      PICDraw.Dispose()
+      BILD.Dispose()
+    End Try
 
-    PICDraw.Dispose()
-    BILD.Dispose()
+    DestroyIcon(shinfo.hIcon)
+    shinfo.hIcon = IntPtr.Zero
 
     Try
       ' SHGFI_LARGEICON is zero, so SHGFI_ICON alone asks for the large icon; this call overwrites
@@ -164,6 +172,7 @@ Versuch: hImgSmall = New IntPtr()
 
     If bFehler Then GoTo pnged
     Try
+      PIC32.Dispose()
       PIC32 = System.Drawing.Icon.FromHandle(shinfo.hIcon)
     Catch ex As Exception
       bFehler = True
@@ -181,13 +190,17 @@ Versuch: hImgSmall = New IntPtr()
       PIC32draw.DrawIcon(PIC32, 0, 0)
     Catch ex As Exception
       bFehler = True
+      PIC32draw.Dispose()
+      bild32.Dispose()
     End Try
 
     If bFehler Then GoTo pnged
-    bild32.Save(Dest32Png, System.Drawing.Imaging.ImageFormat.Png)
-
-    PIC32draw.Dispose()
-    bild32.Dispose()
+    Try
+      bild32.Save(Dest32Png, System.Drawing.Imaging.ImageFormat.Png)
+    Finally
+      PIC32draw.Dispose()
+      bild32.Dispose()
+    End Try
 
 ''''' PNG die zweite
 
@@ -199,6 +212,9 @@ pnged:
       FehlerCounter += 1
       ' The printed attempt number is FehlerCounter plus one, so the first retry prints 2.
       Console.WriteLine("Fehlericon " & Format((FehlerCounter + 1), "") & ". Versuch: " & sFile)
+      If PIC16 IsNot Nothing Then PIC16.Dispose()
+      If PIC32 IsNot Nothing Then PIC32.Dispose()
+      DestroyIcon(shinfo.hIcon)
       GoTo Versuch
     End If
 
@@ -211,15 +227,12 @@ pnged:
     PIC32 = Nothing
 
 
-    DestroyIcon(hImgLarge)
-    DestroyIcon(hImgSmall)
     DestroyIcon(shinfo.hIcon)
-    DestroyIcon(shinfo.iIcon)
 
     Return Not bFehler
 
   End Function
   Private Declare Function DestroyIcon Lib "user32.dll"  _
-          (ByVal hIcon As Long) As Long
+          (ByVal hIcon As IntPtr) As Boolean
 
 End Class
