@@ -461,11 +461,12 @@ Public Class GB_Datenbank
         End If
         If LeerzeichenErhalten = False Then AktuellerText = Replace(AktuellerText, " ", "<#32>")
         If MaxTextLaenge > 0 Then
+            If Mid(AktuellerText, MaxTextLaenge, 2) = "<#" Then AktuellerText = Strings.Left(AktuellerText, MaxTextLaenge - 1)
             AktuellerText = GBFF.TextMaxLaenge(AktuellerText, MaxTextLaenge)
             pos = InStrRev(AktuellerText, "<#")
             If pos > 0 Then
                 pos2 = InStr(pos, AktuellerText, ">")
-                If pos2 = 0 Then
+                If pos2 = 0 AndAlso Not (Mid(AktuellerText, pos + 2) Like "*[!0-9]*") Then
                     AktuellerText = Left(AktuellerText, pos - 1)
                 End If
             End If

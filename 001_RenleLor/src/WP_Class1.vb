@@ -1834,11 +1834,12 @@ Partial Public Class WP_Class1
         End If
         If Not LeerzeichenErhalten Then Remove_Sonderzeichen = Replace(Remove_Sonderzeichen, " ", "<#32>")
         If MaxTextLaenge > 0 Then
+            If Mid(Remove_Sonderzeichen, MaxTextLaenge, 2) = "<#" Then Remove_Sonderzeichen = Strings.Left(Remove_Sonderzeichen, MaxTextLaenge - 1)
             Remove_Sonderzeichen = GBFF.TextMaxLaenge(Remove_Sonderzeichen, MaxTextLaenge)
             Dim NegP As Integer = InStrRev(Remove_Sonderzeichen, "<#")
             If NegP > 0 Then
                 Dim NegS As Integer = InStr(NegP, Remove_Sonderzeichen, ">")
-                If NegS = 0 Then Remove_Sonderzeichen = Left(Remove_Sonderzeichen, NegP - 1)
+                If NegS = 0 AndAlso Not (Mid(Remove_Sonderzeichen, NegP + 2) Like "*[!0-9]*") Then Remove_Sonderzeichen = Left(Remove_Sonderzeichen, NegP - 1)
             End If
         End If
     End Function

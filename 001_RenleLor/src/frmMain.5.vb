@@ -248,6 +248,7 @@ Partial Public Class frmMain
         End If
 
         If MaxTextLaenge > 0 Then
+            If Mid(mText, MaxTextLaenge, 2) = "<#" Then mText = Strings.Left(mText, MaxTextLaenge - 1)
             mText = GB_Helper.GBFF.TextMaxLaenge(mText, MaxTextLaenge)
 
             ' Shortening can split a placeholder. If the last "<#" has no ">" after it, it is
@@ -257,7 +258,7 @@ Partial Public Class frmMain
 
             If StartPos > 0 Then
                 EndePos = InStr(StartPos, mText, ">")
-                If EndePos = 0 Then
+                If EndePos = 0 AndAlso Not (Mid(mText, StartPos + 2) Like "*[!0-9]*") Then
                     mText = Strings.Left(mText, StartPos - 1)
                 End If
             End If

@@ -227,6 +227,7 @@ Partial Public Class frm_Archivieren
         ' After the length limit, a code cut in half is removed entirely so restoring never meets
         ' a partial "<#". Example: if the limit leaves "ab<#3", the result is "ab".
         If MaxTextLaenge > 0 Then
+            If Mid(xText, MaxTextLaenge, 2) = "<#" Then xText = Strings.Left(xText, MaxTextLaenge - 1)
             xText = GB_Helper.GBFF.TextMaxLaenge(xText, MaxTextLaenge)
             ' Prüfung ob in der letzten Position ein Sonderzeichen getrennt sein könnte
             Dim x As Integer = InStrRev(xText, "<#")
@@ -234,7 +235,7 @@ Partial Public Class frm_Archivieren
                 ' Das letze Sonderzeichen errechnen
                 Dim y As Integer = InStr(x, xText, ">")
                 ' Wenn das Sonderzeichen nicht kpl. im Text vorhanden ist, dann
-                If y = 0 Then
+                If y = 0 AndAlso Not (Mid(xText, x + 2) Like "*[!0-9]*") Then
                     ' Voher den Text abschneiden
                     xText = Strings.Left(xText, x - 1)
                 End If
@@ -282,6 +283,7 @@ Partial Public Class frm_Archivieren
             xText = ""
         End Try
         If MaxTextLaenge > 0 Then
+            If Mid(xText, MaxTextLaenge, 2) = "<#" Then xText = Strings.Left(xText, MaxTextLaenge - 1)
             xText = GB_Helper.GBFF.TextMaxLaenge(xText, MaxTextLaenge)
             ' Prüfung ob in der letzten Position ein Sonderzeichen getrennt sein könnte
             Dim x As Integer = InStrRev(xText, "<#")
@@ -289,7 +291,7 @@ Partial Public Class frm_Archivieren
                 ' Das letze Sonderzeichen errechnen
                 Dim y As Integer = InStr(x, xText, ">")
                 ' Wenn das Sonderzeichen nicht kpl. im Text vorhanden ist, dann
-                If y = 0 Then
+                If y = 0 AndAlso Not (Mid(xText, x + 2) Like "*[!0-9]*") Then
                     ' Voher den Text abschneiden
                     xText = Strings.Left(xText, x - 1)
                 End If

@@ -94,6 +94,7 @@ Partial Public Class frm_Archivieren
         End Try
 
         If MaxTextLaenge > 0 Then
+            If Mid(RC, MaxTextLaenge, 2) = "<#" Then RC = Strings.Left(RC, MaxTextLaenge - 1)
             RC = GB_Helper.GBFF.TextMaxLaenge(RC, MaxTextLaenge)
             ' Cutting to MaxTextLaenge can split a token. In "ab<#1" the last "<#" has no closing
             ' ">", so everything from that "<#" is dropped, leaving "ab". Only the last "<#" is
@@ -164,12 +165,13 @@ Partial Public Class frm_Archivieren
         End Try
 
         If MaxTextLaenge > 0 Then
+            If Mid(RC, MaxTextLaenge, 2) = "<#" Then RC = Strings.Left(RC, MaxTextLaenge - 1)
             RC = GB_Helper.GBFF.TextMaxLaenge(RC, MaxTextLaenge)
             Dim doch As Integer = InStrRev(RC, "<#")
             If doch > 0 Then
                 Dim zce As Integer = InStr(doch, RC, ">")
 
-                If zce = 0 Then
+                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
                     RC = Strings.Left(RC, doch - 1)
                 End If
             End If
@@ -231,12 +233,13 @@ Partial Public Class frm_Archivieren
         End Try
 
         If MaxTextLaenge > 0 Then
+            If Mid(RC, MaxTextLaenge, 2) = "<#" Then RC = Strings.Left(RC, MaxTextLaenge - 1)
             RC = GB_Helper.GBFF.TextMaxLaenge(RC, MaxTextLaenge)
             Dim doch As Integer = InStrRev(RC, "<#")
             If doch > 0 Then
                 Dim zce As Integer = InStr(doch, RC, ">")
 
-                If zce = 0 Then
+                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
                     RC = Strings.Left(RC, doch - 1)
                 End If
             End If
@@ -296,12 +299,13 @@ Partial Public Class frm_Archivieren
         End Try
 
         If MaxTextLaenge > 0 Then
+            If Mid(RC, MaxTextLaenge, 2) = "<#" Then RC = Strings.Left(RC, MaxTextLaenge - 1)
             RC = GB_Helper.GBFF.TextMaxLaenge(RC, MaxTextLaenge)
             Dim doch As Integer = InStrRev(RC, "<#")
             If doch > 0 Then
                 Dim zce As Integer = InStr(doch, RC, ">")
 
-                If zce = 0 Then
+                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
                     RC = Strings.Left(RC, doch - 1)
                 End If
             End If
@@ -361,12 +365,13 @@ Partial Public Class frm_Archivieren
         End Try
 
         If MaxTextLaenge > 0 Then
+            If Mid(RC, MaxTextLaenge, 2) = "<#" Then RC = Strings.Left(RC, MaxTextLaenge - 1)
             RC = GB_Helper.GBFF.TextMaxLaenge(RC, MaxTextLaenge)
             Dim doch As Integer = InStrRev(RC, "<#")
             If doch > 0 Then
                 Dim zce As Integer = InStr(doch, RC, ">")
 
-                If zce = 0 Then
+                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
                     RC = Strings.Left(RC, doch - 1)
                 End If
             End If

@@ -235,6 +235,7 @@ nxti:
         End If
 
         If MaxTextLaenge > 0 Then
+            If Mid(Remove_Sonderzeichen, MaxTextLaenge, 2) = "<#" Then Remove_Sonderzeichen = Strings.Left(Remove_Sonderzeichen, MaxTextLaenge - 1)
             Remove_Sonderzeichen = GB_Helper.GBFF.TextMaxLaenge(Remove_Sonderzeichen, MaxTextLaenge)
 
             ' After shortening, the text may end inside an escape token. If the last "<#" has no
@@ -244,7 +245,7 @@ nxti:
 
             If SuchPos > 0 Then
                 SuchPos2 = InStr(SuchPos, Remove_Sonderzeichen, ">")
-                If SuchPos2 = 0 Then
+                If SuchPos2 = 0 AndAlso Not (Mid(Remove_Sonderzeichen, SuchPos + 2) Like "*[!0-9]*") Then
                     Remove_Sonderzeichen = Strings.Left(Remove_Sonderzeichen, SuchPos - 1)
                 End If
             End If

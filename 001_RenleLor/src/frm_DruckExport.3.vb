@@ -53,7 +53,7 @@ Partial Public Class frm_DruckExport
             AnfangPos = InStrRev(temp, "<#")
             If AnfangPos > 0 Then
                 EndePos = InStr(AnfangPos, temp, ">")
-                If EndePos = 0 Then
+                If EndePos = 0 AndAlso Not (Mid(temp, AnfangPos + 2) Like "*[!0-9]*") Then
                     temp = Strings.Left(temp, AnfangPos - 1)
                 End If
             End If

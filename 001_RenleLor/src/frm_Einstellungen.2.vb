@@ -341,6 +341,7 @@ Partial Public Class frm_Einstellungen
 
         ' The length limit applies to the encoded text, so it has to run after all replacements.
         If MaxTextLaenge > 0 Then
+            If Mid(t, MaxTextLaenge, 2) = "<#" Then t = Strings.Left(t, MaxTextLaenge - 1)
             t = TextMaxLaenge(t, MaxTextLaenge)
 
             ' Truncation may cut a token in half. If the last "<#" has no ">" after it, the text
@@ -352,7 +353,7 @@ Partial Public Class frm_Einstellungen
                 'Prüfen ob alles korrekt
                 i = InStr(tt, t, ">")
 
-                If i = 0 Then
+                If i = 0 AndAlso Not (Mid(t, tt + 2) Like "*[!0-9]*") Then
                     'nicht korrekt, abschneiden
                     t = Strings.Left(t, tt - 1)
                 End If

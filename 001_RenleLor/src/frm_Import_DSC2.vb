@@ -291,11 +291,12 @@ Public Class frm_Import_DSC2
         ' After cutting to MaxTextLaenge, a token cut in half is removed completely. With a limit
         ' of 6, "abc<#39>" becomes "abc<#3" and then "abc".
         If MaxTextLaenge > 0 Then
+            If Mid(Remove_Sonderzeichen, MaxTextLaenge, 2) = "<#" Then Remove_Sonderzeichen = Strings.Left(Remove_Sonderzeichen, MaxTextLaenge - 1)
             Remove_Sonderzeichen = GB_Helper.GBFF.TextMaxLaenge(Remove_Sonderzeichen, MaxTextLaenge)
             Dim TmpInt1 As Integer = InStrRev(Remove_Sonderzeichen, "<#")
             If TmpInt1 > 0 Then
                 Dim TmpInt2 As Integer = InStr(TmpInt1, Remove_Sonderzeichen, ">")
-                If TmpInt2 = 0 Then Remove_Sonderzeichen = Microsoft.VisualBasic.Left(Remove_Sonderzeichen, TmpInt1 - 1)
+                If TmpInt2 = 0 AndAlso Not (Mid(Remove_Sonderzeichen, TmpInt1 + 2) Like "*[!0-9]*") Then Remove_Sonderzeichen = Microsoft.VisualBasic.Left(Remove_Sonderzeichen, TmpInt1 - 1)
             End If
         End If
     End Function

@@ -182,12 +182,13 @@ Partial Public Class frm_SucheErweitert
 
             ' Shortening can cut through an escape. If "abc<#39>" becomes "abc<#3", the "<#" has
             ' no ">" after it and the text is cut back to "abc".
+            If Mid(ErgText, MaxTextLaenge, 2) = "<#" Then ErgText = Strings.Left(ErgText, MaxTextLaenge - 1)
             ErgText = GBFF.TextMaxLaenge(ErgText, MaxTextLaenge)
             SZposBeginn = InStrRev(ErgText, "<#")
             If SZposBeginn > 0 Then
                 'Hier nur prüfen das es noch ein Ende gibt.
                 SZposEnde = InStr(SZposBeginn, ErgText, ">")
-                If SZposEnde = 0 Then
+                If SZposEnde = 0 AndAlso Not (Mid(ErgText, SZposBeginn + 2) Like "*[!0-9]*") Then
                     'Still löschen, damit es nicht einzelne Nummern weiterhin gibt Bsp. <#34 auf der Zieldatenbank.
                     ErgText = Strings.Left(ErgText, SZposBeginn - 1)
 
