@@ -206,6 +206,7 @@ TryAgain:
                     ' The cancel button being disabled is the stop signal. It is tested only after
                     ' a whole album with its tracks has been added, so cancelling stops after the
                     ' current album.
+                    My.Application.DoEvents()
                     If btn_ErstellenAbbrechen.Enabled = False Then Exit Do
                 End If
             Loop
