@@ -101,7 +101,8 @@ Public Class HauptfensterSucheFilterTests
             Dim Knoten As DevComponents.AdvTree.Node = .Tree_Datentraeger.FindNodeByName(ID)
             .Tree_Datentraeger.SelectedNode = Knoten
             Knoten.Expand()
-            Warten(Function() Knoten.Nodes.Count > 0 AndAlso Knoten.Nodes(0).Name <> "LADEN")
+            ' A folder list asked for while another one loads is loaded again on a timer.
+            Warten(Function() Knoten.Nodes.Count > 0 AndAlso Knoten.Nodes(0).Name <> "LADEN" AndAlso Not .tmr_CancelAndLoadTreeNode.Enabled)
             Return Knoten
         End With
     End Function
