@@ -182,12 +182,13 @@ Partial Public Class frm_SucheErweitert
 
             ' Shortening can cut through an escape. If "abc<#39>" becomes "abc<#3", the "<#" has
             ' no ">" after it and the text is cut back to "abc".
+            If Mid(ErgText, MaxTextLaenge, 2) = "<#" Then ErgText = Strings.Left(ErgText, MaxTextLaenge - 1)
             ErgText = GBFF.TextMaxLaenge(ErgText, MaxTextLaenge)
             SZposBeginn = InStrRev(ErgText, "<#")
             If SZposBeginn > 0 Then
                 'Hier nur prüfen das es noch ein Ende gibt.
                 SZposEnde = InStr(SZposBeginn, ErgText, ">")
-                If SZposEnde = 0 Then
+                If SZposEnde = 0 AndAlso Not (Mid(ErgText, SZposBeginn + 2) Like "*[!0-9]*") Then
                     'Still löschen, damit es nicht einzelne Nummern weiterhin gibt Bsp. <#34 auf der Zieldatenbank.
                     ErgText = Strings.Left(ErgText, SZposBeginn - 1)
 
@@ -561,6 +562,7 @@ Partial Public Class frm_SucheErweitert
         ' "".
         mCmd.Parameters.AddWithValue("@DiskID", If(DiskID, ""))
 
+        Try
         mConn.Open()
         mDBr = mCmd.ExecuteReader
         mDBr.Read()
@@ -573,10 +575,13 @@ Partial Public Class frm_SucheErweitert
         Catch ex As Exception
 
         End Try
-        mDBr.Close()
+        Finally
+        If mDBr IsNot Nothing Then mDBr.Close()
 
         mConn.Close()
         mConn.Dispose()
+        mCmd.Dispose()
+        End Try
 
         Return RetVal
 

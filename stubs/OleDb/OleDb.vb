@@ -4,6 +4,7 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
+        Implements IDisposable
         Private mState As ConnectionState = ConnectionState.Closed
         Friend Db As SqliteConnection
         Public Property ConnectionString As String = ""
@@ -35,8 +36,12 @@ Namespace Global.System.Data.OleDb
             SetState(ConnectionState.Closed)
         End Sub
 
+        Public Function BeginTransaction() As OleDbTransaction
+            Return New OleDbTransaction(Db.BeginTransaction())
+        End Function
+
         ' As in the framework, a disposed connection forgets its connection string and can be opened again once it is set.
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
             Close()
             ConnectionString = ""
         End Sub
@@ -49,8 +54,10 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbCommand
+        Implements IDisposable
         Public Property CommandText As String = ""
         Public Property Connection As OleDbConnection
+        Public Property Transaction As OleDbTransaction
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New()
@@ -89,7 +96,7 @@ Namespace Global.System.Data.OleDb
                        End Function)
         End Function
 
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
         ' Translates the Jet SQL and binds the "?" placeholders in order to the parameters (their names do not matter).
@@ -98,6 +105,7 @@ Namespace Global.System.Data.OleDb
             Dim count As Integer
             Dim c = Connection.Db.CreateCommand()
             c.CommandText = JetSql.Translate(CommandText, count)
+            If Transaction IsNot Nothing Then c.Transaction = Transaction.Tx
             If count > Parameters.Count Then Throw New OleDbException("No value given for one or more required parameters.")
             For i = 0 To count - 1
                 c.Parameters.AddWithValue("@p" & i, JetSql.DbValue(Parameters(i).Value))
@@ -112,6 +120,22 @@ Namespace Global.System.Data.OleDb
                 Throw New OleDbException(ex.Message, ex)
             End Try
         End Function
+    End Class
+
+    Public Class OleDbTransaction
+        Friend ReadOnly Tx As SqliteTransaction
+
+        Friend Sub New(tx As SqliteTransaction)
+            Me.Tx = tx
+        End Sub
+
+        Public Sub Commit()
+            Tx.Commit()
+        End Sub
+
+        Public Sub Rollback()
+            Tx.Rollback()
+        End Sub
     End Class
 
     Public Class OleDbParameter
@@ -165,9 +189,21 @@ Namespace Global.System.Data.OleDb
             Rows = Nothing
         End Sub
 
+        Public ReadOnly Property IsClosed As Boolean
+            Get
+                Return Rows Is Nothing
+            End Get
+        End Property
+
         Default Public ReadOnly Property Item(ordinal As Integer) As Object
             Get
                 Return GetValue(ordinal)
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(name As String) As Object
+            Get
+                Return GetValue(GetOrdinal(name))
             End Get
         End Property
 
