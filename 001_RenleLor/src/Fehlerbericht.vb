@@ -314,14 +314,14 @@ Public Class Fehlerbericht
         Else
             service = New de.dordavia.updateservice.products
             Try
-            With service
-                value = Split(.getProductInfo(Product.GUID, Product.Version), "|")
-                ' A reply is only evaluated when it has exactly 18 fields (UBound 17). A non-empty
-                ' field 5 means an update exists. Any other reply leaves isUpdate False.
-                If UBound(value) = 17 Then
-                    If Trim(value(5)) <> "" Then isUpdate = True
-                End If
-            End With
+                With service
+                    value = Split(.getProductInfo(Product.GUID, Product.Version), "|")
+                    ' A reply is only evaluated when it has exactly 18 fields (UBound 17). A non-empty
+                    ' field 5 means an update exists. Any other reply leaves isUpdate False.
+                    If UBound(value) = 17 Then
+                        If Trim(value(5)) <> "" Then isUpdate = True
+                    End If
+                End With
             Catch ex As Exception
                 isUpdate = False
             Finally

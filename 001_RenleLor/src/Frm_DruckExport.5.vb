@@ -129,87 +129,87 @@ TryAgain:
             comm.CommandText = "SELECT " & strFeldnamen & " FROM DiskList " + comboItem.Tag + " ORDER BY ACAlbum ASC"
 
             Try
-            Conn.Open()
-            rs = comm.ExecuteReader()
-            Dim lngRow As Integer
-            Dim lngIndex As Integer
-            Dim strName As String
-            Dim datDatum As DateTime
-            Dim lngI As Integer
-            Do While rs.Read = True
-                ' Only rows whose internTyp is 1 are listed. Val turns non-numeric values into 0,
-                ' so those rows are skipped.
-                If Val(rs.GetValue(rs.GetOrdinal("internTyp"))) = 1 Then
+                Conn.Open()
+                rs = comm.ExecuteReader()
+                Dim lngRow As Integer
+                Dim lngIndex As Integer
+                Dim strName As String
+                Dim datDatum As DateTime
+                Dim lngI As Integer
+                Do While rs.Read = True
+                    ' Only rows whose internTyp is 1 are listed. Val turns non-numeric values into 0,
+                    ' so those rows are skipped.
+                    If Val(rs.GetValue(rs.GetOrdinal("internTyp"))) = 1 Then
 
-                    Dim Conn2 As OleDbConnection = Nothing
-                    Dim cmdFiles As OleDbCommand = Nothing
-                    Dim rsFiles As OleDb.OleDbDataReader = Nothing
-                    If chkA_TitelListe.Checked = True Then
-                        ' Each album's track list lives in its own database file, named after its
-                        ' DiskID. The file is opened once per album and only when track lists are
-                        ' wanted.
-                        Dim dbDatei As String = GlobalSettings.Ordner_Datenbank & rs.GetString(rs.GetOrdinal("DiskID")) & ".dscdb"
-                        Conn2 = New OleDbConnection(Replace(Files_oConnConStr, "%DB%", dbDatei))
-                        cmdFiles = New OleDbCommand
-                        cmdFiles.Connection = Conn2
-                        Conn2.Open()
-                    End If
+                        Dim Conn2 As OleDbConnection = Nothing
+                        Dim cmdFiles As OleDbCommand = Nothing
+                        Dim rsFiles As OleDb.OleDbDataReader = Nothing
+                        If chkA_TitelListe.Checked = True Then
+                            ' Each album's track list lives in its own database file, named after its
+                            ' DiskID. The file is opened once per album and only when track lists are
+                            ' wanted.
+                            Dim dbDatei As String = GlobalSettings.Ordner_Datenbank & rs.GetString(rs.GetOrdinal("DiskID")) & ".dscdb"
+                            Conn2 = New OleDbConnection(Replace(Files_oConnConStr, "%DB%", dbDatei))
+                            cmdFiles = New OleDbCommand
+                            cmdFiles.Connection = Conn2
+                            Conn2.Open()
+                        End If
 
-                    .AddItem(Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACAlbum"))))
-                    lngRow = .Rows.Count - 1
+                        .AddItem(Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACAlbum"))))
+                        lngRow = .Rows.Count - 1
 
-                    If chkA_AlbumInterpret.Checked = True Then .SetData(lngRow, 1, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACArtist"))), True)
-                    If chkA_Kategorie.Checked = True Then
-                        strName = ""
-                        lngIndex = Arr_KateID.IndexOf(rs.GetString(rs.GetOrdinal("KateID")))
-                        ' An ID that is not in the list leaves the category cell empty.
-                        If lngIndex > -1 Then strName = Arr_KateName.Item(lngIndex)
-                        .SetData(lngRow, 2, strName, True)
-                    End If
-                    If chkA_Genre.Checked = True Then .SetData(lngRow, 3, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACGenre"))), True)
-                    If chkA_Jahr.Checked = True Then .SetData(lngRow, 4, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACYear"))), True)
-                    If chkA_AufBewOrt.Checked = True Then .SetData(lngRow, 5, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("Aufbewahrung"))), True)
-                    If chkA_Notiz.Checked = True Then .SetData(lngRow, 6, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACNote"))), True)
-                    If chkA_Nummer.Checked = True Then .SetData(lngRow, 7, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("DNo1"))), True)
-                    If chkA_Datum.Checked = True Then
-                        datDatum = rs.GetDateTime(rs.GetOrdinal("ArchivDatum"))
-                        ' "g" is the general short date plus short time of the current culture.
-                        .SetData(lngRow, 8, Format(datDatum, "g"), True)
-                    End If
+                        If chkA_AlbumInterpret.Checked = True Then .SetData(lngRow, 1, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACArtist"))), True)
+                        If chkA_Kategorie.Checked = True Then
+                            strName = ""
+                            lngIndex = Arr_KateID.IndexOf(rs.GetString(rs.GetOrdinal("KateID")))
+                            ' An ID that is not in the list leaves the category cell empty.
+                            If lngIndex > -1 Then strName = Arr_KateName.Item(lngIndex)
+                            .SetData(lngRow, 2, strName, True)
+                        End If
+                        If chkA_Genre.Checked = True Then .SetData(lngRow, 3, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACGenre"))), True)
+                        If chkA_Jahr.Checked = True Then .SetData(lngRow, 4, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACYear"))), True)
+                        If chkA_AufBewOrt.Checked = True Then .SetData(lngRow, 5, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("Aufbewahrung"))), True)
+                        If chkA_Notiz.Checked = True Then .SetData(lngRow, 6, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("ACNote"))), True)
+                        If chkA_Nummer.Checked = True Then .SetData(lngRow, 7, Restore_Sonderzeichen(rs.GetString(rs.GetOrdinal("DNo1"))), True)
+                        If chkA_Datum.Checked = True Then
+                            datDatum = rs.GetDateTime(rs.GetOrdinal("ArchivDatum"))
+                            ' "g" is the general short date plus short time of the current culture.
+                            .SetData(lngRow, 8, Format(datDatum, "g"), True)
+                        End If
 
-                    If chkA_TitelListe.Checked = True Then
-                        cmdFiles.CommandText = "SELECT ACTrackNo, ACTitle, ACDuration FROM DiskFiles ORDER BY ACTrackNo ASC"
-                        rsFiles = cmdFiles.ExecuteReader()
-                        Do While rsFiles.Read = True
-                            lngI = rsFiles.GetValue(rsFiles.GetOrdinal("ACTrackNo"))
-                            ' Tracks numbered 0 or lower are skipped. Each kept track gets its own
-                            ' row under the album, with only columns 9 to 11 filled. Track 3 shows
-                            ' as "3.".
-                            If lngI > 0 Then
-                                ' lngRow is advanced together with AddItem, so it always points at
-                                ' the row just added.
-                                lngRow = lngRow + 1
-                                .AddItem("")
-                                .SetData(lngRow, 9, Format(lngI, "") & ".", True)
-                                .SetData(lngRow, 10, Restore_Sonderzeichen(rsFiles.GetString(rsFiles.GetOrdinal("ACTitle"))), True)
-                                .SetData(lngRow, 11, Restore_Sonderzeichen(rsFiles.GetString(rsFiles.GetOrdinal("ACDuration"))), True)
-                            End If
-                        Loop
-                        ' The track reader is closed before its connection is closed and disposed.
-                        rsFiles.Close()
-                    End If
-                    If chkA_TitelListe.Checked = True Then
-                        Conn2.Close()
-                        Conn2.Dispose()
-                    End If
+                        If chkA_TitelListe.Checked = True Then
+                            cmdFiles.CommandText = "SELECT ACTrackNo, ACTitle, ACDuration FROM DiskFiles ORDER BY ACTrackNo ASC"
+                            rsFiles = cmdFiles.ExecuteReader()
+                            Do While rsFiles.Read = True
+                                lngI = rsFiles.GetValue(rsFiles.GetOrdinal("ACTrackNo"))
+                                ' Tracks numbered 0 or lower are skipped. Each kept track gets its own
+                                ' row under the album, with only columns 9 to 11 filled. Track 3 shows
+                                ' as "3.".
+                                If lngI > 0 Then
+                                    ' lngRow is advanced together with AddItem, so it always points at
+                                    ' the row just added.
+                                    lngRow = lngRow + 1
+                                    .AddItem("")
+                                    .SetData(lngRow, 9, Format(lngI, "") & ".", True)
+                                    .SetData(lngRow, 10, Restore_Sonderzeichen(rsFiles.GetString(rsFiles.GetOrdinal("ACTitle"))), True)
+                                    .SetData(lngRow, 11, Restore_Sonderzeichen(rsFiles.GetString(rsFiles.GetOrdinal("ACDuration"))), True)
+                                End If
+                            Loop
+                            ' The track reader is closed before its connection is closed and disposed.
+                            rsFiles.Close()
+                        End If
+                        If chkA_TitelListe.Checked = True Then
+                            Conn2.Close()
+                            Conn2.Dispose()
+                        End If
 
-                    ' The cancel button being disabled is the stop signal. It is tested only after
-                    ' a whole album with its tracks has been added, so cancelling stops after the
-                    ' current album.
-                    My.Application.DoEvents()
-                    If btn_ErstellenAbbrechen.Enabled = False Then Exit Do
-                End If
-            Loop
+                        ' The cancel button being disabled is the stop signal. It is tested only after
+                        ' a whole album with its tracks has been added, so cancelling stops after the
+                        ' current album.
+                        My.Application.DoEvents()
+                        If btn_ErstellenAbbrechen.Enabled = False Then Exit Do
+                    End If
+                Loop
             Catch
                 .EndUpdate()
                 Throw

@@ -561,18 +561,18 @@ Partial Public Class frmMain
                 ' Files_oConnConStr carries a %DB% placeholder that is replaced with the file
                 ' path.
                 Using oConn As New OleDbConnection(Replace(Files_oConnConStr, "%DB%", dbfile))
-                Using oCmd As New OleDbCommand()
-                oCmd.Connection = oConn
+                    Using oCmd As New OleDbCommand()
+                        oCmd.Connection = oConn
 
-                oConn.Open()
+                        oConn.Open()
 
-                oCmd.CommandText = tSQL
-                oCmd.ExecuteNonQuery()
+                        oCmd.CommandText = tSQL
+                        oCmd.ExecuteNonQuery()
 
-                oConn.Close()
+                        oConn.Close()
 
-                oConn.Dispose()
-                End Using
+                        oConn.Dispose()
+                    End Using
                 End Using
             End If
         End If

@@ -89,33 +89,33 @@ Partial Public Class frmMain
         Me.Grid_Dateiliste.BeginUpdate()
         Dim Files_oConn As New OleDb.OleDbConnection(Replace(Files_oConnConStr, "%DB%", Dbase_temp))
         Try
-        Dim Files_oComm As New OleDb.OleDbCommand
-        Files_oComm.Connection = Files_oConn
-        Files_oConn.Open()
+            Dim Files_oComm As New OleDb.OleDbCommand
+            Files_oComm.Connection = Files_oConn
+            Files_oConn.Open()
 
-        For fc As Integer = 0 To ArrDelFileList.Count - 1
-            Dim d1() As String = Split(CStr(ArrDelFileList.Item(fc)), "¦")
-            ' Entries with an empty number field are skipped and never reach the database.
-            If d1(1) <> "" Then
-                Dim NNMMRR As Double = Val(d1(1))
-                Dim Name As String = d1(2)
-                ' The format gives the record number as plain digits with no group separators or
-                ' decimals, so 1234567 becomes "DELETE ... WHERE Nmmr=1234567". The trailing 0
-                ' keeps a value of 0 as "0".
-                Files_oComm.CommandText = "DELETE FROM DiskFiles WHERE Nmmr=" & Format(NNMMRR, "##############0")
-                Files_oComm.ExecuteNonQuery()
-                ' Only the first grid row whose NAME_0 user data equals the number is removed.
-                ' Exit For is required because RemoveItem shifts the rows below while the loop
-                ' bound stays fixed.
-                For g = 0 To Grid_Dateiliste.Rows.Count - 1
-                    'Suchen nach der gelöschten Nummer:
-                    If Grid_Dateiliste.GetUserData(g, getColNoFromName("NAME_0")) = Format(NNMMRR, "") Then
-                        Grid_Dateiliste.RemoveItem(g)
-                        Exit For
-                    End If
-                Next
-            End If
-        Next
+            For fc As Integer = 0 To ArrDelFileList.Count - 1
+                Dim d1() As String = Split(CStr(ArrDelFileList.Item(fc)), "¦")
+                ' Entries with an empty number field are skipped and never reach the database.
+                If d1(1) <> "" Then
+                    Dim NNMMRR As Double = Val(d1(1))
+                    Dim Name As String = d1(2)
+                    ' The format gives the record number as plain digits with no group separators or
+                    ' decimals, so 1234567 becomes "DELETE ... WHERE Nmmr=1234567". The trailing 0
+                    ' keeps a value of 0 as "0".
+                    Files_oComm.CommandText = "DELETE FROM DiskFiles WHERE Nmmr=" & Format(NNMMRR, "##############0")
+                    Files_oComm.ExecuteNonQuery()
+                    ' Only the first grid row whose NAME_0 user data equals the number is removed.
+                    ' Exit For is required because RemoveItem shifts the rows below while the loop
+                    ' bound stays fixed.
+                    For g = 0 To Grid_Dateiliste.Rows.Count - 1
+                        'Suchen nach der gelöschten Nummer:
+                        If Grid_Dateiliste.GetUserData(g, getColNoFromName("NAME_0")) = Format(NNMMRR, "") Then
+                            Grid_Dateiliste.RemoveItem(g)
+                            Exit For
+                        End If
+                    Next
+                End If
+            Next
         Finally
             Files_oConn.Close()
             Files_oConn.Dispose()

@@ -470,31 +470,31 @@ Partial Public Class frmMain
             Kategorien_Command.CommandText = "SELECT KategorieID, Bezeichnung FROM Kategorien ORDER BY Bezeichnung ASC"
 
             Try
-            oConnection.Open()
-            Kategorien_Reader = Kategorien_Command.ExecuteReader()
-            Do While Kategorien_Reader.Read    'Alle Sätze durchgehen
-                Kate_ID = Kategorien_Reader.GetString(Kategorien_Reader.GetOrdinal("KategorieID"))
-                Kate_Name = Restore_Sonderzeichen(Kategorien_Reader.GetString(Kategorien_Reader.GetOrdinal("Bezeichnung")))
-                ' Rows with an empty ID or name get no node.
-                If Kate_ID <> "" And Kate_Name <> "" Then
-                    Dim KateNode As New Node
-                    With KateNode
-                        .Name = Kate_ID
-                        .Text = Kate_Name
-                        .Image = My.Resources.Kategorie_16
-                        .DragDropEnabled = False
-                        .Cells.Add(New Cell)
-                        .Cells.Add(New Cell)
-                        .Cells.Item(0).StyleNormal = ES_Anzahl
-                        .Cells.Item(0).StyleSelected = ES_Anzahl
-                        .Cells.Item(1).StyleNormal = ES_Italic
-                        .Cells.Item(1).StyleSelected = ES_Italic
-                        .TagString = "*"
-                        .ContextMenu = Kontext_Kategorien
-                    End With
-                    .Nodes.Add(KateNode)
-                End If
-            Loop
+                oConnection.Open()
+                Kategorien_Reader = Kategorien_Command.ExecuteReader()
+                Do While Kategorien_Reader.Read    'Alle Sätze durchgehen
+                    Kate_ID = Kategorien_Reader.GetString(Kategorien_Reader.GetOrdinal("KategorieID"))
+                    Kate_Name = Restore_Sonderzeichen(Kategorien_Reader.GetString(Kategorien_Reader.GetOrdinal("Bezeichnung")))
+                    ' Rows with an empty ID or name get no node.
+                    If Kate_ID <> "" And Kate_Name <> "" Then
+                        Dim KateNode As New Node
+                        With KateNode
+                            .Name = Kate_ID
+                            .Text = Kate_Name
+                            .Image = My.Resources.Kategorie_16
+                            .DragDropEnabled = False
+                            .Cells.Add(New Cell)
+                            .Cells.Add(New Cell)
+                            .Cells.Item(0).StyleNormal = ES_Anzahl
+                            .Cells.Item(0).StyleSelected = ES_Anzahl
+                            .Cells.Item(1).StyleNormal = ES_Italic
+                            .Cells.Item(1).StyleSelected = ES_Italic
+                            .TagString = "*"
+                            .ContextMenu = Kontext_Kategorien
+                        End With
+                        .Nodes.Add(KateNode)
+                    End If
+                Loop
             Catch
                 .EndUpdate()
                 istKateLaden = False
@@ -601,22 +601,22 @@ Partial Public Class frmMain
         Dim Check_Reader As OleDbDataReader = Nothing
         Check_Command.CommandText = "SELECT DISTINCT(DiskID) FROM DiskList"
         Try
-        oConnection.Open()
-        Check_Reader = Check_Command.ExecuteReader()
+            oConnection.Open()
+            Check_Reader = Check_Command.ExecuteReader()
 
-        Dim ErgID As String
-        Do While Check_Reader.Read
-            ErgID = ""
-            Try
-                ' Rows whose DiskID cannot be read as a string are skipped, and so are empty IDs.
-                ErgID = Check_Reader.GetString(0)
-            Catch ex As Exception
+            Dim ErgID As String
+            Do While Check_Reader.Read
+                ErgID = ""
+                Try
+                    ' Rows whose DiskID cannot be read as a string are skipped, and so are empty IDs.
+                    ErgID = Check_Reader.GetString(0)
+                Catch ex As Exception
 
-            End Try
-            If ErgID <> "" Then
-                ATemp.Add(ErgID)
-            End If
-        Loop
+                End Try
+                If ErgID <> "" Then
+                    ATemp.Add(ErgID)
+                End If
+            Loop
 
         Catch
             DBGetInfoLaeuft = False
@@ -734,57 +734,20 @@ Partial Public Class frmMain
 
         Dim Total_Reader As OleDbDataReader = Nothing
         Try
-        oConnection.Open()
+            oConnection.Open()
 
-        ' Uses the same rule as Kategorien_Laden, which skips categories with an empty ID or name.
-        ' Counts are only made for categories that have a node.
-        Total_Command.CommandText = "SELECT KategorieID FROM Kategorien WHERE Bezeichnung<>'' AND KategorieID<>''"
-        Total_Reader = Total_Command.ExecuteReader()
+            ' Uses the same rule as Kategorien_Laden, which skips categories with an empty ID or name.
+            ' Counts are only made for categories that have a node.
+            Total_Command.CommandText = "SELECT KategorieID FROM Kategorien WHERE Bezeichnung<>'' AND KategorieID<>''"
+            Total_Reader = Total_Command.ExecuteReader()
 
-        Do While Total_Reader.Read
-            ATemp.Add(Total_Reader.GetString(Total_Reader.GetOrdinal("KategorieID")))
-        Loop
-        Total_Reader.Close()
+            Do While Total_Reader.Read
+                ATemp.Add(Total_Reader.GetString(Total_Reader.GetOrdinal("KategorieID")))
+            Loop
+            Total_Reader.Close()
 
-        'Alle discs ermitteln (ALLE)
-        Total_Command.CommandText = "SELECT COUNT(DiskID) FROM DiskList"
-        Total_Reader = Total_Command.ExecuteReader()
-        Total_Reader.Read()
-        Anzahl = 0
-        Try
-            Anzahl = Val(Total_Reader(0))
-        Catch ex As Exception
-
-        End Try
-        Total_Reader.Close()
-        If Anzahl > 0 Then
-            ZaehlErgebnisse.Add("ALLE¦(" & Format(Anzahl, "###,###,###,##0") & ")")
-        Else
-            ZaehlErgebnisse.Add("ALLE¦")
-        End If
-
-        'Alle Disks ermitteln, denen keine Kategorie zugeordnet wurde (KEINE)
-        Total_Command.CommandText = "SELECT COUNT(DiskID) FROM DiskList WHERE KateID=''"
-        Total_Reader = Total_Command.ExecuteReader()
-        Total_Reader.Read()
-        Anzahl = 0
-        Try
-            Anzahl = Val(Total_Reader(0))
-        Catch ex As Exception
-
-        End Try
-        Total_Reader.Close()
-        If Anzahl > 0 Then
-            ZaehlErgebnisse.Add("KEINE¦(" & Format(Anzahl, "###,###,###,##0") & ")")
-        Else
-            ZaehlErgebnisse.Add("KEINE¦")
-        End If
-
-
-        'Mengen zu den anderen Kategorien ermitteln
-        For i As Integer = 0 To ATemp.Count - 1
-            ' One COUNT query runs per category on the same open connection.
-            Total_Command.CommandText = "SELECT COUNT(DiskID) FROM DiskList WHERE KateID='" & Replace(CStr(ATemp.Item(i)), "'", "''") & "'"
+            'Alle discs ermitteln (ALLE)
+            Total_Command.CommandText = "SELECT COUNT(DiskID) FROM DiskList"
             Total_Reader = Total_Command.ExecuteReader()
             Total_Reader.Read()
             Anzahl = 0
@@ -795,11 +758,48 @@ Partial Public Class frmMain
             End Try
             Total_Reader.Close()
             If Anzahl > 0 Then
-                ZaehlErgebnisse.Add(ATemp.Item(i) & "¦(" & Format(Anzahl, "###,###,###,##0") & ")")
+                ZaehlErgebnisse.Add("ALLE¦(" & Format(Anzahl, "###,###,###,##0") & ")")
             Else
-                ZaehlErgebnisse.Add(ATemp.Item(i) & "¦")
+                ZaehlErgebnisse.Add("ALLE¦")
             End If
-        Next
+
+            'Alle Disks ermitteln, denen keine Kategorie zugeordnet wurde (KEINE)
+            Total_Command.CommandText = "SELECT COUNT(DiskID) FROM DiskList WHERE KateID=''"
+            Total_Reader = Total_Command.ExecuteReader()
+            Total_Reader.Read()
+            Anzahl = 0
+            Try
+                Anzahl = Val(Total_Reader(0))
+            Catch ex As Exception
+
+            End Try
+            Total_Reader.Close()
+            If Anzahl > 0 Then
+                ZaehlErgebnisse.Add("KEINE¦(" & Format(Anzahl, "###,###,###,##0") & ")")
+            Else
+                ZaehlErgebnisse.Add("KEINE¦")
+            End If
+
+
+            'Mengen zu den anderen Kategorien ermitteln
+            For i As Integer = 0 To ATemp.Count - 1
+                ' One COUNT query runs per category on the same open connection.
+                Total_Command.CommandText = "SELECT COUNT(DiskID) FROM DiskList WHERE KateID='" & Replace(CStr(ATemp.Item(i)), "'", "''") & "'"
+                Total_Reader = Total_Command.ExecuteReader()
+                Total_Reader.Read()
+                Anzahl = 0
+                Try
+                    Anzahl = Val(Total_Reader(0))
+                Catch ex As Exception
+
+                End Try
+                Total_Reader.Close()
+                If Anzahl > 0 Then
+                    ZaehlErgebnisse.Add(ATemp.Item(i) & "¦(" & Format(Anzahl, "###,###,###,##0") & ")")
+                Else
+                    ZaehlErgebnisse.Add(ATemp.Item(i) & "¦")
+                End If
+            Next
 
         Catch
             ZaehlenLaeuft = False

@@ -204,113 +204,113 @@ Partial Public Class frmMain
 
             Command.CommandText = SQLSTRING
             Try
-            conn.Open()
-            rdr = Command.ExecuteReader()
+                conn.Open()
+                rdr = Command.ExecuteReader()
 
-            Dim DiskIcon As Integer
-            Dim DiskBez As String
-            Dim DiskID As String
-            Dim Node As Node
-            Dim NodeN As Node
-            Do While rdr.Read
-                DiskID = rdr.GetString(rdr.GetOrdinal("DiskID"))
-                DiskIcon = rdr.GetValue(rdr.GetOrdinal("DrIcon"))
-                DiskBez = Restore_Sonderzeichen(rdr.GetString(rdr.GetOrdinal("DiskBezeichnung")))
-
-
-                Node = New Node
-                With Node
-                    .Name = DiskID
-                    .Text = DiskBez
-                    .ContextMenu = Me.Kontext_Datentraeger
-                    ' The drive type number is kept as text for later use.
-                    .TagString = Format(DiskIcon, "#0")
-
-                    ' Unknown type numbers fall back to the generic drive icon.
-                    Select Case DiskIcon
-                        Case 0
-                            .Image = My.Resources.DR_CDRom_16
-                        Case 1
-                            .Image = My.Resources.DR_AudioCD_16
-                        Case 2
-                            .Image = My.Resources.DR_Fixed_16
-                        Case 3
-                            .Image = My.Resources.DR_Fixed_C_16
-                        Case 4
-                            .Image = My.Resources.DR_Network_16
-                        Case 5
-                            .Image = My.Resources.DR_Removeable_16
-                        Case Else
-                            .Image = My.Resources.DR_Other_16
-                    End Select
-
-                End With
-                ' Missing cached icons are extracted from the medium's extended data before they
-                ' are used.
-                If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png") Then
-                    WP.Entpacke_AusExtended(DiskID, "Driveicon_16.png", 2)
-                End If
-
-                If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_32.png") Then
-                    WP.Entpacke_AusExtended(DiskID, "Driveicon_32.png", 2)
-                End If
-
-                If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_16.png") Then
-                    WP.Entpacke_AusExtended(DiskID, "DriveiconOrig_16.png", 2)
-                End If
-
-                If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_32.png") Then
-                    WP.Entpacke_AusExtended(DiskID, "DriveiconOrig_32.png", 2)
-                End If
+                Dim DiskIcon As Integer
+                Dim DiskBez As String
+                Dim DiskID As String
+                Dim Node As Node
+                Dim NodeN As Node
+                Do While rdr.Read
+                    DiskID = rdr.GetString(rdr.GetOrdinal("DiskID"))
+                    DiskIcon = rdr.GetValue(rdr.GetOrdinal("DrIcon"))
+                    DiskBez = Restore_Sonderzeichen(rdr.GetString(rdr.GetOrdinal("DiskBezeichnung")))
 
 
-                ' A cached drive icon replaces the type icon. It is cloned so disposing the
-                ' PictureBox does not affect the node.
-                If File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png") Then
-                    Dim SrcPng As PictureBox
+                    Node = New Node
+                    With Node
+                        .Name = DiskID
+                        .Text = DiskBez
+                        .ContextMenu = Me.Kontext_Datentraeger
+                        ' The drive type number is kept as text for later use.
+                        .TagString = Format(DiskIcon, "#0")
 
-                    SrcPng = New PictureBox
-                    SrcPng.Load(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png")
-                    Node.Image = SrcPng.Image.Clone
-                    SrcPng.Dispose()
-                End If
-                ' The first time only, the current icon is copied as the Orig version. An existing
-                ' Orig file is never overwritten here.
-                If File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png") And Not File.Exists(CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_16.png") Then
-                    Try
-                        File.Copy(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png", CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_16.png", True)
-                    Catch ex As Exception
+                        ' Unknown type numbers fall back to the generic drive icon.
+                        Select Case DiskIcon
+                            Case 0
+                                .Image = My.Resources.DR_CDRom_16
+                            Case 1
+                                .Image = My.Resources.DR_AudioCD_16
+                            Case 2
+                                .Image = My.Resources.DR_Fixed_16
+                            Case 3
+                                .Image = My.Resources.DR_Fixed_C_16
+                            Case 4
+                                .Image = My.Resources.DR_Network_16
+                            Case 5
+                                .Image = My.Resources.DR_Removeable_16
+                            Case Else
+                                .Image = My.Resources.DR_Other_16
+                        End Select
 
-                    End Try
-                End If
-                If File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_32.png") And Not File.Exists(CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_32.png") Then
-                    Try
-                        File.Copy(CacheOrdner & "Media\" & DiskID & "\Driveicon_32.png", CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_32.png", True)
-                    Catch ex As Exception
+                    End With
+                    ' Missing cached icons are extracted from the medium's extended data before they
+                    ' are used.
+                    If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png") Then
+                        WP.Entpacke_AusExtended(DiskID, "Driveicon_16.png", 2)
+                    End If
 
-                    End Try
-                End If
+                    If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_32.png") Then
+                        WP.Entpacke_AusExtended(DiskID, "Driveicon_32.png", 2)
+                    End If
 
-                ' The folder list is extracted now so expanding the medium can read it from the
-                ' cache.
-                If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\Folder.lst") Then
-                    WP.Entpacke_AusExtended(DiskID, "Folder.lst", 2)
-                End If
+                    If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_16.png") Then
+                        WP.Entpacke_AusExtended(DiskID, "DriveiconOrig_16.png", 2)
+                    End If
+
+                    If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_32.png") Then
+                        WP.Entpacke_AusExtended(DiskID, "DriveiconOrig_32.png", 2)
+                    End If
 
 
-                ' The placeholder child makes the medium expandable. OrdnerlisteTreeLaden clears
-                ' it.
-                NodeN = New Node
-                With NodeN
-                    .Name = "LADEN"
-                    .Text = LangTxt(812)
-                    .Image = My.Resources.Sanduhr_Bronze_16
-                End With
-                Node.Nodes.Add(NodeN)
+                    ' A cached drive icon replaces the type icon. It is cloned so disposing the
+                    ' PictureBox does not affect the node.
+                    If File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png") Then
+                        Dim SrcPng As PictureBox
 
-                .Nodes.Add(Node)
+                        SrcPng = New PictureBox
+                        SrcPng.Load(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png")
+                        Node.Image = SrcPng.Image.Clone
+                        SrcPng.Dispose()
+                    End If
+                    ' The first time only, the current icon is copied as the Orig version. An existing
+                    ' Orig file is never overwritten here.
+                    If File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png") And Not File.Exists(CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_16.png") Then
+                        Try
+                            File.Copy(CacheOrdner & "Media\" & DiskID & "\Driveicon_16.png", CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_16.png", True)
+                        Catch ex As Exception
 
-            Loop
+                        End Try
+                    End If
+                    If File.Exists(CacheOrdner & "Media\" & DiskID & "\Driveicon_32.png") And Not File.Exists(CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_32.png") Then
+                        Try
+                            File.Copy(CacheOrdner & "Media\" & DiskID & "\Driveicon_32.png", CacheOrdner & "Media\" & DiskID & "\DriveiconOrig_32.png", True)
+                        Catch ex As Exception
+
+                        End Try
+                    End If
+
+                    ' The folder list is extracted now so expanding the medium can read it from the
+                    ' cache.
+                    If Not File.Exists(CacheOrdner & "Media\" & DiskID & "\Folder.lst") Then
+                        WP.Entpacke_AusExtended(DiskID, "Folder.lst", 2)
+                    End If
+
+
+                    ' The placeholder child makes the medium expandable. OrdnerlisteTreeLaden clears
+                    ' it.
+                    NodeN = New Node
+                    With NodeN
+                        .Name = "LADEN"
+                        .Text = LangTxt(812)
+                        .Image = My.Resources.Sanduhr_Bronze_16
+                    End With
+                    Node.Nodes.Add(NodeN)
+
+                    .Nodes.Add(Node)
+
+                Loop
             Catch
                 If rdr IsNot Nothing Then rdr.Close()
                 conn.Dispose()

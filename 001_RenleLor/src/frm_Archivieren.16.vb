@@ -183,57 +183,57 @@ Partial Public Class frm_Archivieren
         connection.Open()
         Try
 
-        di = New DriveInfo(Replace(currLW, "\", "/"))
-        volLabel = ""
-        Try
-            ' If reading the label fails, the label is stored empty.
-            volLabel = di.VolumeLabel
-        Catch ex As Exception
-        End Try
+            di = New DriveInfo(Replace(currLW, "\", "/"))
+            volLabel = ""
+            Try
+                ' If reading the label fails, the label is stored empty.
+                volLabel = di.VolumeLabel
+            Catch ex As Exception
+            End Try
 
-        sql = "INSERT INTO DiskList (DiskID, internTyp, DrIcon, ArchivDatum, DiskBezeichnung, DrAvailableFreeSpace, DrDriveFormat, DrDriveType, DrName, "
-        sql &= "DrTotalFreeSpace, DrTotalSize, DrVolumeLabel, DiskNotiz, OrigDriveLetter, ACAlbum, ACArtist, ACGenre, ACNote, ACYear, DNo1, Dno2, "
-        sql &= "FolderArr, Coverbild, KateID, Filter, Aufbewahrung) VALUES ("
+            sql = "INSERT INTO DiskList (DiskID, internTyp, DrIcon, ArchivDatum, DiskBezeichnung, DrAvailableFreeSpace, DrDriveFormat, DrDriveType, DrName, "
+            sql &= "DrTotalFreeSpace, DrTotalSize, DrVolumeLabel, DiskNotiz, OrigDriveLetter, ACAlbum, ACArtist, ACGenre, ACNote, ACYear, DNo1, Dno2, "
+            sql &= "FolderArr, Coverbild, KateID, Filter, Aufbewahrung) VALUES ("
 
-        ' The archive date uses Now with the time, while each track's LastWrite uses Now.Date
-        ' only.
-        sql &= "'" & currDiskID & "', 1, 1, "
-        sql &= Datum_zu_AccessString(Now) & ", "
-        sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Album.Text, True, 250, False) & "', "
-        ' These formats give a plain integer with no group separators, so the value stays a valid
-        ' SQL number.
-        sql &= Format(di.AvailableFreeSpace, "#######################0") & ", "
-        sql &= "'" & Remove_Sonderzeichen(di.DriveFormat, True, 250, False) & "', "
-        sql &= Format(CInt(di.DriveType), "###0") & ", "
-        sql &= "'" & Remove_Sonderzeichen(di.Name, True, 250, False) & "', "
-        sql &= Format(di.TotalFreeSpace, "#######################0") & ", "
-        sql &= Format(di.TotalSize, "#######################0") & ", "
-        sql &= "'" & Remove_Sonderzeichen(volLabel, True, 250, False) & "', "
-        sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Notiz.Text, True, 60000, False) & "', "
-        ' Only the first character of the drive path is kept.
-        sql &= "'" & Strings.Left(currLW, 1) & "', "
-        sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Album.Text, True, 250, False) & "', "
-        sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Artist.Text, True, 250, False) & "', "
-        sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Genre.Text, True, 250, False) & "', "
-        sql &= "'', "
-        sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Year.Text, True, 250, False) & "', "
-        ' The number goes into DNo1, and Dno2 is always 0.
-        sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Nummer.Text, True, 250, False) & "', 0, "
-        sql &= "'', '', "
+            ' The archive date uses Now with the time, while each track's LastWrite uses Now.Date
+            ' only.
+            sql &= "'" & currDiskID & "', 1, 1, "
+            sql &= Datum_zu_AccessString(Now) & ", "
+            sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Album.Text, True, 250, False) & "', "
+            ' These formats give a plain integer with no group separators, so the value stays a valid
+            ' SQL number.
+            sql &= Format(di.AvailableFreeSpace, "#######################0") & ", "
+            sql &= "'" & Remove_Sonderzeichen(di.DriveFormat, True, 250, False) & "', "
+            sql &= Format(CInt(di.DriveType), "###0") & ", "
+            sql &= "'" & Remove_Sonderzeichen(di.Name, True, 250, False) & "', "
+            sql &= Format(di.TotalFreeSpace, "#######################0") & ", "
+            sql &= Format(di.TotalSize, "#######################0") & ", "
+            sql &= "'" & Remove_Sonderzeichen(volLabel, True, 250, False) & "', "
+            sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Notiz.Text, True, 60000, False) & "', "
+            ' Only the first character of the drive path is kept.
+            sql &= "'" & Strings.Left(currLW, 1) & "', "
+            sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Album.Text, True, 250, False) & "', "
+            sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Artist.Text, True, 250, False) & "', "
+            sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Genre.Text, True, 250, False) & "', "
+            sql &= "'', "
+            sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Year.Text, True, 250, False) & "', "
+            ' The number goes into DNo1, and Dno2 is always 0.
+            sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_Nummer.Text, True, 250, False) & "', 0, "
+            sql &= "'', '', "
 
-        'Kategorie
-        Dim cbo As ComboItem = CType(Me.cbo_AudioCD_Kategorie.SelectedItem, ComboItem)
-        ' The category id is followed by an empty Filter value.
-        sql &= "'" & Remove_Sonderzeichen(cbo.Tag, True, 250, False) & "', '', "
+            'Kategorie
+            Dim cbo As ComboItem = CType(Me.cbo_AudioCD_Kategorie.SelectedItem, ComboItem)
+            ' The category id is followed by an empty Filter value.
+            sql &= "'" & Remove_Sonderzeichen(cbo.Tag, True, 250, False) & "', '', "
 
-        sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_AufbewOrt.Text, True, 250, False) & "')"
+            sql &= "'" & Remove_Sonderzeichen(Me.txt_AudioCD_AufbewOrt.Text, True, 250, False) & "')"
 
-        command.CommandText = sql
-        command.ExecuteNonQuery()
+            command.CommandText = sql
+            command.ExecuteNonQuery()
 
         Finally
-        connection.Close()
-        connection.Dispose()
+            connection.Close()
+            connection.Dispose()
         End Try
 
         ' Leftover icon files are removed before new ones are saved. Delete failures are ignored.

@@ -111,258 +111,258 @@ Partial Public Class frm_Archivieren
 
         IDX = 0
         Try
-        For Each DI As System.IO.DriveInfo In My.Computer.FileSystem.Drives
-            Dim volLabel As String = ""
-            Dim volGESAMT As String = ""
-            Dim volTOTALFREESP As String = ""
-            Dim vollFS As String = ""
-            Dim LW As String = ""
-            Dim isAudioCD As Boolean = False
+            For Each DI As System.IO.DriveInfo In My.Computer.FileSystem.Drives
+                Dim volLabel As String = ""
+                Dim volGESAMT As String = ""
+                Dim volTOTALFREESP As String = ""
+                Dim vollFS As String = ""
+                Dim LW As String = ""
+                Dim isAudioCD As Boolean = False
 
-            ' Label, size, free space and format are read only for ready drives. Each read has its
-            ' own Try, so one failure leaves its text empty and the others still show.
-            If DI.IsReady Then
-                Try
-                    If DI.VolumeLabel.Length > 0 Then
-                        volLabel = DI.VolumeLabel.ToString
+                ' Label, size, free space and format are read only for ready drives. Each read has its
+                ' own Try, so one failure leaves its text empty and the others still show.
+                If DI.IsReady Then
+                    Try
+                        If DI.VolumeLabel.Length > 0 Then
+                            volLabel = DI.VolumeLabel.ToString
+                        End If
+                    Catch ex As Exception
+                    End Try
+
+                    Try
+                        volGESAMT = FileSizer(DI.TotalSize.ToString)
+                    Catch ex As Exception
+                    End Try
+
+                    Try
+                        volTOTALFREESP = FileSizer(DI.TotalFreeSpace.ToString)
+                    Catch ex As Exception
+                    End Try
+
+                    Try
+                        vollFS = DI.DriveFormat.ToString
+                    Catch ex As Exception
+                    End Try
+
+                End If
+
+                If DI.RootDirectory.FullName.ToString.Length > 0 Then
+                    Try
+                        ' Reduces the root "C:\" to "C:". This value becomes the button name and later
+                        ' currLW.
+                        LW = UCase(Microsoft.VisualBasic.Left(DI.RootDirectory.FullName.ToString, 2))
+                    Catch ex As Exception
+                    End Try
+                End If
+
+                Dim currItmC As DevComponents.DotNetBar.ItemContainer = ItmC_Other
+                Dim currImkg As Image = My.Resources.DR_Other_48
+                Select Case DI.DriveType
+                    Case IO.DriveType.CDRom
+                        currItmC = ItmC_CDRom
+                        hatCDRom = True
+
+                        currImkg = My.Resources.DR_CDRom_48
+                        currDriveIcon = 0
+                        ' An audio CD is recognised only when the volume label is "Audio CD" and a
+                        ' Track01.cda file exists in its root.
+                        If CStr(volLabel) = "Audio CD" And IO.File.Exists(CStr(LW & "\Track01.cda")) = True Then
+                            isAudioCD = True
+                            currImkg = My.Resources.DR_AudioCD_48
+                            currDriveIcon = 1
+                        End If
+
+                    Case IO.DriveType.Fixed
+                        currItmC = ItmC_Fixed
+                        hatFixed = True
+                        currImkg = My.Resources.DR_Fixed_48
+                        currDriveIcon = 2
+
+                        If DI.RootDirectory.FullName.ToString.Length >= 2 Then
+                            ' The fixed drive that holds the Windows folder gets the system-drive
+                            ' icon.
+                            If UCase(Microsoft.VisualBasic.Left(DI.RootDirectory.FullName.ToString, 2)) = UCase(Microsoft.VisualBasic.Left(Folders.WindowsFolder, 2)) Then
+                                currImkg = My.Resources.DR_Fixed_C_48
+                                currDriveIcon = 3
+                            End If
+                        End If
+
+                    Case IO.DriveType.Network
+                        currItmC = ItmC_Network
+                        hatNetwork = True
+                        currImkg = My.Resources.DR_Network_48
+                        currDriveIcon = 4
+
+                    Case IO.DriveType.Removable
+                        currItmC = ItmC_Removeable
+                        hatRemoveable = True
+                        currImkg = My.Resources.DR_Removeable_48
+                        currDriveIcon = 5
+
+                    Case Else
+                        currItmC = ItmC_Other
+                        hatOther = True
+                        currImkg = My.Resources.DR_Other_48
+                        currDriveIcon = 6
+
+                End Select
+
+                ' //  Laufwerksicon suchen... // ' 
+                If IO.File.Exists(LW & "\Autorun.inf") = True Then
+
+                    ' Old icon files are removed first so that the Exists check below cannot pick up
+                    ' an icon left over from a previous drive.
+                    Try
+                        IO.File.Delete(SessionTemp & "DRicon16.png")
+                    Catch ex As Exception
+
+                    End Try
+                    Try
+                        IO.File.Delete(SessionTemp & "DRicon32.png")
+                    Catch ex As Exception
+                    End Try
+
+                    If GBexi.ExtractIcons(CStr(LW & "\"), CStr(SessionTemp & "DRicon16.png"), CStr(SessionTemp & "DRicon32.png")) = True Then
+                        If IO.File.Exists(CStr(SessionTemp & "DRicon32.png")) = True Then
+
+                            Dim PB As New System.Windows.Forms.PictureBox 'be your loader PicBox
+                            PB.Load(CStr(SessionTemp & "DRicon32.png"))
+
+                            Dim B As New Bitmap(48, 48)
+                            With System.Drawing.Graphics.FromImage(B)
+                                ' Centres the 32-pixel icon in a 48-pixel canvas, (48 - 32) / 2 = 8,
+                                ' to match the size of the 48-pixel drive images.
+                                .DrawImage(PB.Image, 8, 8, 32, 32) 'Here u change the size of your icon
+                                PB.Image.Dispose()
+                                PB.Dispose()
+
+
+                                ' A copy is taken because B is disposed just below.
+                                currImkg = B.Clone()
+
+                                .Dispose()
+                            End With
+                            B.Dispose()
+
+                        End If
+
+
                     End If
-                Catch ex As Exception
-                End Try
 
-                Try
-                    volGESAMT = FileSizer(DI.TotalSize.ToString)
-                Catch ex As Exception
-                End Try
+                    Try
+                        IO.File.Delete(SessionTemp & "DRicon16.png")
+                    Catch ex As Exception
+                    End Try
+                    Try
+                        IO.File.Delete(SessionTemp & "DRicon32.png")
+                    Catch ex As Exception
+                    End Try
 
-                Try
-                    volTOTALFREESP = FileSizer(DI.TotalFreeSpace.ToString)
-                Catch ex As Exception
-                End Try
+                End If
+                ' //  ENDE Laufwerksicon suchen... // ' 
 
-                Try
-                    vollFS = DI.DriveFormat.ToString
-                Catch ex As Exception
-                End Try
 
-            End If
+                '------------------------------------------------------------
+                Dim ButtonItm As New DevComponents.DotNetBar.ButtonItem
+                With ButtonItm
+                    ' Drives that are not ready are listed but cannot be clicked.
+                    .Enabled = DI.IsReady
+                    .ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+                    .Image = CType(currImkg.Clone, Image)
+                    '
+                    '------------------------------------------------------------
+                    .Text = "<span width='240'><font size='10'><b>(" & LW & ")</b> " & volLabel & "</font>"
 
-            If DI.RootDirectory.FullName.ToString.Length > 0 Then
-                Try
-                    ' Reduces the root "C:\" to "C:". This value becomes the button name and later
-                    ' currLW.
-                    LW = UCase(Microsoft.VisualBasic.Left(DI.RootDirectory.FullName.ToString, 2))
-                Catch ex As Exception
-                End Try
-            End If
+                    If isAudioCD = True Then
+                        ' The track count is the number of .cda files in the root.
+                        Dim dirs As String() = IO.Directory.GetFiles(CStr(LW & "\"), "*.cda", IO.SearchOption.TopDirectoryOnly)
+                        .Text &= "<br/>" & Format(dirs.Length, "##0") & " " & LangTxt(972)
 
-            Dim currItmC As DevComponents.DotNetBar.ItemContainer = ItmC_Other
-            Dim currImkg As Image = My.Resources.DR_Other_48
-            Select Case DI.DriveType
-                Case IO.DriveType.CDRom
-                    currItmC = ItmC_CDRom
-                    hatCDRom = True
+                    Else
+                        .Text &= "<br/>" & vollFS
+                        ' Empty size texts mean a value could not be read, so they are left out.
+                        If volGESAMT <> "" Then .Text &= ", " & LangTxt(1043) & " " & volGESAMT
+                        If volTOTALFREESP <> "" Then .Text &= "<br/>" & LangTxt(1044) & " " & volTOTALFREESP
 
-                    currImkg = My.Resources.DR_CDRom_48
-                    currDriveIcon = 0
-                    ' An audio CD is recognised only when the volume label is "Audio CD" and a
-                    ' Track01.cda file exists in its root.
-                    If CStr(volLabel) = "Audio CD" And IO.File.Exists(CStr(LW & "\Track01.cda")) = True Then
-                        isAudioCD = True
-                        currImkg = My.Resources.DR_AudioCD_48
-                        currDriveIcon = 1
+                        If DI.IsReady = False Then .Text &= LangTxt(973)
+
                     End If
 
-                Case IO.DriveType.Fixed
-                    currItmC = ItmC_Fixed
-                    hatFixed = True
-                    currImkg = My.Resources.DR_Fixed_48
-                    currDriveIcon = 2
+                    .Text &= "</span>"
+                    '
+                    '------------------------------------------------------------
+                    .Name = LW
+                    ' The tag holds the icon index 0–6 as text. The click handler uses it both as the
+                    ' cbo_DriveIcon index and to pick DrType, so these numbers must stay in step with
+                    ' the combo box order and that Select Case.
+                    .Tag = Format(currDriveIcon, "#0")
 
-                    If DI.RootDirectory.FullName.ToString.Length >= 2 Then
-                        ' The fixed drive that holds the Windows folder gets the system-drive
-                        ' icon.
-                        If UCase(Microsoft.VisualBasic.Left(DI.RootDirectory.FullName.ToString, 2)) = UCase(Microsoft.VisualBasic.Left(Folders.WindowsFolder, 2)) Then
-                            currImkg = My.Resources.DR_Fixed_C_48
-                            currDriveIcon = 3
+                    ' In the Lite edition only data CDs, removable drives and other drive types stay
+                    ' clickable. Keyboard shortcuts are only given in the full edition.
+                    If ProductSetting.EditionTyp = EdiTp.Lite Then
+                        If isAudioCD = True Then
+                            .Text &= LangTxt(974)
+                            .Enabled = False
+                        Else
+                            Select Case DI.DriveType
+                                Case IO.DriveType.Unknown ' = System.IO.DriveType.Unknown: The type of drive is unknown. 
+                                    .Text &= LangTxt(974)
+                                    .Enabled = False
+                                Case IO.DriveType.NoRootDirectory ' = System.IO.DriveType.NoRootDirectory: The drive does not contain a root directory.
+                                    .Text &= LangTxt(974)
+                                    .Enabled = False
+                                Case IO.DriveType.Fixed ' = System.IO.DriveType.Fixed: The drive has a fixed data medium.
+                                    .Text &= LangTxt(974)
+                                    .Enabled = False
+                                Case IO.DriveType.Network ' = System.IO.DriveType.Network: The drive is a network drive.
+                                    .Text &= LangTxt(974)
+                                    .Enabled = False
+                                Case IO.DriveType.Ram ' = System.IO.DriveType.Ram: The drive is a RAM disk. 
+                                    .Text &= LangTxt(974)
+                                    .Enabled = False
+                            End Select
+                        End If
+                    Else
+                        If DI.IsReady = True Then
+                            ' Adds the drive letter's offset from "A" to Ctrl+Shift+A, which works
+                            ' because the letter key codes are consecutive. For example, "D:" gives 68
+                            ' - 65 = 3, so Ctrl+Shift+A + 3 = Ctrl+Shift+D. LW is upper-cased when it
+                            ' is built, so the offset stays in 0–25.
+                            .Shortcuts.Add(CType((Microsoft.VisualBasic.Asc(LW) - 65) + CType(System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.A, Global.System.Int32), DevComponents.DotNetBar.eShortcut))
+                            .AlternateShortCutText = "Strg+Umschalt+" & LW
+
                         End If
                     End If
 
-                Case IO.DriveType.Network
-                    currItmC = ItmC_Network
-                    hatNetwork = True
-                    currImkg = My.Resources.DR_Network_48
-                    currDriveIcon = 4
-
-                Case IO.DriveType.Removable
-                    currItmC = ItmC_Removeable
-                    hatRemoveable = True
-                    currImkg = My.Resources.DR_Removeable_48
-                    currDriveIcon = 5
-
-                Case Else
-                    currItmC = ItmC_Other
-                    hatOther = True
-                    currImkg = My.Resources.DR_Other_48
-                    currDriveIcon = 6
-
-            End Select
-
-            ' //  Laufwerksicon suchen... // ' 
-            If IO.File.Exists(LW & "\Autorun.inf") = True Then
-
-                ' Old icon files are removed first so that the Exists check below cannot pick up
-                ' an icon left over from a previous drive.
-                Try
-                    IO.File.Delete(SessionTemp & "DRicon16.png")
-                Catch ex As Exception
-
-                End Try
-                Try
-                    IO.File.Delete(SessionTemp & "DRicon32.png")
-                Catch ex As Exception
-                End Try
-
-                If GBexi.ExtractIcons(CStr(LW & "\"), CStr(SessionTemp & "DRicon16.png"), CStr(SessionTemp & "DRicon32.png")) = True Then
-                    If IO.File.Exists(CStr(SessionTemp & "DRicon32.png")) = True Then
-
-                        Dim PB As New System.Windows.Forms.PictureBox 'be your loader PicBox
-                        PB.Load(CStr(SessionTemp & "DRicon32.png"))
-
-                        Dim B As New Bitmap(48, 48)
-                        With System.Drawing.Graphics.FromImage(B)
-                            ' Centres the 32-pixel icon in a 48-pixel canvas, (48 - 32) / 2 = 8,
-                            ' to match the size of the 48-pixel drive images.
-                            .DrawImage(PB.Image, 8, 8, 32, 32) 'Here u change the size of your icon
-                            PB.Image.Dispose()
-                            PB.Dispose()
-
-
-                            ' A copy is taken because B is disposed just below.
-                            currImkg = B.Clone()
-
-                            .Dispose()
-                        End With
-                        B.Dispose()
-
-                    End If
-
-
-                End If
-
-                Try
-                    IO.File.Delete(SessionTemp & "DRicon16.png")
-                Catch ex As Exception
-                End Try
-                Try
-                    IO.File.Delete(SessionTemp & "DRicon32.png")
-                Catch ex As Exception
-                End Try
-
-            End If
-            ' //  ENDE Laufwerksicon suchen... // ' 
-
-
-            '------------------------------------------------------------
-            Dim ButtonItm As New DevComponents.DotNetBar.ButtonItem
-            With ButtonItm
-                ' Drives that are not ready are listed but cannot be clicked.
-                .Enabled = DI.IsReady
-                .ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
-                .Image = CType(currImkg.Clone, Image)
+                End With
+                '------------------------------------------------------------
+                currItmC.SubItems.Add(ButtonItm)
+                ' Handlers are attached to the new buttons on each rebuild. The old buttons were
+                ' removed when the containers were cleared.
+                AddHandler ButtonItm.Click, AddressOf Laufwerk_Click
                 '
                 '------------------------------------------------------------
-                .Text = "<span width='240'><font size='10'><b>(" & LW & ")</b> " & volLabel & "</font>"
-
-                If isAudioCD = True Then
-                    ' The track count is the number of .cda files in the root.
-                    Dim dirs As String() = IO.Directory.GetFiles(CStr(LW & "\"), "*.cda", IO.SearchOption.TopDirectoryOnly)
-                    .Text &= "<br/>" & Format(dirs.Length, "##0") & " " & LangTxt(972)
-
-                Else
-                    .Text &= "<br/>" & vollFS
-                    ' Empty size texts mean a value could not be read, so they are left out.
-                    If volGESAMT <> "" Then .Text &= ", " & LangTxt(1043) & " " & volGESAMT
-                    If volTOTALFREESP <> "" Then .Text &= "<br/>" & LangTxt(1044) & " " & volTOTALFREESP
-
-                    If DI.IsReady = False Then .Text &= LangTxt(973)
-
-                End If
-
-                .Text &= "</span>"
-                '
+                CreateSuperTooltipp(ButtonItm, ButtonItm.Text, False)
                 '------------------------------------------------------------
-                .Name = LW
-                ' The tag holds the icon index 0–6 as text. The click handler uses it both as the
-                ' cbo_DriveIcon index and to pick DrType, so these numbers must stay in step with
-                ' the combo box order and that Select Case.
-                .Tag = Format(currDriveIcon, "#0")
 
-                ' In the Lite edition only data CDs, removable drives and other drive types stay
-                ' clickable. Keyboard shortcuts are only given in the full edition.
-                If ProductSetting.EditionTyp = EdiTp.Lite Then
-                    If isAudioCD = True Then
-                        .Text &= LangTxt(974)
-                        .Enabled = False
-                    Else
-                        Select Case DI.DriveType
-                            Case IO.DriveType.Unknown ' = System.IO.DriveType.Unknown: The type of drive is unknown. 
-                                .Text &= LangTxt(974)
-                                .Enabled = False
-                            Case IO.DriveType.NoRootDirectory ' = System.IO.DriveType.NoRootDirectory: The drive does not contain a root directory.
-                                .Text &= LangTxt(974)
-                                .Enabled = False
-                            Case IO.DriveType.Fixed ' = System.IO.DriveType.Fixed: The drive has a fixed data medium.
-                                .Text &= LangTxt(974)
-                                .Enabled = False
-                            Case IO.DriveType.Network ' = System.IO.DriveType.Network: The drive is a network drive.
-                                .Text &= LangTxt(974)
-                                .Enabled = False
-                            Case IO.DriveType.Ram ' = System.IO.DriveType.Ram: The drive is a RAM disk. 
-                                .Text &= LangTxt(974)
-                                .Enabled = False
-                        End Select
-                    End If
-                Else
-                    If DI.IsReady = True Then
-                        ' Adds the drive letter's offset from "A" to Ctrl+Shift+A, which works
-                        ' because the letter key codes are consecutive. For example, "D:" gives 68
-                        ' - 65 = 3, so Ctrl+Shift+A + 3 = Ctrl+Shift+D. LW is upper-cased when it
-                        ' is built, so the offset stays in 0–25.
-                        .Shortcuts.Add(CType((Microsoft.VisualBasic.Asc(LW) - 65) + CType(System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.A, Global.System.Int32), DevComponents.DotNetBar.eShortcut))
-                        .AlternateShortCutText = "Strg+Umschalt+" & LW
-
-                    End If
-                End If
-
-            End With
-            '------------------------------------------------------------
-            currItmC.SubItems.Add(ButtonItm)
-            ' Handlers are attached to the new buttons on each rebuild. The old buttons were
-            ' removed when the containers were cleared.
-            AddHandler ButtonItm.Click, AddressOf Laufwerk_Click
-            '
-            '------------------------------------------------------------
-            CreateSuperTooltipp(ButtonItm, ButtonItm.Text, False)
-            '------------------------------------------------------------
-
-            IDX += 1
-        Next
+                IDX += 1
+            Next
         Finally
 
-        ItmC_CDRom.Visible = hatCDRom
-        ItmC_Fixed.Visible = hatFixed
-        ItmC_Network.Visible = hatNetwork
-        ItmC_Other.Visible = hatOther
-        ItmC_Removeable.Visible = hatRemoveable
+            ItmC_CDRom.Visible = hatCDRom
+            ItmC_Fixed.Visible = hatFixed
+            ItmC_Network.Visible = hatNetwork
+            ItmC_Other.Visible = hatOther
+            ItmC_Removeable.Visible = hatRemoveable
 
 
-        ItemPanel1.EndUpdate()
+            ItemPanel1.EndUpdate()
 
-        btn_RefreshDriveList.Enabled = True
-        TabControl1.Enabled = True
-        ItemPanel1.Enabled = True
-        Panel_OKAbbrechen.Enabled = True
-        Me.ControlBox = True
+            btn_RefreshDriveList.Enabled = True
+            TabControl1.Enabled = True
+            ItemPanel1.Enabled = True
+            Panel_OKAbbrechen.Enabled = True
+            Me.ControlBox = True
         End Try
 
     End Sub

@@ -217,116 +217,116 @@ Public Class frm_Backup
         Dim falsche_dateien As New ArrayList
         Dim conConnection As New OleDb.OleDbConnection(oConnConStr)
         Try
-        Dim objCommand As New OleDb.OleDbCommand()
-        objCommand.Connection = conConnection
-        Dim objReader As OleDb.OleDbDataReader = Nothing
+            Dim objCommand As New OleDb.OleDbCommand()
+            objCommand.Connection = conConnection
+            Dim objReader As OleDb.OleDbDataReader = Nothing
 
-        conConnection.Open()
-
-
-        objCommand.CommandText = "SELECT Computer, LastContact FROM UNC"
-
-        ' Execute the command and create a DataReader (objReader)
-        objReader = objCommand.ExecuteReader()
+            conConnection.Open()
 
 
-        Dim id As Integer = 0
+            objCommand.CommandText = "SELECT Computer, LastContact FROM UNC"
+
+            ' Execute the command and create a DataReader (objReader)
+            objReader = objCommand.ExecuteReader()
 
 
-        ' Read the current record
-        Do While objReader.Read()
-            ' IDs are renumbered 1..n in read order when the rows are written back, so the
-            ' original ID values are not kept.
-            id += 1
-
-            ' we need : Computer, LasteC, 
-            UNC_Liste.Add(New Object() {id, _
-                          objReader.GetString(objReader.GetOrdinal("Computer")), _
-                          Format(objReader.GetValue(objReader.GetOrdinal("LastContact")), "########0")})
-        Loop
-
-        objReader.Close()
-
-        objCommand.CommandText = "DELETE FROM UNC"
-        objCommand.ExecuteNonQuery()
-        Try
-
-        conConnection.Close()
+            Dim id As Integer = 0
 
 
-        ' The folder is saved before packing, so the next run suggests the same location.
-        CUsettings.Datensicherung.BackupFolder = FolderNameFromFilename(txt_Dateiname.Text)
-        WP.Save_CU_Settings("")
+            ' Read the current record
+            Do While objReader.Read()
+                ' IDs are renumbered 1..n in read order when the rows are written back, so the
+                ' original ID values are not kept.
+                id += 1
 
-        BytesGepackt = 0
-        TSstart = TimeToSerialNow()
+                ' we need : Computer, LasteC, 
+                UNC_Liste.Add(New Object() {id, _
+                              objReader.GetString(objReader.GetOrdinal("Computer")), _
+                              Format(objReader.GetValue(objReader.GetOrdinal("LastContact")), "########0")})
+            Loop
 
-        ' Delete File if exists
-        Try
-            ' An existing target is removed so the archive is created fresh rather than updated.
-            IO.File.Delete(txt_Dateiname.Text)
-        Catch ex As Exception
-        End Try
+            objReader.Close()
 
-        ' create zipfile
-        Xceed.Zip.Licenser.LicenseKey = "<XCEED-ZIP-LICENSE-KEY>"
-        ZipperBackup = New Xceed.Zip.ZipArchive(New Xceed.FileSystem.DiskFile(txt_Dateiname.Text))
-        With ZipperBackup
-            .BeginUpdate()
-
-            .AllowSpanning = False
-            .DefaultCompressionLevel = Xceed.Compression.CompressionLevel.Highest
-            .DefaultCompressionMethod = Xceed.Compression.CompressionMethod.Deflated64
-
-            If Not .Exists Then
-                .Create()
-            End If
-
-            ' do it...
-            Dim BytesGepackt As Double = 0
-            For i As Integer = 0 To Arr_FileList.Count - 1
-                My.Application.DoEvents()
-                BytesGepackt += New IO.FileInfo(Arr_FileList(i)).Length
-
-                ' Cancelling only clears btn_SicherungAbbrechen.Enabled. The DoEvents calls here
-                ' and in ByteProgression let that click run. The flag is checked before and after
-                ' each file, so a file already being packed is finished first.
-                If btn_SicherungAbbrechen.Enabled = False Then Exit For
-
-                ' create item , 
-                Dim oItem As New Xceed.FileSystem.DiskFile(Arr_FileList(i))
-                Try
-                    ' A file that fails to pack is recorded and skipped, and the backup continues
-                    ' with the next file.
-                    oItem.CopyTo(m_events, "Packen", .RootFolder, True)
-                Catch ex As Exception
-                    falsche_dateien.Add(Arr_FileList(i))
-                End Try
-                Me.BytesGepackt = BytesGepackt
-
-                If btn_SicherungAbbrechen.Enabled = False Then Exit For
-            Next
-            If falsche_dateien.Count > 0 Then btn_SicherungAbbrechen.Enabled = False
-
-            .EndUpdate()
-        End With
-
-        Finally
-        conConnection.Open()
-        Me.Text = LangTxt(1050)
-        ' The UNC rows are restored before the cancel check, so they come back whether the backup
-        ' finished or was cancelled.
-        For i As Integer = 0 To UNC_Liste.Count - 1
-            Dim uncWerte As Object() = CType(UNC_Liste(i), Object())
-            objCommand.CommandText = "INSERT INTO UNC (ID, Computer, LastContact) VALUES (?, ?, ?)"
-            objCommand.Parameters.Clear()
-            objCommand.Parameters.AddWithValue("@ID", uncWerte(0))
-            objCommand.Parameters.AddWithValue("@Computer", uncWerte(1))
-            objCommand.Parameters.AddWithValue("@LastContact", uncWerte(2))
+            objCommand.CommandText = "DELETE FROM UNC"
             objCommand.ExecuteNonQuery()
-        Next
-        conConnection.Dispose()
-        End Try
+            Try
+
+                conConnection.Close()
+
+
+                ' The folder is saved before packing, so the next run suggests the same location.
+                CUsettings.Datensicherung.BackupFolder = FolderNameFromFilename(txt_Dateiname.Text)
+                WP.Save_CU_Settings("")
+
+                BytesGepackt = 0
+                TSstart = TimeToSerialNow()
+
+                ' Delete File if exists
+                Try
+                    ' An existing target is removed so the archive is created fresh rather than updated.
+                    IO.File.Delete(txt_Dateiname.Text)
+                Catch ex As Exception
+                End Try
+
+                ' create zipfile
+                Xceed.Zip.Licenser.LicenseKey = "<XCEED-ZIP-LICENSE-KEY>"
+                ZipperBackup = New Xceed.Zip.ZipArchive(New Xceed.FileSystem.DiskFile(txt_Dateiname.Text))
+                With ZipperBackup
+                    .BeginUpdate()
+
+                    .AllowSpanning = False
+                    .DefaultCompressionLevel = Xceed.Compression.CompressionLevel.Highest
+                    .DefaultCompressionMethod = Xceed.Compression.CompressionMethod.Deflated64
+
+                    If Not .Exists Then
+                        .Create()
+                    End If
+
+                    ' do it...
+                    Dim BytesGepackt As Double = 0
+                    For i As Integer = 0 To Arr_FileList.Count - 1
+                        My.Application.DoEvents()
+                        BytesGepackt += New IO.FileInfo(Arr_FileList(i)).Length
+
+                        ' Cancelling only clears btn_SicherungAbbrechen.Enabled. The DoEvents calls here
+                        ' and in ByteProgression let that click run. The flag is checked before and after
+                        ' each file, so a file already being packed is finished first.
+                        If btn_SicherungAbbrechen.Enabled = False Then Exit For
+
+                        ' create item , 
+                        Dim oItem As New Xceed.FileSystem.DiskFile(Arr_FileList(i))
+                        Try
+                            ' A file that fails to pack is recorded and skipped, and the backup continues
+                            ' with the next file.
+                            oItem.CopyTo(m_events, "Packen", .RootFolder, True)
+                        Catch ex As Exception
+                            falsche_dateien.Add(Arr_FileList(i))
+                        End Try
+                        Me.BytesGepackt = BytesGepackt
+
+                        If btn_SicherungAbbrechen.Enabled = False Then Exit For
+                    Next
+                    If falsche_dateien.Count > 0 Then btn_SicherungAbbrechen.Enabled = False
+
+                    .EndUpdate()
+                End With
+
+            Finally
+                conConnection.Open()
+                Me.Text = LangTxt(1050)
+                ' The UNC rows are restored before the cancel check, so they come back whether the backup
+                ' finished or was cancelled.
+                For i As Integer = 0 To UNC_Liste.Count - 1
+                    Dim uncWerte As Object() = CType(UNC_Liste(i), Object())
+                    objCommand.CommandText = "INSERT INTO UNC (ID, Computer, LastContact) VALUES (?, ?, ?)"
+                    objCommand.Parameters.Clear()
+                    objCommand.Parameters.AddWithValue("@ID", uncWerte(0))
+                    objCommand.Parameters.AddWithValue("@Computer", uncWerte(1))
+                    objCommand.Parameters.AddWithValue("@LastContact", uncWerte(2))
+                    objCommand.ExecuteNonQuery()
+                Next
+                conConnection.Dispose()
+            End Try
         Finally
             conConnection.Dispose()
         End Try

@@ -404,65 +404,65 @@ nxti:
         DBcmd.CommandText = "SELECT * FROM DiskList WHERE DiskID=?"
         DBcmd.Parameters.AddWithValue("DiskID", tDisk)
         Try
-        DBcon.Open()
-        DBr = DBcmd.ExecuteReader
-        If DBr.Read() Then
+            DBcon.Open()
+            DBr = DBcmd.ExecuteReader
+            If DBr.Read() Then
 
-        Dim DriveIcon As Integer = DBr.GetValue(DBr.GetOrdinal("DrIcon"))
-        ' Codes 2 and 3 share the same type text and differ only in the icon. Any code not listed
-        ' gets the "other" icon.
-        Select Case DriveIcon
-            Case 0 'CD-Rom 
-                img_DriveIcon.Image = My.Resources.DR_CDRom_32
-                lbl_Typ.Text = GB_Helper.LangTxt(834)
-            Case 1 'AudioCD 
-                img_DriveIcon.Image = My.Resources.DR_AudioCD_32
-                lbl_Typ.Text = GB_Helper.LangTxt(835)
-            Case 2 'Fixed drive
-                img_DriveIcon.Image = My.Resources.DR_Fixed_32
-                lbl_Typ.Text = GB_Helper.LangTxt(836)
-            Case 3 'Fixed C
-                img_DriveIcon.Image = My.Resources.DR_Fixed_C_32
-                lbl_Typ.Text = GB_Helper.LangTxt(836)
-            Case 4 'Network Drive
-                img_DriveIcon.Image = My.Resources.DR_Network_32
-                lbl_Typ.Text = GB_Helper.LangTxt(837)
-            Case 5 'USB stick 
-                img_DriveIcon.Image = My.Resources.DR_Removeable_32
-                lbl_Typ.Text = GB_Helper.LangTxt(838)
-            Case Else
-                img_DriveIcon.Image = My.Resources.DR_Other_32
-                lbl_Typ.Text = GB_Helper.LangTxt(839)
-        End Select
+                Dim DriveIcon As Integer = DBr.GetValue(DBr.GetOrdinal("DrIcon"))
+                ' Codes 2 and 3 share the same type text and differ only in the icon. Any code not listed
+                ' gets the "other" icon.
+                Select Case DriveIcon
+                    Case 0 'CD-Rom 
+                        img_DriveIcon.Image = My.Resources.DR_CDRom_32
+                        lbl_Typ.Text = GB_Helper.LangTxt(834)
+                    Case 1 'AudioCD 
+                        img_DriveIcon.Image = My.Resources.DR_AudioCD_32
+                        lbl_Typ.Text = GB_Helper.LangTxt(835)
+                    Case 2 'Fixed drive
+                        img_DriveIcon.Image = My.Resources.DR_Fixed_32
+                        lbl_Typ.Text = GB_Helper.LangTxt(836)
+                    Case 3 'Fixed C
+                        img_DriveIcon.Image = My.Resources.DR_Fixed_C_32
+                        lbl_Typ.Text = GB_Helper.LangTxt(836)
+                    Case 4 'Network Drive
+                        img_DriveIcon.Image = My.Resources.DR_Network_32
+                        lbl_Typ.Text = GB_Helper.LangTxt(837)
+                    Case 5 'USB stick 
+                        img_DriveIcon.Image = My.Resources.DR_Removeable_32
+                        lbl_Typ.Text = GB_Helper.LangTxt(838)
+                    Case Else
+                        img_DriveIcon.Image = My.Resources.DR_Other_32
+                        lbl_Typ.Text = GB_Helper.LangTxt(839)
+                End Select
 
-        ' If a cached icon for this disk exists, it replaces the icon chosen from DrIcon.
-        If System.IO.File.Exists(CacheOrdner & "Media\" & tDisk & "\Driveicon_32.png") = True Then
-            Using tIcon As Image = Image.FromFile(CacheOrdner & "Media\" & tDisk & "\Driveicon_32.png")
-                img_DriveIcon.Image = tIcon.Clone
-            End Using
-        End If
+                ' If a cached icon for this disk exists, it replaces the icon chosen from DrIcon.
+                If System.IO.File.Exists(CacheOrdner & "Media\" & tDisk & "\Driveicon_32.png") = True Then
+                    Using tIcon As Image = Image.FromFile(CacheOrdner & "Media\" & tDisk & "\Driveicon_32.png")
+                        img_DriveIcon.Image = tIcon.Clone
+                    End Using
+                End If
 
-        txt_Bezeichnung.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DiskBezeichnung")))
-        txt_Aufbewahrungsort.Text = Restore_Sonderzeichen(DBr("Aufbewahrung").ToString)
-        txt_Datentraegernotiz.Text = Restore_Sonderzeichen(DBr("DiskNotiz").ToString)
-        txt_DatentraegerNr.Text = Restore_Sonderzeichen(DBr("DNo1").ToString)
+                txt_Bezeichnung.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DiskBezeichnung")))
+                txt_Aufbewahrungsort.Text = Restore_Sonderzeichen(DBr("Aufbewahrung").ToString)
+                txt_Datentraegernotiz.Text = Restore_Sonderzeichen(DBr("DiskNotiz").ToString)
+                txt_DatentraegerNr.Text = Restore_Sonderzeichen(DBr("DNo1").ToString)
 
-        lbl_OrigLW.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("OrigDriveLetter")))
-        lbl_OrigVolumelabel.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DrVolumeLabel")))
-        lbl_Dateisystem.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DrDriveFormat")))
-        lbl_Archivdatum.Text = Format(DBr.GetDateTime(DBr.GetOrdinal("ArchivDatum")), "g")
+                lbl_OrigLW.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("OrigDriveLetter")))
+                lbl_OrigVolumelabel.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DrVolumeLabel")))
+                lbl_Dateisystem.Text = Restore_Sonderzeichen(DBr.GetString(DBr.GetOrdinal("DrDriveFormat")))
+                lbl_Archivdatum.Text = Format(DBr.GetDateTime(DBr.GetOrdinal("ArchivDatum")), "g")
 
-        HDGesamtkapazitätAlt = DBr.GetValue(DBr.GetOrdinal("DrTotalSize"))
-        HDFreiAlt = DBr.GetValue(DBr.GetOrdinal("DrTotalFreeSpace"))
-        ' Used space is derived, not stored. For example, total 500 and free 120 give used 380.
-        HDBelegtAlt = HDGesamtkapazitätAlt - HDFreiAlt
+                HDGesamtkapazitätAlt = DBr.GetValue(DBr.GetOrdinal("DrTotalSize"))
+                HDFreiAlt = DBr.GetValue(DBr.GetOrdinal("DrTotalFreeSpace"))
+                ' Used space is derived, not stored. For example, total 500 and free 120 give used 380.
+                HDBelegtAlt = HDGesamtkapazitätAlt - HDFreiAlt
 
 
-        End If
+            End If
         Finally
-        If DBr IsNot Nothing Then DBr.Close()
-        DBcon.Close()
-        DBcon.Dispose()
+            If DBr IsNot Nothing Then DBr.Close()
+            DBcon.Close()
+            DBcon.Dispose()
         End Try
 
         lbl_Belegt.Text = WP.FormatSpeicherplatz(HDBelegtAlt, "#")

@@ -123,193 +123,193 @@ LoadData:
             ' The table name is DiskList followed by the Tag of the selected category item.
             oCmd.CommandText = "SELECT DiskID, DrIcon, ArchivDatum, DiskBezeichnung, DiskNotiz, DNo1, KateID, Aufbewahrung FROM DiskList" + ComboItem.Tag + " ORDER BY DiskBezeichnung ASC"
             Try
-            oConn.Open()
-            oReader = oCmd.ExecuteReader()
-            While oReader.Read
-                ' DiskID also names the disk's file database and its cache folder.
-                Dim DiskID = oReader.GetString(oReader.GetOrdinal("DiskID"))
-                Dim sbuffer As String = Restore_Sonderzeichen(oReader.GetString(oReader.GetOrdinal("DiskBezeichnung")))
+                oConn.Open()
+                oReader = oCmd.ExecuteReader()
+                While oReader.Read
+                    ' DiskID also names the disk's file database and its cache folder.
+                    Dim DiskID = oReader.GetString(oReader.GetOrdinal("DiskID"))
+                    Dim sbuffer As String = Restore_Sonderzeichen(oReader.GetString(oReader.GetOrdinal("DiskBezeichnung")))
 
-                Dim r_oConn As OleDbConnection = Nothing
-                Dim r_oCmd As OleDbCommand = Nothing
-                Dim r_oReader As OleDbDataReader = Nothing
+                    Dim r_oConn As OleDbConnection = Nothing
+                    Dim r_oCmd As OleDbCommand = Nothing
+                    Dim r_oReader As OleDbDataReader = Nothing
 
-                ' The disk's own file database is opened only when files are listed, kept open for
-                ' all its folders, and closed after the folder loop.
-                Try
-                If chkD_OrdnerDateien.Checked Then
-                    Dim sConnStr As String = GlobalSettings.Ordner_Datenbank & DiskID & ".dscdb"
-                    r_oConn = New OleDbConnection(Replace(Files_oConnConStr, "%DB%", sConnStr))
-                    r_oCmd = New OleDbCommand
-                    r_oCmd.Connection = r_oConn
-                    r_oConn.Open()
-                End If
+                    ' The disk's own file database is opened only when files are listed, kept open for
+                    ' all its folders, and closed after the folder loop.
+                    Try
+                        If chkD_OrdnerDateien.Checked Then
+                            Dim sConnStr As String = GlobalSettings.Ordner_Datenbank & DiskID & ".dscdb"
+                            r_oConn = New OleDbConnection(Replace(Files_oConnConStr, "%DB%", sConnStr))
+                            r_oCmd = New OleDbCommand
+                            r_oCmd.Connection = r_oConn
+                            r_oConn.Open()
+                        End If
 
-                ' DrIcon values 2 and 3 share one type text; any value outside 0 to 5 gets the
-                ' fallback text.
-                Select Case oReader.GetValue(oReader.GetOrdinal("DrIcon"))
-                    Case 0
-                        sbuffer &= vbTab & LangTxt(1525)
-                    Case 1
-                        sbuffer &= vbTab & LangTxt(1526)
-                    Case 2, 3
-                        sbuffer &= vbTab & LangTxt(1527)
-                    Case 4
-                        sbuffer &= vbTab & LangTxt(1528)
-                    Case 5
-                        sbuffer &= vbTab & LangTxt(1529)
-                    Case Else
-                        sbuffer &= vbTab & LangTxt(1530)
-                End Select
+                        ' DrIcon values 2 and 3 share one type text; any value outside 0 to 5 gets the
+                        ' fallback text.
+                        Select Case oReader.GetValue(oReader.GetOrdinal("DrIcon"))
+                            Case 0
+                                sbuffer &= vbTab & LangTxt(1525)
+                            Case 1
+                                sbuffer &= vbTab & LangTxt(1526)
+                            Case 2, 3
+                                sbuffer &= vbTab & LangTxt(1527)
+                            Case 4
+                                sbuffer &= vbTab & LangTxt(1528)
+                            Case 5
+                                sbuffer &= vbTab & LangTxt(1529)
+                            Case Else
+                                sbuffer &= vbTab & LangTxt(1530)
+                        End Select
 
-                Dim Buffer As String = ""
-                ' Arr_KateID and Arr_KateName are parallel lists; an unknown KateID leaves the
-                ' category cell empty.
-                Dim Pos As Integer = Arr_KateID.IndexOf(oReader.GetString(oReader.GetOrdinal("KateID")))
-                If Pos > -1 Then Buffer = CStr(Arr_KateName.Item(Pos))
-                sbuffer &= vbTab & Buffer
-                sbuffer &= vbTab & Restore_Sonderzeichen(oReader.GetString(oReader.GetOrdinal("DNo1")))
-                sbuffer &= vbTab & Restore_Sonderzeichen(oReader.GetString(oReader.GetOrdinal("Aufbewahrung")))
-                sbuffer &= vbTab & Restore_Sonderzeichen(oReader.GetString(oReader.GetOrdinal("DiskNotiz")))
-                Dim ArchivDatum As Date = oReader.GetDateTime(oReader.GetOrdinal("ArchivDatum"))
-                sbuffer &= vbTab & Format(ArchivDatum, "g")
+                        Dim Buffer As String = ""
+                        ' Arr_KateID and Arr_KateName are parallel lists; an unknown KateID leaves the
+                        ' category cell empty.
+                        Dim Pos As Integer = Arr_KateID.IndexOf(oReader.GetString(oReader.GetOrdinal("KateID")))
+                        If Pos > -1 Then Buffer = CStr(Arr_KateName.Item(Pos))
+                        sbuffer &= vbTab & Buffer
+                        sbuffer &= vbTab & Restore_Sonderzeichen(oReader.GetString(oReader.GetOrdinal("DNo1")))
+                        sbuffer &= vbTab & Restore_Sonderzeichen(oReader.GetString(oReader.GetOrdinal("Aufbewahrung")))
+                        sbuffer &= vbTab & Restore_Sonderzeichen(oReader.GetString(oReader.GetOrdinal("DiskNotiz")))
+                        Dim ArchivDatum As Date = oReader.GetDateTime(oReader.GetOrdinal("ArchivDatum"))
+                        sbuffer &= vbTab & Format(ArchivDatum, "g")
 
-                ' AddItem splits the text at tabs from column 0, so the seven parts fill columns 0
-                ' to 6 in the order of the header.
-                .AddItem(sbuffer)
-                Dim Pos1 As Integer = .Rows.Count - 1
-                ' The disk ID is kept as user data on the name cell of the disk row.
-                .SetUserData(Pos1, 0, DiskID)
+                        ' AddItem splits the text at tabs from column 0, so the seven parts fill columns 0
+                        ' to 6 in the order of the header.
+                        .AddItem(sbuffer)
+                        Dim Pos1 As Integer = .Rows.Count - 1
+                        ' The disk ID is kept as user data on the name cell of the disk row.
+                        .SetUserData(Pos1, 0, DiskID)
 
-                ' This is true only when the row count is a multiple of 50, e.g. 100 / 50 = 2.0
-                ' equals 100 \ 50 = 2, so the info is refreshed every 50 rows.
-                If .Rows.Count / 50 = .Rows.Count \ 50 Then ShowInfo()
-                If chkD_Ordnerstruktur.Checked Then
-
-                    ' The folder list is unpacked into the cache only when it is not there yet.
-                    If Not IO.File.Exists(CacheOrdner & "Media\" & DiskID & "\Folder.lst") Then
-                        WP.Entpacke_AusExtended(DiskID, "Folder.lst", 2)
-                    End If
-
-                    Dim ArrFolder As ArrayList = GBFF.LoadArrayList(CacheOrdner & "Media\" & DiskID & "\Folder.lst")
-
-                    For t = 0 To ArrFolder.Count - 1
-                        ' Only the first field is used; it is the path with the "DiskID:" prefix
-                        ' removed, and blank paths get no row.
-                        Dim LString() As String = Split(CStr(ArrFolder.Item(t)), "¦")
-                        LString(0) = Replace(LString(0), DiskID & ":", "")
+                        ' This is true only when the row count is a multiple of 50, e.g. 100 / 50 = 2.0
+                        ' equals 100 \ 50 = 2, so the info is refreshed every 50 rows.
                         If .Rows.Count / 50 = .Rows.Count \ 50 Then ShowInfo()
-                        If Trim(LString(0)) <> "" Then
-                            If Microsoft.VisualBasic.Left(LString(0), 1) <> "\" Then LString(0) = "\" & LString(0)
-                            ' Seven leading tabs put the folder path in column 7.
-                            .AddItem(vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & LString(0))
-                            ' The folder row shows the path without a trailing backslash, while
-                            ' the file query uses it with one, e.g. "Music" is shown as "\Music"
-                            ' and looked up as "\Music\".
-                            If Microsoft.VisualBasic.Right(LString(0), 1) <> "\" Then LString(0) &= "\"
+                        If chkD_Ordnerstruktur.Checked Then
 
-                            If chkD_OrdnerDateien.Checked = True Then
-                                r_oCmd.CommandText = "SELECT " & u_files & " FROM DiskFiles WHERE Ordner=? ORDER BY Dateiname ASC"
-                                ' The command is reused for every folder, so the single positional
-                                ' parameter is replaced each time.
-                                r_oCmd.Parameters.Clear()
-                                ' Stored text is read back through Restore_Sonderzeichen, so the
-                                ' folder path is encoded with Remove_Sonderzeichen before it is
-                                ' compared.
-                                r_oCmd.Parameters.AddWithValue("@Ordner", Remove_Sonderzeichen(LString(0), True, 0, False))
-                                r_oReader = r_oCmd.ExecuteReader
-                                While r_oReader.Read
-                                    ' Eight leading tabs put the file name in column 8; the other
-                                    ' file details are set by index on this same row.
-                                    .AddItem(vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & Restore_Sonderzeichen(r_oReader.GetString(r_oReader.GetOrdinal("Dateiname"))))
-                                    Dim Extens As String = r_oReader.GetString(r_oReader.GetOrdinal("Extens"))
-
-                                    Dim Position As Integer = .Rows.Count - 1
-                                    If chkD_Groesse.Checked Then .SetData(Position, 9, WP.FormatSpeicherplatz(r_oReader.GetValue(r_oReader.GetOrdinal("Groesse")), "#"), True)
-
-                                    If chkD_Dateidatum.Checked Then
-                                        Dim h_Datum As Date = Now()
-                                        Dim blah As Boolean = False
-                                        ' A LastWrite that cannot be read as a date leaves the
-                                        ' cell empty; the Now default is never shown.
-                                        Try
-                                            h_Datum = r_oReader.GetDateTime(r_oReader.GetOrdinal("LastWrite"))
-                                            blah = True
-                                        Catch ex As Exception
-                                        End Try
-                                        If blah = True Then
-                                            .SetData(Position, 10, Format(h_Datum, "g"), True)
-                                        End If
-                                    End If
-
-                                    If chkD_Attribute.Checked Then .SetData(Position, 11, r_oReader.GetString(r_oReader.GetOrdinal("Attr")), True)
-                                    If chkD_Dauer.Checked Then .SetData(Position, 12, r_oReader.GetString(r_oReader.GetOrdinal("ID3Duration")), True)
-
-                                    If chkD_ID3.Checked Then
-                                        Dim ID3Album As String = Restore_Sonderzeichen(r_oReader.GetString(r_oReader.GetOrdinal("ID3Album")))
-                                        Dim ID3Artist As String = Restore_Sonderzeichen(r_oReader.GetString(r_oReader.GetOrdinal("ID3Artist")))
-                                        Dim ID3Title As String = Restore_Sonderzeichen(r_oReader.GetString(r_oReader.GetOrdinal("ID3Title")))
-                                        ' Empty parts are skipped, e.g. album "A" and title "T"
-                                        ' give "(A) - T", and artist alone gives just the artist.
-                                        Dim ID3String As String = ""
-                                        If ID3Album <> "" Then ID3String = "(" & ID3Album & ")"
-                                        If ID3Artist <> "" Then
-                                            If ID3String = "" Then
-                                                ID3String = ID3Artist
-                                            Else
-                                                ID3String &= " - " & ID3Artist
-                                            End If
-                                        End If
-                                        If ID3Title <> "" Then
-                                            If ID3String = "" Then
-                                                ID3String = ID3Title
-                                            Else
-                                                ID3String &= " - " & ID3Title
-                                            End If
-                                        End If
-                                        .SetData(Position, 13, ID3String, True)
-                                    End If
-
-                                    If chkD_Abmessungen.Checked Then
-                                        Dim PicW As Integer = r_oReader.GetValue(r_oReader.GetOrdinal("PicW"))
-                                        Dim PicH As Integer = r_oReader.GetValue(r_oReader.GetOrdinal("PicH"))
-                                        Dim PicRes As Integer = r_oReader.GetValue(r_oReader.GetOrdinal("PicRes"))
-                                        ' Image size is shown only when width, height and
-                                        ' resolution are all above zero, e.g. 1920, 1080, 72 give
-                                        ' "1,920 x 1,080 Pixel, 72 DPI" with the current culture's
-                                        ' group separator.
-                                        If PicW > 0 And PicH > 0 And PicRes > 0 Then
-                                            .SetData(Position, 14, Format(PicW, "###,###,##0") & " x " & Format(PicH, "###,###,##0") & " Pixel, " & Format(PicRes, "###,###,##0") & " DPI", True)
-                                        End If
-                                    End If
-
-                                    If .Rows.Count / 50 = .Rows.Count \ 50 Then ShowInfo()
-                                    ' Cancelling stops the file loop here, then the folder loop
-                                    ' and the disk loop in turn, closing each reader and
-                                    ' connection on the way out.
-                                    If btn_ErstellenAbbrechen.Enabled = False Then
-                                        Exit While
-                                    End If
-                                End While
-                                r_oReader.Close()
+                            ' The folder list is unpacked into the cache only when it is not there yet.
+                            If Not IO.File.Exists(CacheOrdner & "Media\" & DiskID & "\Folder.lst") Then
+                                WP.Entpacke_AusExtended(DiskID, "Folder.lst", 2)
                             End If
+
+                            Dim ArrFolder As ArrayList = GBFF.LoadArrayList(CacheOrdner & "Media\" & DiskID & "\Folder.lst")
+
+                            For t = 0 To ArrFolder.Count - 1
+                                ' Only the first field is used; it is the path with the "DiskID:" prefix
+                                ' removed, and blank paths get no row.
+                                Dim LString() As String = Split(CStr(ArrFolder.Item(t)), "¦")
+                                LString(0) = Replace(LString(0), DiskID & ":", "")
+                                If .Rows.Count / 50 = .Rows.Count \ 50 Then ShowInfo()
+                                If Trim(LString(0)) <> "" Then
+                                    If Microsoft.VisualBasic.Left(LString(0), 1) <> "\" Then LString(0) = "\" & LString(0)
+                                    ' Seven leading tabs put the folder path in column 7.
+                                    .AddItem(vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & LString(0))
+                                    ' The folder row shows the path without a trailing backslash, while
+                                    ' the file query uses it with one, e.g. "Music" is shown as "\Music"
+                                    ' and looked up as "\Music\".
+                                    If Microsoft.VisualBasic.Right(LString(0), 1) <> "\" Then LString(0) &= "\"
+
+                                    If chkD_OrdnerDateien.Checked = True Then
+                                        r_oCmd.CommandText = "SELECT " & u_files & " FROM DiskFiles WHERE Ordner=? ORDER BY Dateiname ASC"
+                                        ' The command is reused for every folder, so the single positional
+                                        ' parameter is replaced each time.
+                                        r_oCmd.Parameters.Clear()
+                                        ' Stored text is read back through Restore_Sonderzeichen, so the
+                                        ' folder path is encoded with Remove_Sonderzeichen before it is
+                                        ' compared.
+                                        r_oCmd.Parameters.AddWithValue("@Ordner", Remove_Sonderzeichen(LString(0), True, 0, False))
+                                        r_oReader = r_oCmd.ExecuteReader
+                                        While r_oReader.Read
+                                            ' Eight leading tabs put the file name in column 8; the other
+                                            ' file details are set by index on this same row.
+                                            .AddItem(vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & Restore_Sonderzeichen(r_oReader.GetString(r_oReader.GetOrdinal("Dateiname"))))
+                                            Dim Extens As String = r_oReader.GetString(r_oReader.GetOrdinal("Extens"))
+
+                                            Dim Position As Integer = .Rows.Count - 1
+                                            If chkD_Groesse.Checked Then .SetData(Position, 9, WP.FormatSpeicherplatz(r_oReader.GetValue(r_oReader.GetOrdinal("Groesse")), "#"), True)
+
+                                            If chkD_Dateidatum.Checked Then
+                                                Dim h_Datum As Date = Now()
+                                                Dim blah As Boolean = False
+                                                ' A LastWrite that cannot be read as a date leaves the
+                                                ' cell empty; the Now default is never shown.
+                                                Try
+                                                    h_Datum = r_oReader.GetDateTime(r_oReader.GetOrdinal("LastWrite"))
+                                                    blah = True
+                                                Catch ex As Exception
+                                                End Try
+                                                If blah = True Then
+                                                    .SetData(Position, 10, Format(h_Datum, "g"), True)
+                                                End If
+                                            End If
+
+                                            If chkD_Attribute.Checked Then .SetData(Position, 11, r_oReader.GetString(r_oReader.GetOrdinal("Attr")), True)
+                                            If chkD_Dauer.Checked Then .SetData(Position, 12, r_oReader.GetString(r_oReader.GetOrdinal("ID3Duration")), True)
+
+                                            If chkD_ID3.Checked Then
+                                                Dim ID3Album As String = Restore_Sonderzeichen(r_oReader.GetString(r_oReader.GetOrdinal("ID3Album")))
+                                                Dim ID3Artist As String = Restore_Sonderzeichen(r_oReader.GetString(r_oReader.GetOrdinal("ID3Artist")))
+                                                Dim ID3Title As String = Restore_Sonderzeichen(r_oReader.GetString(r_oReader.GetOrdinal("ID3Title")))
+                                                ' Empty parts are skipped, e.g. album "A" and title "T"
+                                                ' give "(A) - T", and artist alone gives just the artist.
+                                                Dim ID3String As String = ""
+                                                If ID3Album <> "" Then ID3String = "(" & ID3Album & ")"
+                                                If ID3Artist <> "" Then
+                                                    If ID3String = "" Then
+                                                        ID3String = ID3Artist
+                                                    Else
+                                                        ID3String &= " - " & ID3Artist
+                                                    End If
+                                                End If
+                                                If ID3Title <> "" Then
+                                                    If ID3String = "" Then
+                                                        ID3String = ID3Title
+                                                    Else
+                                                        ID3String &= " - " & ID3Title
+                                                    End If
+                                                End If
+                                                .SetData(Position, 13, ID3String, True)
+                                            End If
+
+                                            If chkD_Abmessungen.Checked Then
+                                                Dim PicW As Integer = r_oReader.GetValue(r_oReader.GetOrdinal("PicW"))
+                                                Dim PicH As Integer = r_oReader.GetValue(r_oReader.GetOrdinal("PicH"))
+                                                Dim PicRes As Integer = r_oReader.GetValue(r_oReader.GetOrdinal("PicRes"))
+                                                ' Image size is shown only when width, height and
+                                                ' resolution are all above zero, e.g. 1920, 1080, 72 give
+                                                ' "1,920 x 1,080 Pixel, 72 DPI" with the current culture's
+                                                ' group separator.
+                                                If PicW > 0 And PicH > 0 And PicRes > 0 Then
+                                                    .SetData(Position, 14, Format(PicW, "###,###,##0") & " x " & Format(PicH, "###,###,##0") & " Pixel, " & Format(PicRes, "###,###,##0") & " DPI", True)
+                                                End If
+                                            End If
+
+                                            If .Rows.Count / 50 = .Rows.Count \ 50 Then ShowInfo()
+                                            ' Cancelling stops the file loop here, then the folder loop
+                                            ' and the disk loop in turn, closing each reader and
+                                            ' connection on the way out.
+                                            If btn_ErstellenAbbrechen.Enabled = False Then
+                                                Exit While
+                                            End If
+                                        End While
+                                        r_oReader.Close()
+                                    End If
+                                End If
+                                If btn_ErstellenAbbrechen.Enabled = False Then
+                                    Exit For
+                                End If
+                            Next
                         End If
-                        If btn_ErstellenAbbrechen.Enabled = False Then
-                            Exit For
-                        End If
-                    Next
-                End If
-                Finally
-                    If r_oConn IsNot Nothing Then r_oConn.Close() : r_oConn.Dispose()
-                End Try
-                If btn_ErstellenAbbrechen.Enabled = False Then
-                    Exit While
-                End If
-            End While
+                    Finally
+                        If r_oConn IsNot Nothing Then r_oConn.Close() : r_oConn.Dispose()
+                    End Try
+                    If btn_ErstellenAbbrechen.Enabled = False Then
+                        Exit While
+                    End If
+                End While
             Finally
-            If oReader IsNot Nothing Then oReader.Close()
-            oConn.Close()
-            oConn.Dispose()
+                If oReader IsNot Nothing Then oReader.Close()
+                oConn.Close()
+                oConn.Dispose()
             End Try
 
             If Not chkD_Typ.Checked Then

@@ -563,24 +563,24 @@ Partial Public Class frm_SucheErweitert
         mCmd.Parameters.AddWithValue("@DiskID", If(DiskID, ""))
 
         Try
-        mConn.Open()
-        mDBr = mCmd.ExecuteReader
-        mDBr.Read()
-        Try
+            mConn.Open()
+            mDBr = mCmd.ExecuteReader
+            mDBr.Read()
+            Try
 
-            ' With no matching row, or a DBNull KateID, GetString throws and the result is "".
-            RetVal = mDBr.GetString(0)
+                ' With no matching row, or a DBNull KateID, GetString throws and the result is "".
+                RetVal = mDBr.GetString(0)
 
 
-        Catch ex As Exception
+            Catch ex As Exception
 
-        End Try
+            End Try
         Finally
-        If mDBr IsNot Nothing Then mDBr.Close()
+            If mDBr IsNot Nothing Then mDBr.Close()
 
-        mConn.Close()
-        mConn.Dispose()
-        mCmd.Dispose()
+            mConn.Close()
+            mConn.Dispose()
+            mCmd.Dispose()
         End Try
 
         Return RetVal

@@ -74,62 +74,62 @@ Partial Public Class frm_SucheErweitert
         oDbCommandSUCHEpre.CommandText = "SELECT * FROM DiskList WHERE DiskID=?"
         oDbCommandSUCHEpre.Parameters.AddWithValue("@DiskID", ID)
         Try
-        oConnSUCHEpre.Open()
-        stmtSuchPRe = oDbCommandSUCHEpre.ExecuteReader()
-        ' The result of Read is not checked, so ID must exist in DiskList or the reads below
-        ' throw.
-        stmtSuchPRe.Read()
-        Dim Nod_Bezeichnung, Nod_Notiz As String
-        Dim ImgIconForNode As Image = My.Resources.Blank_16
-        Select Case stmtSuchPRe.GetValue(stmtSuchPRe.GetOrdinal("DrIcon"))
-            Case 0 ' CD/DVD Rom
-                ImgIconForNode = My.Resources.DR_CDRom_16
-            Case 1 ' CD/DVD Audio
-                ImgIconForNode = My.Resources.DR_AudioCD_16
-            Case 2 ' Fixed
-                ImgIconForNode = My.Resources.DR_Fixed_16
-            Case 3 ' Fixed C
-                ImgIconForNode = My.Resources.DR_Fixed_C_16
-            Case 4 ' Netzwerk
-                ImgIconForNode = My.Resources.DR_Network_16
-            Case 5 ' Removeable
-                ImgIconForNode = My.Resources.DR_Removeable_16
-            Case Else
-                ImgIconForNode = My.Resources.DR_Other_16
-        End Select
+            oConnSUCHEpre.Open()
+            stmtSuchPRe = oDbCommandSUCHEpre.ExecuteReader()
+            ' The result of Read is not checked, so ID must exist in DiskList or the reads below
+            ' throw.
+            stmtSuchPRe.Read()
+            Dim Nod_Bezeichnung, Nod_Notiz As String
+            Dim ImgIconForNode As Image = My.Resources.Blank_16
+            Select Case stmtSuchPRe.GetValue(stmtSuchPRe.GetOrdinal("DrIcon"))
+                Case 0 ' CD/DVD Rom
+                    ImgIconForNode = My.Resources.DR_CDRom_16
+                Case 1 ' CD/DVD Audio
+                    ImgIconForNode = My.Resources.DR_AudioCD_16
+                Case 2 ' Fixed
+                    ImgIconForNode = My.Resources.DR_Fixed_16
+                Case 3 ' Fixed C
+                    ImgIconForNode = My.Resources.DR_Fixed_C_16
+                Case 4 ' Netzwerk
+                    ImgIconForNode = My.Resources.DR_Network_16
+                Case 5 ' Removeable
+                    ImgIconForNode = My.Resources.DR_Removeable_16
+                Case Else
+                    ImgIconForNode = My.Resources.DR_Other_16
+            End Select
 
-        If Not File.Exists(CacheOrdner & "Media\" & ID & "\Driveicon_16.png") Then
-            WP.Entpacke_AusExtended(ID, "Driveicon_16.png", WPTask.Aufbauen)
-        End If
+            If Not File.Exists(CacheOrdner & "Media\" & ID & "\Driveicon_16.png") Then
+                WP.Entpacke_AusExtended(ID, "Driveicon_16.png", WPTask.Aufbauen)
+            End If
 
-        ' Checked again because extraction may not produce the file. A cached icon replaces the
-        ' drive-type icon.
-        If File.Exists(CacheOrdner & "Media\" & ID & "\Driveicon_16.png") Then
-            Dim IMGPic As New PictureBox
-            IMGPic.Load(CacheOrdner & "Media\" & ID & "\Driveicon_16.png")
-            ImgIconForNode = CType(IMGPic.Image.Clone, Image)
-            IMGPic.Dispose()
-        End If
+            ' Checked again because extraction may not produce the file. A cached icon replaces the
+            ' drive-type icon.
+            If File.Exists(CacheOrdner & "Media\" & ID & "\Driveicon_16.png") Then
+                Dim IMGPic As New PictureBox
+                IMGPic.Load(CacheOrdner & "Media\" & ID & "\Driveicon_16.png")
+                ImgIconForNode = CType(IMGPic.Image.Clone, Image)
+                IMGPic.Dispose()
+            End If
 
-        ' GetString throws on DBNull, so these columns must hold text.
-        Nod_Bezeichnung = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("DiskBezeichnung")))
-        Nod_Notiz = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("DiskNotiz")))
-        Album = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("ACAlbum")))
-        Interpret = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("ACArtist")))
-        Jahr = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("DNo1")))
-        Dim Aufbewahrung As String = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("Aufbewahrung")))
-        Dim nodDI As New Node
-        With nodDI
-            .Name = ID
-            .Text = "<b>" & Nod_Bezeichnung & "</b>"
-            .Image = ImgIconForNode
-            .ContextMenu = Kontext_Anderer
-        End With
-        Tree_Suchergebnis.Nodes.Add(nodDI)
+            ' GetString throws on DBNull, so these columns must hold text.
+            Nod_Bezeichnung = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("DiskBezeichnung")))
+            Nod_Notiz = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("DiskNotiz")))
+            Album = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("ACAlbum")))
+            Interpret = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("ACArtist")))
+            Jahr = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("DNo1")))
+            Dim Aufbewahrung As String = Restore_Sonderzeichen(stmtSuchPRe.GetString(stmtSuchPRe.GetOrdinal("Aufbewahrung")))
+            Dim nodDI As New Node
+            With nodDI
+                .Name = ID
+                .Text = "<b>" & Nod_Bezeichnung & "</b>"
+                .Image = ImgIconForNode
+                .ContextMenu = Kontext_Anderer
+            End With
+            Tree_Suchergebnis.Nodes.Add(nodDI)
         Finally
-        If stmtSuchPRe IsNot Nothing Then stmtSuchPRe.Close()
-        oConnSUCHEpre.Close()
-        oConnSUCHEpre.Dispose()
+            If stmtSuchPRe IsNot Nothing Then stmtSuchPRe.Close()
+            oConnSUCHEpre.Close()
+            oConnSUCHEpre.Dispose()
         End Try
     End Sub
 

@@ -276,61 +276,61 @@ Partial Public Class frm_SucheErweitert
                                     oCmd.Connection = oConn
                                     Dim oreader As OleDb.OleDbDataReader = Nothing
                                     Try
-                                    oConn.Open()
+                                        oConn.Open()
 
-                                    ' OLE DB binds the ? placeholders by position and ignores the
-                                    ' parameter names, so the three values must be added in the
-                                    ' order DiskID, Ordner, Dateiname.
-                                    oCmd.CommandText = "SELECT Nmmr, PrevExist FROM DiskFiles WHERE DiskID=? AND Ordner=? AND Dateiname=?"
-                                    oCmd.Parameters.AddWithValue("@DiskID", tmp_DiskID)
-                                    oCmd.Parameters.AddWithValue("@Ordner", CellInfo(1))
-                                    oCmd.Parameters.AddWithValue("@Dateiname", CellInfo(2))
+                                        ' OLE DB binds the ? placeholders by position and ignores the
+                                        ' parameter names, so the three values must be added in the
+                                        ' order DiskID, Ordner, Dateiname.
+                                        oCmd.CommandText = "SELECT Nmmr, PrevExist FROM DiskFiles WHERE DiskID=? AND Ordner=? AND Dateiname=?"
+                                        oCmd.Parameters.AddWithValue("@DiskID", tmp_DiskID)
+                                        oCmd.Parameters.AddWithValue("@Ordner", CellInfo(1))
+                                        oCmd.Parameters.AddWithValue("@Dateiname", CellInfo(2))
 
-                                    oreader = oCmd.ExecuteReader
-                                    ' The result of Read is not checked. If no row matches, the
-                                    ' GetValue calls below throw, and their Try blocks keep Nmmr
-                                    ' at 0 and PrevExist at False, so no preview is shown.
-                                    oreader.Read()
+                                        oreader = oCmd.ExecuteReader
+                                        ' The result of Read is not checked. If no row matches, the
+                                        ' GetValue calls below throw, and their Try blocks keep Nmmr
+                                        ' at 0 and PrevExist at False, so no preview is shown.
+                                        oreader.Read()
 
-                                    Dim tmp_Nmmr As Double = 0
+                                        Dim tmp_Nmmr As Double = 0
 
-                                    Try
-                                        tmp_Nmmr = oreader.GetValue(oreader.GetOrdinal("Nmmr"))
-                                    Catch ex As Exception
+                                        Try
+                                            tmp_Nmmr = oreader.GetValue(oreader.GetOrdinal("Nmmr"))
+                                        Catch ex As Exception
 
-                                    End Try
+                                        End Try
 
-                                    Dim tmp_PrevExist As Boolean = False
-                                    Try
-                                        tmp_PrevExist = oreader.GetValue(oreader.GetOrdinal("PrevExist")) = 1
-                                    Catch ex As Exception
+                                        Dim tmp_PrevExist As Boolean = False
+                                        Try
+                                            tmp_PrevExist = oreader.GetValue(oreader.GetOrdinal("PrevExist")) = 1
+                                        Catch ex As Exception
 
-                                    End Try
-                                    oreader.Close()
+                                        End Try
+                                        oreader.Close()
 
-                                    oConn.Close()
-                                    oConn.Dispose()
+                                        oConn.Close()
+                                        oConn.Dispose()
 
-                                    If tmp_PrevExist = True And tmp_Nmmr > 0 Then
-                                        ' The cache file is named after Nmmr with no decimals or
-                                        ' grouping, e.g. disc "D12" and Nmmr 1234 give CacheOrdner
-                                        ' & "Media\D12\1234.jpg". The file is extracted only when
-                                        ' it is not already cached.
-                                        If Not IO.File.Exists(CacheOrdner & "Media\" & tmp_DiskID & "\" & Format(tmp_Nmmr, "###########0") & ".jpg") Then
-                                            WP.Entpacke_AusExtended(tmp_DiskID, Format(tmp_Nmmr, "###########0") & ".jpg", 3)
+                                        If tmp_PrevExist = True And tmp_Nmmr > 0 Then
+                                            ' The cache file is named after Nmmr with no decimals or
+                                            ' grouping, e.g. disc "D12" and Nmmr 1234 give CacheOrdner
+                                            ' & "Media\D12\1234.jpg". The file is extracted only when
+                                            ' it is not already cached.
+                                            If Not IO.File.Exists(CacheOrdner & "Media\" & tmp_DiskID & "\" & Format(tmp_Nmmr, "###########0") & ".jpg") Then
+                                                WP.Entpacke_AusExtended(tmp_DiskID, Format(tmp_Nmmr, "###########0") & ".jpg", 3)
+                                            End If
+
+                                            ' Checked again because the extraction step may not
+                                            ' produce the file.
+                                            If IO.File.Exists(CacheOrdner & "Media\" & tmp_DiskID & "\" & Format(tmp_Nmmr, "###########0") & ".jpg") Then
+                                                Dim CP As New PictureBox
+                                                CP.Load(CacheOrdner & "Media\" & tmp_DiskID & "\" & Format(tmp_Nmmr, "###########0") & ".jpg")
+                                                ' Clone gives the tooltip its own image, separate from
+                                                ' the PictureBox disposed next.
+                                                e.TooltipInfo.BodyImage = CP.Image.Clone
+                                                CP.Dispose()
+                                            End If
                                         End If
-
-                                        ' Checked again because the extraction step may not
-                                        ' produce the file.
-                                        If IO.File.Exists(CacheOrdner & "Media\" & tmp_DiskID & "\" & Format(tmp_Nmmr, "###########0") & ".jpg") Then
-                                            Dim CP As New PictureBox
-                                            CP.Load(CacheOrdner & "Media\" & tmp_DiskID & "\" & Format(tmp_Nmmr, "###########0") & ".jpg")
-                                            ' Clone gives the tooltip its own image, separate from
-                                            ' the PictureBox disposed next.
-                                            e.TooltipInfo.BodyImage = CP.Image.Clone
-                                            CP.Dispose()
-                                        End If
-                                    End If
                                     Finally
                                         If oreader IsNot Nothing Then oreader.Close()
                                         oCmd.Dispose()
