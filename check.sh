@@ -3,7 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build RenleLor.slnx -c Release
-bin="$PWD/001_RenleLor/src/bin/Release/net48"
+bin="$PWD/RenleLor/bin/Release/net48"
 
 # The stand-ins for the servers the program calls, on 127.0.0.1 (README.md, "Servers").
 data=$(mktemp -d)

@@ -6,10 +6,10 @@ Public Class IconExtractTests
     Private Shared Function ICextFolder() As String
         Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Dim config As String = dir.Parent.Name
-        Do Until Directory.Exists(Path.Combine(dir.FullName, "002_ICext"))
+        Do Until Directory.Exists(Path.Combine(dir.FullName, "ICext"))
             dir = dir.Parent
         Loop
-        Return Path.Combine(dir.FullName, "002_ICext", "src", "bin", config, "net48")
+        Return Path.Combine(dir.FullName, "ICext", "bin", config, "net48")
     End Function
 
     <Fact>
