@@ -1846,14 +1846,14 @@ Partial Public Class WP_Class1
     Private Function Restore_Sonderzeichen(ByVal Text As String) As String
         Restore_Sonderzeichen = Text
         Dim Ori As String = Text
-        Dim Sex As Integer = InStr(1, Text, "<#")
+        Dim TokenAnfang As Integer = InStr(1, Text, "<#")
         Dim CurrRep As Integer, Rep As String
-        While Sex > 0
-            Sex = InStr(1, Text, "<#")
-            If Sex > 0 Then
-                CurrRep = InStr(Sex + 1, Text, ">")
+        While TokenAnfang > 0
+            TokenAnfang = InStr(1, Text, "<#")
+            If TokenAnfang > 0 Then
+                CurrRep = InStr(TokenAnfang + 1, Text, ">")
                 If CurrRep <= 0 Then Exit While
-                Rep = Mid(Text, Sex, CurrRep - Sex + 1)
+                Rep = Mid(Text, TokenAnfang, CurrRep - TokenAnfang + 1)
                 Rep = Left(Rep, Len(Rep) - 1)
                 Rep = Right(Rep, Len(Rep) - 2)
                 CurrRep = Val(Rep)
@@ -2362,14 +2362,14 @@ Partial Public Class WP_Class1
     Private Function Restore_SonderzeichenE(ByVal Text As String) As String
         Restore_SonderzeichenE = Text
         Dim Ori As String = Text
-        Dim Sex As Integer = InStr(1, Text, "<#")
+        Dim TokenAnfang As Integer = InStr(1, Text, "<#")
         Dim CurrRep As Integer, Rep As String
-        While Sex > 0
-            Sex = InStr(1, Text, "<#")
-            If Sex > 0 Then
-                CurrRep = InStr(Sex + 1, Text, ">")
+        While TokenAnfang > 0
+            TokenAnfang = InStr(1, Text, "<#")
+            If TokenAnfang > 0 Then
+                CurrRep = InStr(TokenAnfang + 1, Text, ">")
                 If CurrRep <= 0 Then Exit While
-                Rep = Mid(Text, Sex, CurrRep - Sex + 1)
+                Rep = Mid(Text, TokenAnfang, CurrRep - TokenAnfang + 1)
                 Rep = Left(Rep, Len(Rep) - 1)
                 Rep = Right(Rep, Len(Rep) - 2)
                 CurrRep = Val(Rep)

@@ -99,12 +99,12 @@ Partial Public Class frm_Archivieren
             ' Cutting to MaxTextLaenge can split a token. In "ab<#1" the last "<#" has no closing
             ' ">", so everything from that "<#" is dropped, leaving "ab". Only the last "<#" is
             ' checked, and the result can end up shorter than MaxTextLaenge.
-            Dim doch As Integer = InStrRev(RC, "<#")
-            If doch > 0 Then
-                Dim zce As Integer = InStr(doch, RC, ">")
+            Dim TokenAnfang As Integer = InStrRev(RC, "<#")
+            If TokenAnfang > 0 Then
+                Dim TokenEnde As Integer = InStr(TokenAnfang, RC, ">")
 
-                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
-                    RC = Strings.Left(RC, doch - 1)
+                If TokenEnde = 0 AndAlso Not (Mid(RC, TokenAnfang + 2) Like "*[!0-9]*") Then
+                    RC = Strings.Left(RC, TokenAnfang - 1)
                 End If
             End If
         End If
@@ -167,12 +167,12 @@ Partial Public Class frm_Archivieren
         If MaxTextLaenge > 0 Then
             If Mid(RC, MaxTextLaenge, 2) = "<#" Then RC = Strings.Left(RC, MaxTextLaenge - 1)
             RC = GB_Helper.GBFF.TextMaxLaenge(RC, MaxTextLaenge)
-            Dim doch As Integer = InStrRev(RC, "<#")
-            If doch > 0 Then
-                Dim zce As Integer = InStr(doch, RC, ">")
+            Dim TokenAnfang As Integer = InStrRev(RC, "<#")
+            If TokenAnfang > 0 Then
+                Dim TokenEnde As Integer = InStr(TokenAnfang, RC, ">")
 
-                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
-                    RC = Strings.Left(RC, doch - 1)
+                If TokenEnde = 0 AndAlso Not (Mid(RC, TokenAnfang + 2) Like "*[!0-9]*") Then
+                    RC = Strings.Left(RC, TokenAnfang - 1)
                 End If
             End If
         End If
@@ -235,12 +235,12 @@ Partial Public Class frm_Archivieren
         If MaxTextLaenge > 0 Then
             If Mid(RC, MaxTextLaenge, 2) = "<#" Then RC = Strings.Left(RC, MaxTextLaenge - 1)
             RC = GB_Helper.GBFF.TextMaxLaenge(RC, MaxTextLaenge)
-            Dim doch As Integer = InStrRev(RC, "<#")
-            If doch > 0 Then
-                Dim zce As Integer = InStr(doch, RC, ">")
+            Dim TokenAnfang As Integer = InStrRev(RC, "<#")
+            If TokenAnfang > 0 Then
+                Dim TokenEnde As Integer = InStr(TokenAnfang, RC, ">")
 
-                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
-                    RC = Strings.Left(RC, doch - 1)
+                If TokenEnde = 0 AndAlso Not (Mid(RC, TokenAnfang + 2) Like "*[!0-9]*") Then
+                    RC = Strings.Left(RC, TokenAnfang - 1)
                 End If
             End If
         End If
@@ -301,12 +301,12 @@ Partial Public Class frm_Archivieren
         If MaxTextLaenge > 0 Then
             If Mid(RC, MaxTextLaenge, 2) = "<#" Then RC = Strings.Left(RC, MaxTextLaenge - 1)
             RC = GB_Helper.GBFF.TextMaxLaenge(RC, MaxTextLaenge)
-            Dim doch As Integer = InStrRev(RC, "<#")
-            If doch > 0 Then
-                Dim zce As Integer = InStr(doch, RC, ">")
+            Dim TokenAnfang As Integer = InStrRev(RC, "<#")
+            If TokenAnfang > 0 Then
+                Dim TokenEnde As Integer = InStr(TokenAnfang, RC, ">")
 
-                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
-                    RC = Strings.Left(RC, doch - 1)
+                If TokenEnde = 0 AndAlso Not (Mid(RC, TokenAnfang + 2) Like "*[!0-9]*") Then
+                    RC = Strings.Left(RC, TokenAnfang - 1)
                 End If
             End If
         End If
@@ -367,12 +367,12 @@ Partial Public Class frm_Archivieren
         If MaxTextLaenge > 0 Then
             If Mid(RC, MaxTextLaenge, 2) = "<#" Then RC = Strings.Left(RC, MaxTextLaenge - 1)
             RC = GB_Helper.GBFF.TextMaxLaenge(RC, MaxTextLaenge)
-            Dim doch As Integer = InStrRev(RC, "<#")
-            If doch > 0 Then
-                Dim zce As Integer = InStr(doch, RC, ">")
+            Dim TokenAnfang As Integer = InStrRev(RC, "<#")
+            If TokenAnfang > 0 Then
+                Dim TokenEnde As Integer = InStr(TokenAnfang, RC, ">")
 
-                If zce = 0 AndAlso Not (Mid(RC, doch + 2) Like "*[!0-9]*") Then
-                    RC = Strings.Left(RC, doch - 1)
+                If TokenEnde = 0 AndAlso Not (Mid(RC, TokenAnfang + 2) Like "*[!0-9]*") Then
+                    RC = Strings.Left(RC, TokenAnfang - 1)
                 End If
             End If
         End If
@@ -390,17 +390,17 @@ Partial Public Class frm_Archivieren
         Dim RC As String = Text
         Dim T As String = Text
         Dim ASC As Integer
-        Dim doch As Integer
-        Dim zce As Integer
+        Dim TokenAnfang As Integer
+        Dim TokenEnde As Integer
         Dim dr As String
-        doch = InStr(1, T, "<#")
-        Do While doch > 0
+        TokenAnfang = InStr(1, T, "<#")
+        Do While TokenAnfang > 0
             ' This searches again from the start because the previous Replace changed T.
-            doch = InStr(1, T, "<#")
-            If doch > 0 Then
-                zce = InStr(doch + 1, T, ">")
-                If zce > 0 Then
-                    dr = Mid(T, doch, zce - doch + 1)
+            TokenAnfang = InStr(1, T, "<#")
+            If TokenAnfang > 0 Then
+                TokenEnde = InStr(TokenAnfang + 1, T, ">")
+                If TokenEnde > 0 Then
+                    dr = Mid(T, TokenAnfang, TokenEnde - TokenAnfang + 1)
                     ' These two steps strip ">" and "<#", so "<#13>" becomes "13".
                     dr = Strings.Left(dr, Len(dr) - 1)
                     dr = Strings.Right(dr, Len(dr) - 2)
